@@ -84,7 +84,7 @@ Partial Module AcadObjektuValdymas
 
         ' The user interaction hides modalForm so the pick can be made in the drawing. Disposing
         ' it brings the form back.
-        Using dr2 As Autodesk.AutoCAD.EditorInput.UserInteraction = ed.StartUserInteraction(modalForm.Handle)
+        Using dr2 As Autodesk.AutoCAD.EditorInput.EditorUserInteraction = ed.StartUserInteraction(modalForm.Handle)
             Using acTrans As Transaction = db.TransactionManager.StartTransaction
                 Dim aTypes(0) As TypedValue
                 Dim acSelFtr As SelectionFilter
@@ -129,7 +129,7 @@ Partial Module AcadObjektuValdymas
         Dim db As Database = ThisDrawing.Database
         Dim ed As Editor = ThisDrawing.Editor
 
-        Using dr2 As Autodesk.AutoCAD.EditorInput.UserInteraction = ed.StartUserInteraction(modalForm.Handle)
+        Using dr2 As Autodesk.AutoCAD.EditorInput.EditorUserInteraction = ed.StartUserInteraction(modalForm.Handle)
             Using acTrans As Transaction = db.TransactionManager.StartTransaction
                 Dim nstdEntOptions As New Autodesk.AutoCAD.EditorInput.PromptNestedEntityOptions("Rodyk bloko atributą:")
                 Dim nstdEntResult As Autodesk.AutoCAD.EditorInput.PromptNestedEntityResult = ed.GetNestedEntity(nstdEntOptions)
@@ -173,6 +173,21 @@ Partial Module AcadObjektuValdymas
         Public X As Double
         Public Y As Double
         Public PartNo As Int16
+    End Structure
+    Public Structure Gretimybe
+        Public KadastroNr As String
+        Public Savininkas As String
+        Public Pastaba As String
+    End Structure
+    Public Structure MiskoSklypoVerte
+        Public KV_NR As String
+        Public SKL_NR As String
+        Public MZ_VERT As String
+        Public TUR_VERT As String
+    End Structure
+    Public Structure RibosAtstumas
+        Public Gretimybe As String
+        Public Atstumas As String
     End Structure
     Public Sub SHPpolygonVariablesFromPolylinesPolygon(ByVal PolPolygon As PolylinesPolygon, ByRef nParts As Int32, ByRef PartStart As Int32(), ByRef PartType As Int32(), ByRef nVertices As Int32, ByRef X As Double(), ByRef Y As Double(), ByRef Z As Double(), ByRef M As Double())
 

@@ -202,7 +202,7 @@ Partial Public Class MyCommands
                                                     ' An alpha of 76 out of 255 is about 30% opacity. It
                                                     ' is replaced when a classifier property row
                                                     ' applies.
-                                                    acHatch.Transparency = New Transparency(76)
+                                                    acHatch.Transparency = New Transparency(CByte(76))
                                                     ' The hatch must be appended and added to the
                                                     ' transaction before loops can be attached to it by
                                                     ' ObjectId.

@@ -421,7 +421,7 @@ Partial Public Class MyCommands
                                     ' fails, the message is shown and folders already created
                                     ' stay.
                                     acDoc.Database.SaveAs(NaujoFailoKelias, True, DwgVersion.Current, acDoc.Database.SecurityParameters)
-                                Catch ex As Exception
+                                Catch ex As System.Exception
                                     MsgBox("Negaliu sukurti aplankų struktūros:" & vbLf & ex.Message, vbCritical, "Klaida")
                                 End Try
                             End If

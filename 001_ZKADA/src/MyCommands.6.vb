@@ -37,12 +37,12 @@ Partial Public Class MyCommands
         If zkada_galioja Then
             Dim gav As Boolean = False
             ' Open the dialog to let the user select the file and browse the file system
-            Dim opf As New Windows.Forms.OpenFileDialog
+            Dim opf As New System.Windows.Forms.OpenFileDialog
             opf.CheckFileExists = True
             opf.Filter = "PDF file (*.pdf)|*.pdf"
             opf.Title = "Pasirink PDF rinkmeną (-as) su duomenimis apie žemės sklypų savininkus"
             opf.Multiselect = True
-            If opf.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If opf.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 Dim filenames() As String = opf.FileNames 'sukuriamas masyvas su pasirenkamų failų pavadinimais
                 Dim gretimybes As New List(Of Gretimybe) 'gretimybių sąrašas
 
@@ -59,8 +59,8 @@ Partial Public Class MyCommands
                                 ' marker is found.
                                 If palyginimui(i).StartsWith("Savininkas") Then kq = True 'pažymima, kada reikia traukti duomenis
                                 If kq Then 'kol tikri, kad duomenis reikia traukti
-                                    ' A record needs lines i+1 to i+3 to exist.
-                                    If palyginimui.Length > i + 3 Then
+                                    ' A record reads lines i+1 to i+4 (i+4 in the end check below).
+                                    If palyginimui.Length > i + 4 Then
                                         Dim kad As String
                                         ' A leading "* " is removed before the number is
                                         ' normalised.

@@ -497,7 +497,7 @@ Partial Public Class MyCommands
                                 acCurEd.WriteMessage(vbLf & "Sluoksnyje '" & eilute & "' eksportuota objektų: " & eksportuota.ToString)
                             End If
                         Next
-                    Catch ex As Exception
+                    Catch ex As System.Exception
                         MsgBox("Eksportuojant įvyko klaida: " & vbLf & ex.Message, MsgBoxStyle.OkOnly, "Klaida!")
                     End Try
                 End If

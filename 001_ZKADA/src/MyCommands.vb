@@ -340,7 +340,7 @@ Partial Public Class MyCommands
                 SZNS_atributiniailaukaiTableAdapter.Fill(ZKadaDB.SZNS_atributiniai_laukai)
 
 
-            Catch ex As Exception
+            Catch ex As System.Exception
                 MsgBox("Neveikia duomenų mainai su ZKada_DB2.mdf: " & ex.Message, MsgBoxStyle.Critical, "Klaida!")
                 zkada_galioja = False
                 ' On a database failure the dialog is not shown and no DocumentActivated handler
@@ -365,22 +365,22 @@ Partial Public Class MyCommands
                     Dim zymeNuor As DimStyleTable 'matmenų stilių lentelė
                     Dim zymeNuoratrasa As DimStyleTableRecord 'matmenų stiliaus įrašas
 
-                    zymeNuor = CType(tr1.GetObject(ADcDb.DimStyleTableId, OpenMode.ForRead), DimStyleTable)
+                    zymeNuor = CType(tr1.GetObject(ADcDb.DimStyleTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), DimStyleTable)
 
                     ' Only these three zkada styles get the drawing scale. Any that are missing
                     ' are skipped, and other styles are left unchanged.
                     If zymeNuor.Has("zkada_riba") = True Then
-                        zymeNuoratrasa = CType(tr1.GetObject(zymeNuor.Item("zkada_riba"), OpenMode.ForWrite), DimStyleTableRecord)
+                        zymeNuoratrasa = CType(tr1.GetObject(zymeNuor.Item("zkada_riba"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), DimStyleTableRecord)
                         zymeNuoratrasa.Dimscale = mast
                     End If
 
                     If zymeNuor.Has("zkada_kiti") = True Then
-                        zymeNuoratrasa = CType(tr1.GetObject(zymeNuor.Item("zkada_kiti"), OpenMode.ForWrite), DimStyleTableRecord)
+                        zymeNuoratrasa = CType(tr1.GetObject(zymeNuor.Item("zkada_kiti"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), DimStyleTableRecord)
                         zymeNuoratrasa.Dimscale = mast
                     End If
 
                     If zymeNuor.Has("zkada_kitos_linijos") = True Then
-                        zymeNuoratrasa = CType(tr1.GetObject(zymeNuor.Item("zkada_kitos_linijos"), OpenMode.ForWrite), DimStyleTableRecord)
+                        zymeNuoratrasa = CType(tr1.GetObject(zymeNuor.Item("zkada_kitos_linijos"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), DimStyleTableRecord)
                         zymeNuoratrasa.Dimscale = mast
                     End If
 
@@ -399,7 +399,7 @@ Partial Public Class MyCommands
             ' This is reached only when the licence and the database both loaded.
             AddHandler Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.DocumentActivated, AddressOf docact
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             MsgBox("Programos '" & sAppName & "' Inicializavimo klaida: " & vbLf & ex.Message & vbLf & "Klaidos vieta:" & vbLf & ex.StackTrace, MsgBoxStyle.Critical, "Klaida")
             zkada_galioja = False
             Exit Sub

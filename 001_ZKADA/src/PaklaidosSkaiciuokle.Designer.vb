@@ -36,6 +36,8 @@ Partial Class PaklaidosSkaiciuokle
         Me.MaxPlotasBox = New System.Windows.Forms.TextBox()
         Me.IšPOLYLINEToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.OK_Button = New System.Windows.Forms.Button()
+        Me.Cancel_Button = New System.Windows.Forms.Button()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -156,11 +158,34 @@ Partial Class PaklaidosSkaiciuokle
         Me.IšPOLYLINEToolStripMenuItem.Size = New System.Drawing.Size(143, 22)
         Me.IšPOLYLINEToolStripMenuItem.Text = "iš 'POLYLINE'"
         '
+        'OK_Button
+        '
+        Me.OK_Button.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.OK_Button.Location = New System.Drawing.Point(241, 148)
+        Me.OK_Button.Name = "OK_Button"
+        Me.OK_Button.Size = New System.Drawing.Size(75, 23)
+        Me.OK_Button.TabIndex = 4
+        Me.OK_Button.Text = "Gerai"
+        '
+        'Cancel_Button
+        '
+        Me.Cancel_Button.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Cancel_Button.Location = New System.Drawing.Point(322, 148)
+        Me.Cancel_Button.Name = "Cancel_Button"
+        Me.Cancel_Button.Size = New System.Drawing.Size(75, 23)
+        Me.Cancel_Button.TabIndex = 5
+        Me.Cancel_Button.Text = "Atšaukti"
+        '
         'PaklaidosSkaiciuokle
         '
+        Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(409, 146)
+        Me.CancelButton = Me.Cancel_Button
+        Me.ClientSize = New System.Drawing.Size(409, 183)
+        Me.Controls.Add(Me.Cancel_Button)
+        Me.Controls.Add(Me.OK_Button)
         Me.Controls.Add(Me.KartografineMedziagaComboBox)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label5)
@@ -197,4 +222,6 @@ Partial Class PaklaidosSkaiciuokle
     Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
     Friend WithEvents IšPOLYLINEToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents OK_Button As Button
+    Friend WithEvents Cancel_Button As Button
 End Class

@@ -6,12 +6,12 @@ Public Class PaklaidosSkaiciuokle
     Public PaklaidosKoeficientaiTable As ZKada_DbDataSet.ploto_paklaidos_koeficientaiDataTable
     Public KartografineMedziagaTable As ZKada_DbDataSet.kartografine_medziagaDataTable
 
-    Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub OK_Button_Click(sender As System.Object, e As System.EventArgs) Handles OK_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
-    Private Sub Cancel_Button_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Cancel_Button_Click(sender As System.Object, e As System.EventArgs) Handles Cancel_Button.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub

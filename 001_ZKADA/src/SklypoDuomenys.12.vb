@@ -346,7 +346,7 @@ Partial Public Class SklypoDuomenys
                 acTrans.Commit()
             End Using
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             ' ex.ToString includes the stack trace.
             MsgBox("Klaida užpildant koordinačių žiniaraščio lenteles:" & vbLf & ex.ToString, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Klaida!")
         End Try

@@ -450,7 +450,7 @@ Partial Public Class SklypoDuomenys
 #End Region
 
 #Region " Mygtukų komandos "
-    Private Sub F5_Click(sender As Object, e As EventArgs)
+    Private Sub F5_Click(sender As Object, e As EventArgs) Handles F5.Click
         kvietimai()
     End Sub
 
@@ -458,15 +458,15 @@ Partial Public Class SklypoDuomenys
         sutartis()
     End Sub
 
-    Private Sub F6_Click(sender As Object, e As EventArgs)
+    Private Sub F6_Click(sender As Object, e As EventArgs) Handles F6.Click
         Rastai_savininko()
     End Sub
 
-    Private Sub F7_Click(sender As Object, e As EventArgs)
+    Private Sub F7_Click(sender As Object, e As EventArgs) Handles F7.Click
         vokai()
     End Sub
 
-    Private Sub F8_Click(sender As Object, e As EventArgs)
+    Private Sub F8_Click(sender As Object, e As EventArgs) Handles F8.Click
         fragmentai()
     End Sub
 
@@ -474,7 +474,7 @@ Partial Public Class SklypoDuomenys
         NominaliVerte()
     End Sub
 
-    Private Sub F3_Click(sender As Object, e As EventArgs)
+    Private Sub F3_Click(sender As Object, e As EventArgs) Handles F3.Click
         ZSPlentele()
         KZlentele()
     End Sub
@@ -493,7 +493,7 @@ Partial Public Class SklypoDuomenys
         Rrodykle()
     End Sub
 
-    Private Sub F2_Click(sender As Object, e As EventArgs)
+    Private Sub F2_Click(sender As Object, e As EventArgs) Handles F2.Click
         ribu_aktas()
     End Sub
 #End Region

@@ -337,7 +337,7 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
 
-    Private Sub SavivaldybeBindingSource_PositionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SavivaldybeBindingSource_PositionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SavivaldybeBindingSource.PositionChanged
         clear_kad_kmmsb()
     End Sub
 

@@ -344,7 +344,7 @@ Partial Public Class SklypoDuomenys
         Return RA_dalyvisList
     End Function
 
-    Private Sub KVDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub KVDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles KVDATA.MouseDoubleClick
         If KVDATA.Items.Count > 0 Then
             Dim kv_id As Integer = CInt(KVDATA.SelectedItems.Item(0).Text)
 

@@ -2,6 +2,7 @@ Imports Autodesk.AutoCAD.ApplicationServices
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
+Imports ZKADA.MyCommands
 Partial Public Class SklypoDuomenys
     Inherits System.Windows.Forms.Form
 
@@ -176,7 +177,7 @@ Partial Public Class SklypoDuomenys
         End Using
     End Sub
 
-    Private Sub GRCB3_Click(sender As Object, e As EventArgs)
+    Private Sub GRCB3_Click(sender As Object, e As EventArgs) Handles GRCB3.Click
         ' G0 is filled only when an "R" marker is picked and is cleared after each save. An empty
         ' G0 therefore means there is nothing to write.
         If Not G0.Text = "" Then

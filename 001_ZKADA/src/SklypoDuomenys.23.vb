@@ -16,7 +16,7 @@ Partial Public Class SklypoDuomenys
     ''' <summary>
     ''' Works only while a neighbour row is open for editing, which is when G0 holds its number.
     ''' </summary>
-    Private Sub GRCB4_Click(sender As Object, e As EventArgs)
+    Private Sub GRCB4_Click(sender As Object, e As EventArgs) Handles GRCB4.Click
         If G0.Text <> "" Then
             Dim ed As Editor = DocumentManager.MdiActiveDocument.Editor
             ' Hides the dialog so a block can be picked in the drawing. The Finally block ends the
@@ -262,7 +262,7 @@ Partial Public Class SklypoDuomenys
         data_to_listview_control(STDATA, "statinys")
     End Sub
 
-    Private Sub ADATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub ADATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ADATA.MouseDoubleClick
         If ADATA.Items.Count > 0 Then
             Dim nr As Integer
             nr = ADATA.SelectedItems(0).Text
@@ -282,7 +282,7 @@ Partial Public Class SklypoDuomenys
             A1.Focus()
         End If
     End Sub
-    Private Sub ACB3_Click(sender As Object, e As EventArgs)
+    Private Sub ACB3_Click(sender As Object, e As EventArgs) Handles ACB3.Click
         If A0.Text <> "" Then
             ' A restriction row has 5 fields, A0 to A4, matching the array in
             ' PridetiToolStripMenuItem1_Click.

@@ -252,7 +252,7 @@ Partial Public Class SklypoDuomenys
     ''' Copies the row's columns into T0, T1, … by index, skipping any index with no matching box. A
     ''' filled T0 marks the form as editing that row.
     ''' </summary>
-    Private Sub SRDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub SRDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles SRDATA.MouseDoubleClick
         If SRDATA.Items.Count > 0 Then
             Dim rowID As Integer = SRDATA.SelectedItems(0).Text
             Dim arr As Array = ReadDataRow(MyCommands.ribosID, "servitutas", rowID)
@@ -267,7 +267,7 @@ Partial Public Class SklypoDuomenys
     ''' data(0) comes from T0 and is the row ID. Clearing the boxes empties T0, which ends editing
     ''' mode.
     ''' </summary>
-    Private Sub SRCB3_Click(sender As Object, e As EventArgs)
+    Private Sub SRCB3_Click(sender As Object, e As EventArgs) Handles SRCB3.Click
         If T0.Text <> "" Then
             Dim data(6) As String
             Dim ctrls As Control.ControlCollection = GroupBox35.Controls
@@ -281,7 +281,7 @@ Partial Public Class SklypoDuomenys
             data_to_listview_control(SRDATA, "servitutas")
         End If
     End Sub
-    Private Sub SRCB4_Click(sender As Object, e As EventArgs)
+    Private Sub SRCB4_Click(sender As Object, e As EventArgs) Handles SRCB4.Click
         If T0.Text <> "" Then
             Dim ed As Editor = Application.DocumentManager.MdiActiveDocument.Editor
             ' lk.End in Finally hands control back to the form even on error or on the early Exit

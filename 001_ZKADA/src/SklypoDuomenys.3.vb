@@ -290,7 +290,7 @@ Partial Public Class SklypoDuomenys
     ''' Delete for neighbouring notes follows the same steps as the other lists: confirm, mark the
     ''' row deleted, then Update.
     ''' </summary>
-    Private Sub G3_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub G3_KeyDown(sender As Object, e As KeyEventArgs) Handles G3.KeyDown
         If e.KeyCode = Keys.Delete Then
             Dim id = CInt(G3.SelectedValue)
             If id > 0 Then
@@ -306,7 +306,7 @@ Partial Public Class SklypoDuomenys
     ''' <summary>
     ''' Enter saves a new neighbouring note. It has no parent link.
     ''' </summary>
-    Private Sub G3_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub G3_KeyUp(sender As Object, e As KeyEventArgs) Handles G3.KeyUp
         If e.KeyCode = Keys.Enter And G3.FindStringExact(G3.Text) = -1 And G3.Text <> "" Then
             If MsgBox("Ar įsiminti naują gretimybių pastabos variantą " & G3.Text & "?", vbYesNo, "Galimi duomenų variantai") = MsgBoxResult.Yes Then
                 Dim naujas As String = G3.Text

@@ -7,7 +7,7 @@ Imports Autodesk.AutoCAD.Runtime
 Partial Public Class SklypoDuomenys
     Inherits System.Windows.Forms.Form
 
-    Private Sub F1_Click(sender As Object, e As EventArgs)
+    Private Sub F1_Click(sender As Object, e As EventArgs) Handles F1.Click
         Dim SarasoString(76) As String
         Dim GB7 = GroupBox7.Controls
         Dim GB12 = GroupBox12.Controls
@@ -258,7 +258,7 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
 
-    Private Sub A1_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub A1_KeyUp(sender As Object, e As KeyEventArgs) Handles A1.KeyUp
         If e.KeyCode = Keys.Enter Then
             Try
                 ' The code is not quoted, so it is compared as a number. Text that is not a number
@@ -283,7 +283,7 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
 
-    Private Sub A2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub A2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles A2.SelectedIndexChanged
         If A2.SelectedIndex > -1 Then
             Dim ID% = A2.SelectedValue
             Dim drRow As ZKada_DbDataSet.apribojimasRow
@@ -294,7 +294,7 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
 
-    Private Sub T1_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub T1_KeyUp(sender As Object, e As KeyEventArgs) Handles T1.KeyUp
         If e.KeyCode = Keys.Enter Then
             Try
                 ' Here the code is quoted and compared as text. A quote mark inside T1 breaks the
@@ -317,7 +317,7 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
 
-    Private Sub T2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub T2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles T2.SelectedIndexChanged
         If T2.SelectedIndex > -1 Then
             Dim ID% = T2.SelectedValue
             Dim srRow As ZKada_DbDataSet.servitutasRow

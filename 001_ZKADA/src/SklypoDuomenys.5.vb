@@ -92,7 +92,7 @@ Partial Public Class SklypoDuomenys
     ''' selected. InputBox returns "" on cancel, so an empty answer changes nothing. Edits go to the
     ''' in-memory DataSet rows.
     ''' </summary>
-    Private Sub RedaguotiToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RedaguotiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RedaguotiToolStripMenuItem.Click
         If SK2.Focused = True And SK2.SelectedValue > 0 Then
             Dim Naujas_sav_pavadinimas As String = InputBox("Redaguok esamus duomenis:", "Duomenų redagavimas", SK2.Text)
             If Naujas_sav_pavadinimas <> "" Then

@@ -530,4 +530,136 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
 
+    ''' <summary>
+    ''' Fills one plan-fragment layout per invitation marked "Taip" for a fragment. It also centres
+    ''' and scales the layout's second viewport on the plot outline.
+    ''' </summary>
+    Private Sub fragmentai()
+        Dim kvietimai As AcadObjektuValdymas.Kvietimas()
+
+        kvietimai = funkcijos.GautKvietimus(Me.KVDATA)
+
+        If kvietimai.Length > 0 Then
+            Try
+                Dim acCurDb As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
+                Dim acDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+
+                'Gretimybiu tekstas
+                Dim VR1 As String
+                VR1 = VeiklosRekvizitai(True, True, True)
+                Dim adr, ktxt As String
+                Dim KN As String = ""
+
+                adr = CStr(funkcijos.adresas("", R15.Text, R14.Text, R13.Text, R12.Text, R11.Text, R10.Text, ChkBox_YraViensedis.Checked))
+                Dim S2 As String = " kadastro Nr."
+
+                If Me.R6.Text.Length > 0 Then
+                    KN = Me.R6.Text
+                    S2 = " projektinis Nr."
+                Else
+                    If Me.R8.Text.Length = 12 Then
+                        KN = funkcijos.kadnr(Me.R8.Text)
+                    Else
+                        KN = "???"
+                    End If
+                End If
+
+                ' S2 has no trailing space here because the number goes into a separate cell (12,
+                ' 3).
+                ktxt = "Kadangi jūs neatvykote į sklypo, " + S2
+
+                'Formuojamas kiekvienas fragmentas atskirame layoute
+                For Each KV As AcadObjektuValdymas.Kvietimas In kvietimai
+                    If KV.SukurtiFragmenta = "Taip" Then
+                        Dim Gr0 As String = L_FR + "(" + KV.LayoutNr + ")"
+                        Dim GR12 As String = ""
+                        If KV.GretimybesIregistruotos.Length > 0 Then
+                            GR12 = KV.GretimybesIregistruotos
+                        End If
+                        If KV.GretimybesProjektines.Length > 0 Then
+                            If GR12.Length > 0 Then
+                                GR12 = GR12 + "; " + KV.GretimybesProjektines
+                            Else
+                                GR12 = KV.GretimybesProjektines
+                            End If
+                        End If
+                        If KV.GretimybesNesuformuotos.Length > 0 Then
+                            If GR12.Length > 0 Then
+                                GR12 = GR12 + ";" + KV.GretimybesNesuformuotos
+                            Else
+                                GR12 = KV.GretimybesNesuformuotos
+                            End If
+                        End If
+
+                        Using AcadTrans As Autodesk.AutoCAD.DatabaseServices.Transaction = acCurDb.TransactionManager.StartTransaction()
+                            Dim acLayoutMgr As LayoutManager = LayoutManager.Current
+                            Dim Layoutid As ObjectId
+                            ' Counts the viewports met while walking the layout, so that only the
+                            ' second one is changed.
+                            Dim prekesViewIndex As Int32 = 0
+                            'Patikrina ar yra layout fragmentui
+                            Layoutid = acLayoutMgr.GetLayoutId(Gr0)
+                            If Layoutid.IsValid = False Then acLayoutMgr.CopyLayout(L_FRpvz, Gr0) : Layoutid = acLayoutMgr.GetLayoutId(Gr0)
+                            'Upildo fragmenta atitinkamame layout
+                            Dim Layout As Layout = DirectCast(AcadTrans.GetObject(Layoutid, OpenMode.ForRead), Layout)
+                            Dim oBTR As BlockTableRecord = DirectCast(AcadTrans.GetObject(Layout.BlockTableRecordId, OpenMode.ForRead), BlockTableRecord)
+
+                            For Each objId As ObjectId In oBTR
+                                If objId.ObjectClass.Name = "AcDbTable" Then
+                                    Dim tbl As Table = DirectCast((AcadTrans.GetObject(objId, OpenMode.ForRead)), Table)
+                                    Dim tblStyle As TableStyle = DirectCast((AcadTrans.GetObject(tbl.TableStyle, OpenMode.ForRead)), TableStyle)
+                                    If tblStyle.Name = "Lfragmentas" Then
+                                        tbl.UpgradeOpen()
+                                        tbl.Cells(0, 0).TextString = VR1
+                                        tbl.Cells(3, 2).TextString = KV.KviestinisAsmuo
+                                        tbl.Cells(7, 2).TextString = DateTime.Today.ToShortDateString
+                                        tbl.Cells(9, 2).TextString = Me.I17.Text
+                                        tbl.Cells(12, 1).TextString = ktxt
+                                        tbl.Cells(12, 3).TextString = KN
+                                        tbl.Cells(14, 1).TextString = adr
+                                        tbl.Cells(21, 0).TextString = "Matininkas"
+                                        tbl.Cells(21, 3).TextString = Me.I10.Text
+                                    End If
+                                ElseIf objId.ObjectClass.Name = "AcDbViewport" Then
+                                    prekesViewIndex = prekesViewIndex + 1
+                                    ' Only the second viewport met in the layout is recentred and
+                                    ' rescaled. The first one enumerated is normally the layout's
+                                    ' own paper-space viewport, so the order of viewports in the
+                                    ' template matters.
+                                    If prekesViewIndex = 2 Then
+                                        'vieno objekto kopijavimas i naujus layout
+                                        Dim objCentras As Autodesk.AutoCAD.Geometry.Point3d
+                                        Dim obj As Polyline = DirectCast(AcadTrans.GetObject(MyCommands.ribosID, OpenMode.ForRead), Polyline)
+                                        ' Bounds is nullable. An outline without extents makes
+                                        ' Value throw, and the catch below then stops all
+                                        ' remaining fragments.
+                                        Dim prekesExt As Extents3d = obj.Bounds.Value
+                                        ' Centre of the outline's bounding box, reached as Max +
+                                        ' (Min - Max) / 2. For example, min (100, 200) and max
+                                        ' (300, 260) give a vector of (-200, -60), halved to
+                                        ' (-100, -30), so the centre is (200, 230).
+                                        Dim vecVT As Autodesk.AutoCAD.Geometry.Vector3d = prekesExt.MaxPoint.GetVectorTo(prekesExt.MinPoint)
+                                        vecVT = vecVT.DivideBy(2)
+                                        objCentras = prekesExt.MaxPoint.Add(vecVT)
+                                        Dim prekesVP As Viewport = DirectCast(AcadTrans.GetObject(objId, OpenMode.ForWrite), Viewport)
+
+                                        prekesVP.ViewCenter = New Autodesk.AutoCAD.Geometry.Point2d(objCentras.X, objCentras.Y)
+                                        ' The viewport scale is the reciprocal of mast, so mast =
+                                        ' 500 gives 0.002 paper units per model unit.
+                                        prekesVP.CustomScale = 1 / MyCommands.mast
+
+                                    End If
+                                End If
+                            Next
+                            AcadTrans.Commit()
+                        End Using
+                        acDoc.Editor.Regen()
+                    End If
+                Next
+            Catch ex As System.Exception
+                MsgBox("Klaida užpildant plano fragmentus:" + Chr(10) + ex.ToString, MsgBoxStyle.Critical, "Klaida!")
+            End Try
+        End If
+    End Sub
+
 End Class

@@ -11,6 +11,9 @@ Partial Public Class SklypoDuomenys
     Private Shared Zona_SKL As Single = 0 ' sklypo zona duomenu bazeje
     Private Shared paha As Single = 0 ' sklypui paskaiciuota zona
     Private Shared RvSpv As String = "" ' koreguojama ar spartinimo vietos
+    Private Shared savivaldybesID As Integer = 0 ' pasirinktos savivaldybes ID (R15)
+    Private Shared pasikeitesavivaldybe As Boolean = False ' savivaldybe pakeista formoje
+    Private Shared DuomMast As Integer = 0 ' mastelis, irasytas sklypo duomenyse
 
     ' Sluoksniu pavadinimai
     Private Shared L_PP As String = "00_PP"

@@ -1,30 +1,15 @@
 Imports System.Data.SqlClient
 Imports System.Data
 Imports Microsoft.Win32
-Namespace MILETRA
+Namespace ZKADA
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public Shared constr As String
     Dim BCkelias As String
     Dim ACkelias As String
 
-    Private components As System.ComponentModel.IContainer
-
-    Friend WithEvents Button1 As Button
-    Friend WithEvents MileTra_DbDataSet As MileTra_DbDataSet
-    Friend WithEvents ZPDRIS_EO_savybesTableAdapter As MileTra_DbDataSetTableAdapters.ZPDRIS_EO_savybesTableAdapter
-    Friend WithEvents BudasTableAdapter As MileTra_DbDataSetTableAdapters.budasTableAdapter
-    Friend WithEvents ApribojimasTableAdapter As MileTra_DbDataSetTableAdapters.apribojimasTableAdapter
-    Friend WithEvents ZPDRIS_klasifikatoriaiTableAdapter As MileTra_DbDataSetTableAdapters.ZPDRIS_klasifikatoriaiTableAdapter
-    Friend WithEvents SZNS_atributiniai_laukaiTableAdapter As MileTra_DbDataSetTableAdapters.SZNS_atributiniai_laukaiTableAdapter
-    Friend WithEvents SZNS_klasifikatoriaiTableAdapter As MileTra_DbDataSetTableAdapters.SZNS_klasifikatoriaiTableAdapter
-    Friend WithEvents SZNS_sluoksniaiTableAdapter As MileTra_DbDataSetTableAdapters.SZNS_sluoksniaiTableAdapter
-    Friend WithEvents ZPDRIS_sluoksniaiTableAdapter As MileTra_DbDataSetTableAdapters.ZPDRIS_sluoksniaiTableAdapter
-    Friend WithEvents ZPDRIS_atributiniai_laukaiTableAdapter As MileTra_DbDataSetTableAdapters.ZPDRIS_atributiniai_laukaiTableAdapter
-
-    Public Shared programKey As String = "ExampleAuthor\Miletra"
+    Public Shared programKey As String = "FentatorTelvoria\ZKada"
 
     Public Sub New()
         InitializeComponent()
@@ -54,30 +39,30 @@ Partial Public Class Form1
             ' AutoCAD DB atnaujinimas
             If Not IsNothing(ACkelias) Then
                 ' The file name is appended with no separator, so the stored folder must end in a
-                ' backslash; for example, "C:\Plugin\" gives "C:\Plugin\Miletra_DB2.mdf".
-                ACkelias = ACkelias + "Miletra_DB2.mdf"
+                ' backslash; for example, "C:\Plugin\" gives "C:\Plugin\ZKada_DB2.mdf".
+                ACkelias = ACkelias + "ZKada_DB2.mdf"
             End If
 
             If Not IsNothing(BCkelias) Then
-                BCkelias = BCkelias + "Miletra_DB2.mdf"
+                BCkelias = BCkelias + "ZKada_DB2.mdf"
             End If
 
             ' File.Exists returns False for Nothing, so a variant that is not installed is skipped
             ' without error.
             If System.IO.File.Exists(ACkelias) Then
-                constr = "Data Source=(LocalDB)\MSSQLLocalDB;AttachDbFilename=" + ACkelias + ";Integrated Security=True;Connect Timeout=30"
+                constr = New SqlConnectionStringBuilder(ZKADA.My.MySettings.Default.ZKada_DbConnectionString) With {.AttachDBFilename = ACkelias}.ConnectionString
                 DB_atnaujinimas(constr)
             End If
 
             ' This overwrites the shared constr, so when both files exist it keeps this second
             ' path.
             If System.IO.File.Exists(BCkelias) Then
-                constr = "Data Source=(LocalDB)\MSSQLLocalDB;AttachDbFilename=" + BCkelias + ";Integrated Security=True;Connect Timeout=30"
+                constr = New SqlConnectionStringBuilder(ZKADA.My.MySettings.Default.ZKada_DbConnectionString) With {.AttachDBFilename = BCkelias}.ConnectionString
                 DB_atnaujinimas(constr)
             End If
 
         Catch ex As Exception
-            MsgBox("Nepavyko atnaujinti programos 'MileTra' duomenų lentelių" + vbLf + ex.Message, vbCritical, "Klaida")
+            MsgBox("Nepavyko atnaujinti programos 'ZKada' duomenų lentelių" + vbLf + ex.Message, vbCritical, "Klaida")
             Me.Close()
         End Try
 
@@ -92,31 +77,31 @@ Partial Public Class Form1
     Private Sub DB_atnaujinimas(constr1 As String)
 
         Budas_TableUpdate(constr1)
-        Me.BudasTableAdapter.Update(Me.MileTra_DbDataSet.budas)
+        Me.BudasTableAdapter.Update(Me.ZKada_DbDataSet.budas)
 
         Apribojimas_TableUpdate(constr1)
-        Me.ApribojimasTableAdapter.Update(Me.MileTra_DbDataSet.apribojimas)
+        Me.ApribojimasTableAdapter.Update(Me.ZKada_DbDataSet.apribojimas)
 
         ZPDRIS_klasifikatoriai_TableUpdate(constr1)
-        Me.ZPDRIS_klasifikatoriaiTableAdapter.Update(Me.MileTra_DbDataSet.ZPDRIS_klasifikatoriai)
+        Me.ZPDRIS_klasifikatoriaiTableAdapter.Update(Me.ZKada_DbDataSet.ZPDRIS_klasifikatoriai)
 
         PridetiUzpildyti_SZNS_sluoksniai_lentele(constr1)
-        Me.SZNS_sluoksniaiTableAdapter.Update(Me.MileTra_DbDataSet.SZNS_sluoksniai)
+        Me.SZNS_sluoksniaiTableAdapter.Update(Me.ZKada_DbDataSet.SZNS_sluoksniai)
 
         PridetiUzpildyti_SZNS_klasifikatoriai_lentele(constr1)
-        Me.SZNS_klasifikatoriaiTableAdapter.Update(Me.MileTra_DbDataSet.SZNS_klasifikatoriai)
+        Me.SZNS_klasifikatoriaiTableAdapter.Update(Me.ZKada_DbDataSet.SZNS_klasifikatoriai)
 
         PridetiUzpildyti_SZNS_atributiniai_laukai_lentele(constr1)
-        Me.SZNS_atributiniai_laukaiTableAdapter.Update(Me.MileTra_DbDataSet.SZNS_atributiniai_laukai)
+        Me.SZNS_atributiniai_laukaiTableAdapter.Update(Me.ZKada_DbDataSet.SZNS_atributiniai_laukai)
 
         Call Atnaujinti_ZPDRIS_sluoksniai_Lentele(constr1)
-        Me.ZPDRIS_sluoksniaiTableAdapter.Update(Me.MileTra_DbDataSet.ZPDRIS_sluoksniai)
+        Me.ZPDRIS_sluoksniaiTableAdapter.Update(Me.ZKada_DbDataSet.ZPDRIS_sluoksniai)
 
         Call Atnaujinti_ZPDRIS_atributiniai_laukai_lentele(constr1)
-        Me.ZPDRIS_atributiniai_laukaiTableAdapter.Update(Me.MileTra_DbDataSet.ZPDRIS_atributiniai_laukai)
+        Me.ZPDRIS_atributiniai_laukaiTableAdapter.Update(Me.ZKada_DbDataSet.ZPDRIS_atributiniai_laukai)
 
         Add_ZPDRIS_EO_savybes_TABLE(constr1)
-        Me.ZPDRIS_EO_savybesTableAdapter.Update(Me.MileTra_DbDataSet.ZPDRIS_EO_savybes)
+        Me.ZPDRIS_EO_savybesTableAdapter.Update(Me.ZKada_DbDataSet.ZPDRIS_EO_savybes)
     End Sub
  
 End Class

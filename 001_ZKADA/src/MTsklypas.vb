@@ -1,0 +1,3 @@
+Public Class MTsklypas
+
+End Class

@@ -1,0 +1,3 @@
+Public Class SB_duomenys
+
+End Class

@@ -1,0 +1,3 @@
+Public Class SklypoCentras
+
+End Class

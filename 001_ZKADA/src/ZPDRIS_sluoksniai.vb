@@ -1,0 +1,3 @@
+Public Class ZPDRIS_sluoksniai
+
+End Class

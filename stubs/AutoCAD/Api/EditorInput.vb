@@ -1,0 +1,717 @@
+' Stands in for AutoCAD's .NET API (Autodesk.AutoCAD.EditorInput): the command line. Every prompt
+' prints its message and takes its answer from the next typed line (see AcadStandIn.Session):
+' a point as x,y[,z]; an object by its handle or "last"; a selection as handles, "all" or "last";
+' an empty line for none; "cancel" or "esc" to cancel.
+Imports System.Globalization
+Imports System.Text.RegularExpressions
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Runtime
+Imports AcadStandIn
+
+Namespace Autodesk.AutoCAD.EditorInput
+
+    Public Enum PromptStatus
+        None = 5000
+        Modeless = 5027
+        Other = 5028
+        OK = 5100
+        Keyword = -5005
+        Cancel = -5002
+        [Error] = -5001
+    End Enum
+
+    Public Class Keyword
+        Public Property GlobalName As String
+        Public Property LocalName As String
+        Public Property DisplayName As String
+    End Class
+
+    Public Class KeywordCollection
+        Inherits List(Of Keyword)
+        Public Property [Default] As String = ""
+        Public Overloads Sub Add(globalName As String)
+            Add(globalName, globalName, globalName)
+        End Sub
+        Public Overloads Sub Add(globalName As String, localName As String)
+            Add(globalName, localName, localName)
+        End Sub
+        Public Overloads Sub Add(globalName As String, localName As String, displayName As String)
+            MyBase.Add(New Keyword With {.GlobalName = globalName, .LocalName = localName, .DisplayName = displayName})
+        End Sub
+        ' The keyword the answer names: the whole name or a prefix that fits only one, without case.
+        Friend Function Match(answer As String) As Keyword
+            Dim exact = FirstOrDefault(Function(k) String.Equals(k.LocalName, answer, StringComparison.OrdinalIgnoreCase) OrElse String.Equals(k.GlobalName, answer, StringComparison.OrdinalIgnoreCase))
+            If exact IsNot Nothing Then Return exact
+            Dim pre = Where(Function(k) k.LocalName.StartsWith(answer, StringComparison.OrdinalIgnoreCase)).ToList()
+            Return If(pre.Count = 1, pre(0), Nothing)
+        End Function
+        Friend Function Text() As String
+            If Count = 0 Then Return ""
+            Return " [" & String.Join("/", Me.Select(Function(k) k.DisplayName)) & "]" & If([Default] <> "", " <" & [Default] & ">", "")
+        End Function
+    End Class
+
+    Public MustInherit Class PromptOptions
+        Public Property Message As String = ""
+        Public ReadOnly Property Keywords As New KeywordCollection
+        Public Property AppendKeywordsToMessage As Boolean = True
+        Protected Sub New(message As String)
+            Me.Message = message
+        End Sub
+        Public Sub SetMessageAndKeywords(messageAndKeywords As String, globalKeywords As String)
+            Message = messageAndKeywords
+            For Each k In globalKeywords.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+                Keywords.Add(k)
+            Next
+        End Sub
+        Friend Function FullMessage() As String
+            Dim m = If(Message, "")
+            If AppendKeywordsToMessage AndAlso Not m.Contains("[") Then m &= Keywords.Text()
+            Return m.TrimEnd(":"c, " "c) & ": "
+        End Function
+    End Class
+
+    Public Class PromptCornerOptions
+        Inherits PromptOptions
+        Public Property AllowNone As Boolean
+        Public Property BasePoint As Point3d
+        Public Property UseBasePoint As Boolean
+        Public Property UseDashedLine As Boolean
+        Public Sub New(message As String, basePoint As Point3d)
+            MyBase.New(message)
+            Me.BasePoint = basePoint
+        End Sub
+        Protected Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+    End Class
+
+    Public Class PromptPointOptions
+        Inherits PromptCornerOptions
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+    End Class
+
+    Public Class PromptStringOptions
+        Inherits PromptOptions
+        Public Property AllowSpaces As Boolean
+        Public Property DefaultValue As String = ""
+        Public Property UseDefaultValue As Boolean
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+    End Class
+
+    Public Class PromptKeywordOptions
+        Inherits PromptOptions
+        Public Property AllowNone As Boolean
+        Public Property AllowArbitraryInput As Boolean
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+        Public Sub New(messageAndKeywords As String, globalKeywords As String)
+            MyBase.New("")
+            SetMessageAndKeywords(messageAndKeywords, globalKeywords)
+        End Sub
+    End Class
+
+    Public MustInherit Class PromptNumericalOptions
+        Inherits PromptOptions
+        Public Property AllowNone As Boolean
+        Public Property AllowZero As Boolean = True
+        Public Property AllowNegative As Boolean = True
+        Public Property UseDefaultValue As Boolean
+        Protected Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+    End Class
+
+    Public Class PromptIntegerOptions
+        Inherits PromptNumericalOptions
+        Private dflt As Integer
+        Public Property LowerLimit As Integer = Integer.MinValue
+        Public Property UpperLimit As Integer = Integer.MaxValue
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+        Public Property DefaultValue As Integer
+            Get
+                Return dflt
+            End Get
+            Set(value As Integer)
+                dflt = value : UseDefaultValue = True
+            End Set
+        End Property
+    End Class
+
+    Public Class PromptDoubleOptions
+        Inherits PromptNumericalOptions
+        Private dflt As Double
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+        Public Property DefaultValue As Double
+            Get
+                Return dflt
+            End Get
+            Set(value As Double)
+                dflt = value : UseDefaultValue = True
+            End Set
+        End Property
+    End Class
+
+    Public Class PromptEntityOptions
+        Inherits PromptOptions
+        Public Property AllowNone As Boolean
+        Private ReadOnly allowed As New List(Of Type)
+        Private reject As String = ""
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+        Public Sub SetRejectMessage(message As String)
+            reject = message
+        End Sub
+        Public Sub AddAllowedClass(type As Type, exactMatch As Boolean)
+            allowed.Add(type)
+        End Sub
+        Friend Function Refuses(o As DBObject) As String
+            If allowed.Count = 0 OrElse allowed.Any(Function(t) t.IsInstanceOfType(o)) Then Return Nothing
+            Return If(reject = "", "Object is not allowed.", reject)
+        End Function
+    End Class
+
+    Public Class PromptNestedEntityOptions
+        Inherits PromptOptions
+        Public Property AllowNone As Boolean
+        Public Sub New(message As String)
+            MyBase.New(message)
+        End Sub
+    End Class
+
+    Public Class PromptSelectionOptions
+        Public Property MessageForAdding As String = ""
+        Public Property MessageForRemoval As String = ""
+        Public Property SingleOnly As Boolean
+        Public Property AllowDuplicates As Boolean
+        Public Property AllowSubSelections As Boolean
+        Public Property RejectObjectsOnLockedLayers As Boolean
+        Public ReadOnly Property Keywords As New KeywordCollection
+    End Class
+
+    Public Class PromptResult
+        Public ReadOnly Property Status As PromptStatus
+        Public ReadOnly Property StringResult As String
+        Friend Sub New(status As PromptStatus, text As String)
+            Me.Status = status : StringResult = text
+        End Sub
+        Public Overrides Function ToString() As String
+            Return "(" & Status.ToString() & "," & StringResult & ")"
+        End Function
+    End Class
+
+    Public Class PromptPointResult
+        Inherits PromptResult
+        Public ReadOnly Property Value As Point3d
+        Friend Sub New(status As PromptStatus, text As String, Optional value As Point3d = Nothing)
+            MyBase.New(status, text)
+            Me.Value = value
+        End Sub
+    End Class
+
+    Public Class PromptIntegerResult
+        Inherits PromptResult
+        Public ReadOnly Property Value As Integer
+        Friend Sub New(status As PromptStatus, text As String, Optional value As Integer = 0)
+            MyBase.New(status, text)
+            Me.Value = value
+        End Sub
+    End Class
+
+    Public Class PromptDoubleResult
+        Inherits PromptResult
+        Public ReadOnly Property Value As Double
+        Friend Sub New(status As PromptStatus, text As String, Optional value As Double = 0)
+            MyBase.New(status, text)
+            Me.Value = value
+        End Sub
+    End Class
+
+    Public Class PromptEntityResult
+        Inherits PromptResult
+        Public ReadOnly Property ObjectId As ObjectId
+        Public ReadOnly Property PickedPoint As Point3d
+        Friend Sub New(status As PromptStatus, text As String, Optional id As ObjectId = Nothing, Optional picked As Point3d = Nothing)
+            MyBase.New(status, text)
+            ObjectId = id : PickedPoint = picked
+        End Sub
+    End Class
+
+    Public Class PromptNestedEntityResult
+        Inherits PromptEntityResult
+        Private ReadOnly containers As ObjectId()
+        Friend Sub New(status As PromptStatus, text As String, Optional id As ObjectId = Nothing, Optional picked As Point3d = Nothing, Optional owners As ObjectId() = Nothing)
+            MyBase.New(status, text, id, picked)
+            containers = If(owners, New ObjectId() {})
+        End Sub
+        Public Function GetContainers() As ObjectId()
+            Return containers
+        End Function
+    End Class
+
+    Public Class PromptSelectionResult
+        Public ReadOnly Property Status As PromptStatus
+        Public ReadOnly Property Value As SelectionSet
+        Friend Sub New(status As PromptStatus, value As SelectionSet)
+            Me.Status = status : Me.Value = value
+        End Sub
+    End Class
+
+    Public Class SelectedObject
+        Public ReadOnly Property ObjectId As ObjectId
+        Friend Sub New(id As ObjectId)
+            ObjectId = id
+        End Sub
+    End Class
+
+    Public Class SelectionSet
+        Implements IEnumerable
+        Private ReadOnly ids As List(Of ObjectId)
+        Friend Sub New(list As List(Of ObjectId))
+            ids = list
+        End Sub
+        Public ReadOnly Property Count As Integer
+            Get
+                Return ids.Count
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(index As Integer) As SelectedObject
+            Get
+                Return New SelectedObject(ids(index))
+            End Get
+        End Property
+        Public Function GetObjectIds() As ObjectId()
+            Return ids.ToArray()
+        End Function
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return ids.Select(Function(i) New SelectedObject(i)).ToList().GetEnumerator()
+        End Function
+    End Class
+
+    ' Tests entities the way AutoCAD's filter lists do: DXF group codes with wildcard patterns
+    ' (names without case) and -4 operators <AND <OR <NOT <XOR, the whole list AND-ed.
+    Public Class SelectionFilter
+        Private ReadOnly list As TypedValue()
+        Public Sub New(value As TypedValue())
+            list = If(value, New TypedValue() {})
+        End Sub
+        Public Function GetFilter() As TypedValue()
+            Return list
+        End Function
+
+        Friend Function Accepts(o As DBObject) As Boolean
+            Dim pos = 0
+            Dim res = Group(o, pos, "AND", Nothing)
+            Return res
+        End Function
+        Private Function Group(o As DBObject, ByRef pos As Integer, op As String, closer As String) As Boolean
+            Dim results As New List(Of Boolean)
+            While pos < list.Length
+                Dim tv = list(pos)
+                pos += 1
+                If tv.TypeCode = -4 Then
+                    Dim s = CStr(tv.Value).Trim().ToUpperInvariant()
+                    If s.StartsWith("<") Then
+                        Dim inner = s.Substring(1)
+                        results.Add(Group(o, pos, inner, inner & ">"))
+                        Continue While
+                    ElseIf s.EndsWith(">") Then
+                        If s <> closer Then Throw New Exception(ErrorStatus.InvalidInput, "filter operator " & s & " does not close " & If(closer, "the list"))
+                        Exit While
+                    Else
+                        Throw New Exception(ErrorStatus.InvalidInput, "filter operator " & s & " is not held by the stand-in")
+                    End If
+                End If
+                results.Add(Leaf(o, tv))
+            End While
+            Select Case op
+                Case "AND" : Return results.All(Function(b) b)
+                Case "OR" : Return results.Any(Function(b) b)
+                Case "NOT" : Return Not results.All(Function(b) b)
+                Case "XOR" : Return results.Where(Function(b) b).Count() = 1
+            End Select
+            Throw New Exception(ErrorStatus.InvalidInput, "filter operator <" & op)
+        End Function
+        Private Shared Function Leaf(o As DBObject, tv As TypedValue) As Boolean
+            If tv.TypeCode = 1001 Then Return o.GetXDataForApplication(CStr(tv.Value)) IsNot Nothing OrElse
+                (CStr(tv.Value).IndexOfAny("*?#@,".ToCharArray()) >= 0 AndAlso AnyXDataApp(o, CStr(tv.Value)))
+            Dim v = o.DxfValue(tv.TypeCode)
+            If v Is Nothing Then Return False
+            If TypeOf tv.Value Is String Then Return Wild(CStr(v), CStr(tv.Value))
+            Try
+                Return Convert.ToDouble(v) = Convert.ToDouble(tv.Value)
+            Catch ex As InvalidCastException
+                Return False
+            End Try
+        End Function
+        Private Shared Function AnyXDataApp(o As DBObject, pattern As String) As Boolean
+            Return o.XD.Any(Function(t) t.TypeCode = 1001 AndAlso Wild(CStr(t.Value), pattern))
+        End Function
+        ' AutoCAD wildcards: * ? # @ . ~ [..] and ` escape, several patterns split by commas.
+        Friend Shared Function Wild(text As String, pattern As String) As Boolean
+            For Each p In Regex.Split(pattern, "(?<!`),")
+                Dim neg = p.StartsWith("~")
+                If neg Then p = p.Substring(1)
+                Dim rx As New Text.StringBuilder("^")
+                Dim i = 0
+                While i < p.Length
+                    Dim ch = p(i)
+                    Select Case ch
+                        Case "`"c
+                            i += 1
+                            If i < p.Length Then rx.Append(Regex.Escape(p(i).ToString()))
+                        Case "*"c : rx.Append(".*")
+                        Case "?"c : rx.Append(".")
+                        Case "#"c : rx.Append("[0-9]")
+                        Case "@"c : rx.Append("\p{L}")
+                        Case "."c : rx.Append("[^\p{L}\p{N}]")
+                        Case "["c
+                            Dim j = p.IndexOf("]"c, i)
+                            If j < 0 Then rx.Append("\[") Else rx.Append("[" & p.Substring(i + 1, j - i - 1).Replace("~", "^") & "]") : i = j
+                        Case Else : rx.Append(Regex.Escape(ch.ToString()))
+                    End Select
+                    i += 1
+                End While
+                rx.Append("$")
+                Dim m = Regex.IsMatch(If(text, ""), rx.ToString(), RegexOptions.IgnoreCase)
+                If m Xor neg Then Return True
+            Next
+            Return False
+        End Function
+    End Class
+
+    Public Class EditorUserInteraction
+        Inherits DisposableWrapper
+        Public Sub [End]()
+        End Sub
+    End Class
+
+    Public NotInheritable Class Editor
+        Private ReadOnly doc As Document
+        Private view As New ViewTableRecord With {.CenterPoint = New Point2d(0, 0), .Height = 297, .Width = 420}
+        Private implied As ObjectId() = {}
+
+        Friend Sub New(d As Document)
+            doc = d
+        End Sub
+        Public ReadOnly Property Document As Document
+            Get
+                Return doc
+            End Get
+        End Property
+        Private ReadOnly Property Db As Database
+            Get
+                Return doc.Database
+            End Get
+        End Property
+
+        Public Sub WriteMessage(message As String)
+            Console.Write(message)
+        End Sub
+        Public Sub WriteMessage(message As String, ParamArray parameter As Object())
+            Console.Write(String.Format(CultureInfo.CurrentCulture, message, parameter))
+        End Sub
+
+        ' Prints the prompt and reads the answer: Nothing at the end of input or for a cancel word.
+        Private Function Ask(message As String) As String
+            Console.Write(message.Replace(vbLf, Environment.NewLine))
+            Dim s = Session.NextInput()
+            If s Is Nothing Then Return Nothing
+            s = s.Trim()
+            If s.Equals("cancel", StringComparison.OrdinalIgnoreCase) OrElse s.Equals("esc", StringComparison.OrdinalIgnoreCase) Then Return Nothing
+            Return s
+        End Function
+        Private Sub Say(text As String)
+            Console.WriteLine(text)
+        End Sub
+
+        Friend Shared Function ParsePoint(s As String, ByRef p As Point3d) As Boolean
+            Dim parts = s.Split(","c)
+            If parts.Length < 2 OrElse parts.Length > 3 Then Return False
+            Dim v(2) As Double
+            For i = 0 To parts.Length - 1
+                If Not Double.TryParse(parts(i).Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, v(i)) Then Return False
+            Next
+            p = New Point3d(v(0), v(1), v(2))
+            Return True
+        End Function
+
+        Public Function GetPoint(message As String) As PromptPointResult
+            Return GetPoint(New PromptPointOptions(message))
+        End Function
+        Public Function GetPoint(options As PromptPointOptions) As PromptPointResult
+            Do
+                Dim s = Ask(options.FullMessage())
+                If s Is Nothing Then Return New PromptPointResult(PromptStatus.Cancel, "")
+                If s = "" Then
+                    If options.AllowNone Then Return New PromptPointResult(PromptStatus.None, "")
+                    Say("Requires a point.") : Continue Do
+                End If
+                Dim p As Point3d
+                If ParsePoint(s, p) Then Return New PromptPointResult(PromptStatus.OK, "", p)
+                Dim k = options.Keywords.Match(s)
+                If k IsNot Nothing Then Return New PromptPointResult(PromptStatus.Keyword, k.GlobalName)
+                Say("Invalid point.")
+            Loop
+        End Function
+
+        Public Function GetString(message As String) As PromptResult
+            Return GetString(New PromptStringOptions(message))
+        End Function
+        Public Function GetString(options As PromptStringOptions) As PromptResult
+            Dim m = options.FullMessage()
+            If options.UseDefaultValue AndAlso options.DefaultValue <> "" Then m = m.TrimEnd(":"c, " "c) & " <" & options.DefaultValue & ">: "
+            Console.Write(m.Replace(vbLf, Environment.NewLine))
+            Dim s = Session.NextInput()
+            If s Is Nothing OrElse s.Trim().Equals("cancel", StringComparison.OrdinalIgnoreCase) OrElse s.Trim().Equals("esc", StringComparison.OrdinalIgnoreCase) Then Return New PromptResult(PromptStatus.Cancel, "")
+            If Not options.AllowSpaces Then s = s.Trim().Split(" "c)(0)
+            If s = "" AndAlso options.UseDefaultValue Then s = options.DefaultValue
+            Return New PromptResult(PromptStatus.OK, s)
+        End Function
+
+        Public Function GetKeywords(message As String, ParamArray globalKeywords As String()) As PromptResult
+            Dim o As New PromptKeywordOptions(message)
+            For Each k In globalKeywords
+                o.Keywords.Add(k)
+            Next
+            Return GetKeywords(o)
+        End Function
+        Public Function GetKeywords(options As PromptKeywordOptions) As PromptResult
+            Do
+                Dim s = Ask(options.FullMessage())
+                If s Is Nothing Then Return New PromptResult(PromptStatus.Cancel, "")
+                If s = "" Then
+                    If options.Keywords.Default <> "" Then Return New PromptResult(PromptStatus.OK, options.Keywords.Default)
+                    If options.AllowNone Then Return New PromptResult(PromptStatus.None, "")
+                    Say("Requires one of the keywords.") : Continue Do
+                End If
+                Dim k = options.Keywords.Match(s)
+                If k IsNot Nothing Then Return New PromptResult(PromptStatus.OK, k.GlobalName)
+                If options.AllowArbitraryInput Then Return New PromptResult(PromptStatus.OK, s)
+                Say("Invalid option keyword.")
+            Loop
+        End Function
+
+        Public Function GetInteger(message As String) As PromptIntegerResult
+            Return GetInteger(New PromptIntegerOptions(message))
+        End Function
+        Public Function GetInteger(options As PromptIntegerOptions) As PromptIntegerResult
+            Dim m = options.FullMessage()
+            If options.UseDefaultValue Then m = m.TrimEnd(":"c, " "c) & " <" & options.DefaultValue & ">: "
+            Do
+                Dim s = Ask(m)
+                If s Is Nothing Then Return New PromptIntegerResult(PromptStatus.Cancel, "")
+                If s = "" Then
+                    If options.UseDefaultValue Then Return New PromptIntegerResult(PromptStatus.OK, "", options.DefaultValue)
+                    If options.AllowNone Then Return New PromptIntegerResult(PromptStatus.None, "")
+                    Say("Requires an integer value.") : Continue Do
+                End If
+                Dim v As Integer
+                If Integer.TryParse(s, NumberStyles.Integer, CultureInfo.InvariantCulture, v) Then
+                    If v = 0 AndAlso Not options.AllowZero Then Say("Value must not be zero.") : Continue Do
+                    If v < 0 AndAlso Not options.AllowNegative Then Say("Value must be positive.") : Continue Do
+                    If v < options.LowerLimit OrElse v > options.UpperLimit Then Say("Value must be between " & options.LowerLimit & " and " & options.UpperLimit & ".") : Continue Do
+                    Return New PromptIntegerResult(PromptStatus.OK, "", v)
+                End If
+                Dim k = options.Keywords.Match(s)
+                If k IsNot Nothing Then Return New PromptIntegerResult(PromptStatus.Keyword, k.GlobalName)
+                Say("Requires an integer value.")
+            Loop
+        End Function
+
+        Public Function GetDouble(message As String) As PromptDoubleResult
+            Return GetDouble(New PromptDoubleOptions(message))
+        End Function
+        Public Function GetDouble(options As PromptDoubleOptions) As PromptDoubleResult
+            Dim m = options.FullMessage()
+            If options.UseDefaultValue Then m = m.TrimEnd(":"c, " "c) & " <" & options.DefaultValue.ToString(CultureInfo.InvariantCulture) & ">: "
+            Do
+                Dim s = Ask(m)
+                If s Is Nothing Then Return New PromptDoubleResult(PromptStatus.Cancel, "")
+                If s = "" Then
+                    If options.UseDefaultValue Then Return New PromptDoubleResult(PromptStatus.OK, "", options.DefaultValue)
+                    If options.AllowNone Then Return New PromptDoubleResult(PromptStatus.None, "")
+                    Say("Requires a number.") : Continue Do
+                End If
+                Dim v As Double
+                If Double.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, v) Then
+                    If v = 0 AndAlso Not options.AllowZero Then Say("Value must not be zero.") : Continue Do
+                    If v < 0 AndAlso Not options.AllowNegative Then Say("Value must be positive.") : Continue Do
+                    Return New PromptDoubleResult(PromptStatus.OK, "", v)
+                End If
+                Dim k = options.Keywords.Match(s)
+                If k IsNot Nothing Then Return New PromptDoubleResult(PromptStatus.Keyword, k.GlobalName)
+                Say("Requires a number.")
+            Loop
+        End Function
+
+        ' An object named by its handle (hex) or "last"; an optional ",x,y" or " x,y" after it is
+        ' the picked point.
+        Private Function PickObject(s As String, ByRef picked As Point3d) As ObjectId
+            Dim parts = s.Split({" "c}, 2, StringSplitOptions.RemoveEmptyEntries)
+            Dim id As ObjectId
+            If parts(0).Equals("last", StringComparison.OrdinalIgnoreCase) Then
+                id = Session.LastEntity(Db)
+            Else
+                Dim h As Long
+                If Not Long.TryParse(parts(0), NumberStyles.HexNumber, CultureInfo.InvariantCulture, h) Then Return ObjectId.Null
+                Dim e As IdEntry = Nothing
+                If Not Db.Entries.TryGetValue(h, e) Then Return ObjectId.Null
+                id = New ObjectId(e)
+            End If
+            If id.Live Is Nothing OrElse Not TypeOf id.Live Is Entity Then Return ObjectId.Null
+            Dim p As Point3d
+            If parts.Length > 1 AndAlso ParsePoint(parts(1), p) Then
+                picked = p
+            Else
+                Dim ext = DirectCast(id.Live, Entity).Extents()
+                If TypeOf id.Live Is Curve Then
+                    picked = DirectCast(id.Live, Curve).StartPoint
+                ElseIf ext.HasValue Then
+                    picked = ext.Value.MinPoint
+                End If
+            End If
+            Return id
+        End Function
+
+        Public Function GetEntity(message As String) As PromptEntityResult
+            Return GetEntity(New PromptEntityOptions(message))
+        End Function
+        Public Function GetEntity(options As PromptEntityOptions) As PromptEntityResult
+            Do
+                Dim s = Ask(options.FullMessage())
+                If s Is Nothing Then Return New PromptEntityResult(PromptStatus.Cancel, "")
+                If s = "" Then Return New PromptEntityResult(PromptStatus.None, "")
+                Dim k = options.Keywords.Match(s)
+                If k IsNot Nothing AndAlso options.Keywords.Count > 0 Then Return New PromptEntityResult(PromptStatus.Keyword, k.GlobalName)
+                Dim p As Point3d
+                Dim id = PickObject(s, p)
+                If id.IsNull OrElse TypeOf id.Live Is AttributeReference Then Say("No object found.") : Continue Do
+                Dim why = options.Refuses(id.Live)
+                If why IsNot Nothing Then Say(why) : Continue Do
+                Return New PromptEntityResult(PromptStatus.OK, "", id, p)
+            Loop
+        End Function
+
+        ' As GetEntity, but an attribute (or other entity inside a block reference) may be named
+        ' by its own handle; its block references are the containers.
+        Public Function GetNestedEntity(options As PromptNestedEntityOptions) As PromptNestedEntityResult
+            Do
+                Dim s = Ask(options.FullMessage())
+                If s Is Nothing Then Return New PromptNestedEntityResult(PromptStatus.Cancel, "")
+                If s = "" Then Return New PromptNestedEntityResult(PromptStatus.None, "")
+                Dim p As Point3d
+                Dim id = PickObject(s, p)
+                If id.IsNull Then Say("No object found.") : Continue Do
+                Dim owners As New List(Of ObjectId)
+                If TypeOf id.Live.Owner.Live Is BlockReference Then owners.Add(id.Live.Owner)
+                Return New PromptNestedEntityResult(PromptStatus.OK, "", id, p, owners.ToArray())
+            Loop
+        End Function
+        Public Function GetNestedEntity(message As String) As PromptNestedEntityResult
+            Return GetNestedEntity(New PromptNestedEntityOptions(message))
+        End Function
+
+        ' The entities of model space and of every paper layout (not those inside block definitions).
+        Private Function SpaceEntities(currentOnly As Boolean) As List(Of ObjectId)
+            Dim res As New List(Of ObjectId)
+            Dim bt = Db.Obj(Of BlockTable)(Db.BlockTableId)
+            For Each bid In bt.Recs
+                Dim btr = TryCast(bid.Live, BlockTableRecord)
+                If btr Is Nothing OrElse Not btr.IsLayout Then Continue For
+                If currentOnly AndAlso bid <> Db.CurrentSpaceId Then Continue For
+                res.AddRange(btr.Ents.Where(Function(i) i.Live IsNot Nothing))
+            Next
+            Return res
+        End Function
+        Private Shared Function Result(ids As List(Of ObjectId)) As PromptSelectionResult
+            If ids.Count = 0 Then Return New PromptSelectionResult(PromptStatus.Error, Nothing)
+            Return New PromptSelectionResult(PromptStatus.OK, New SelectionSet(ids))
+        End Function
+
+        Public Function SelectAll() As PromptSelectionResult
+            Return SelectAll(Nothing)
+        End Function
+        Public Function SelectAll(filter As SelectionFilter) As PromptSelectionResult
+            Return Result(SpaceEntities(False).Where(Function(i) filter Is Nothing OrElse filter.Accepts(i.Live)).ToList())
+        End Function
+
+        Public Function GetSelection() As PromptSelectionResult
+            Return GetSelection(New PromptSelectionOptions, Nothing)
+        End Function
+        Public Function GetSelection(filter As SelectionFilter) As PromptSelectionResult
+            Return GetSelection(New PromptSelectionOptions, filter)
+        End Function
+        Public Function GetSelection(options As PromptSelectionOptions) As PromptSelectionResult
+            Return GetSelection(options, Nothing)
+        End Function
+        ' Handles separated by spaces, "all" (the current space) or "last"; objects the filter
+        ' refuses are left out.
+        Public Function GetSelection(options As PromptSelectionOptions, filter As SelectionFilter) As PromptSelectionResult
+            Do
+                Dim m = If(options.MessageForAdding <> "", options.MessageForAdding, vbLf & "Select objects")
+                Dim s = Ask(m.TrimEnd(":"c, " "c) & ": ")
+                If s Is Nothing Then Return New PromptSelectionResult(PromptStatus.Cancel, Nothing)
+                If s = "" Then Return New PromptSelectionResult(PromptStatus.Error, Nothing)
+                Dim ids As New List(Of ObjectId), bad = False
+                For Each w In s.Split({" "c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    If w.Equals("all", StringComparison.OrdinalIgnoreCase) Then
+                        ids.AddRange(SpaceEntities(True))
+                    Else
+                        Dim p As Point3d
+                        Dim id = PickObject(w, p)
+                        If id.IsNull OrElse TypeOf id.Live Is AttributeReference Then Say("No object found: " & w) : bad = True : Continue For
+                        ids.Add(id)
+                    End If
+                Next
+                If bad AndAlso ids.Count = 0 Then Continue Do
+                If Not options.AllowDuplicates Then ids = ids.Distinct().ToList()
+                Dim kept = ids.Where(Function(i) filter Is Nothing OrElse filter.Accepts(i.Live)).ToList()
+                If kept.Count < ids.Count Then Say((ids.Count - kept.Count) & " were filtered out.")
+                If options.SingleOnly AndAlso kept.Count > 1 Then kept = kept.Take(1).ToList()
+                Say(kept.Count & " found")
+                Return Result(kept)
+            Loop
+        End Function
+
+        Public Function SelectImplied() As PromptSelectionResult
+            Dim ids = implied.Where(Function(i) i.Live IsNot Nothing).ToList()
+            Return Result(ids)
+        End Function
+        Public Sub SetImpliedSelection(selectedObjects As ObjectId())
+            implied = If(selectedObjects, New ObjectId() {})
+        End Sub
+
+        Public Function GetCurrentView() As ViewTableRecord
+            Return New ViewTableRecord With {.CenterPoint = view.CenterPoint, .Height = view.Height, .Width = view.Width,
+                .Target = view.Target, .ViewDirection = view.ViewDirection, .ViewTwist = view.ViewTwist}
+        End Function
+        Public Sub SetCurrentView(value As ViewTableRecord)
+            view = New ViewTableRecord With {.CenterPoint = value.CenterPoint, .Height = value.Height, .Width = value.Width,
+                .Target = value.Target, .ViewDirection = value.ViewDirection, .ViewTwist = value.ViewTwist}
+        End Sub
+        Public Sub Regen()
+        End Sub
+        Public Sub UpdateScreen()
+        End Sub
+        Public Function StartUserInteraction(hwnd As IntPtr) As EditorUserInteraction
+            Return New EditorUserInteraction
+        End Function
+        Public Function StartUserInteraction(modalForm As System.Windows.Forms.Control) As EditorUserInteraction
+            Return New EditorUserInteraction
+        End Function
+    End Class
+
+End Namespace
