@@ -11,7 +11,7 @@ Public Class Aktyvavimas
         Dim sLic As String = "", dataLic As String = "", trukme As String = "", Pirma As String = ""
         Dim PrPasibaige As String = ""
         For Each subkey As String In SubKeys 'tikriname visus subraktus
-            If subkey.Equals(MyCommands.sAppName) Then 'jei toks raktas yra, ikeliam duomenis į formą
+            If subkey.Equals(MyCommands.sAppName, StringComparison.OrdinalIgnoreCase) Then 'jei toks raktas yra, ikeliam duomenis į formą
                 Dim cUserSubKey As RegistryKey = kk.OpenSubKey(MyCommands.sAppName, False)
                 Dim PP_sUser As String() = Licencijavimas.decrypt(CStr(cUserSubKey.GetValue("P4")), Licencijavimas.MKey, Licencijavimas.MIV).Split(New Char() {"/"c})
                 sLic = PP_sUser(0)
@@ -36,7 +36,7 @@ Public Class Aktyvavimas
         Dim kk As RegistryKey = ProgramaK.OpenSubKey(MyCommands.programKey)
         Dim SubKeys() As String = kk.GetSubKeyNames() 'rastam ar yra programos raktas
         For Each subkey As String In SubKeys 'tikriname visus subraktus
-            If subkey.Equals(MyCommands.sAppName) Then
+            If subkey.Equals(MyCommands.sAppName, StringComparison.OrdinalIgnoreCase) Then
                 Dim dkRegKey As RegistryKey = kk.OpenSubKey(MyCommands.sAppName, True)
                 Try
                     Dim uu As String() = Licencijavimas.decrypt(CStr(dkRegKey.GetValue("P4")), Licencijavimas.MKey, Licencijavimas.MIV).Split(New Char() {"/"c})

@@ -390,18 +390,18 @@ Module funkcijos
         GetAssemblyPath = Microsoft.VisualBasic.Left(FullAppName, PosImone)
     End Function
     ''' <summary>
-    ''' Returns the 1-based position of the last backslash, or 0 when there is none. "C:\a\b.dll"
-    ''' gives 5, so GetAssemblyPath returns the folder with its trailing backslash, "C:\a\".
+    ''' Returns the 1-based position of the last directory separator, or 0 when there is none. "C:\a\b.dll"
+    ''' gives 5 on Windows, so GetAssemblyPath returns the folder with its trailing separator, "C:\a\".
     ''' </summary>
     Public Function Filename_Poz(ByVal fullpath As String) As Integer
         Dim p As Integer
         Dim partial_extract_name As String
-        p = InStr(1, fullpath, "\", CompareMethod.Text)
+        p = InStr(1, fullpath, IO.Path.DirectorySeparatorChar, CompareMethod.Text)
         Filename_Poz = p
 
         Do Until p = 0
             partial_extract_name = Microsoft.VisualBasic.Right(fullpath, Len(fullpath) - Filename_Poz)
-            p = InStr(1, partial_extract_name, "\", CompareMethod.Text)
+            p = InStr(1, partial_extract_name, IO.Path.DirectorySeparatorChar, CompareMethod.Text)
             Filename_Poz = Filename_Poz + p
         Loop
     End Function

@@ -176,7 +176,7 @@ Partial Public Class MyCommands
         Dim mykey As RegistryKey = registryKey.OpenSubKey(programKey)
         Dim subkeyNames As String() = mykey.GetSubKeyNames
         For Each kk In subkeyNames
-            If kk.Equals(sAppName) Then
+            If kk.Equals(sAppName, StringComparison.OrdinalIgnoreCase) Then
                 Dim sk As RegistryKey = mykey.OpenSubKey(sAppName, True)
                 Try
                     Dim o As String = Nothing
@@ -211,7 +211,7 @@ Partial Public Class MyCommands
         Dim regKey As RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software", True)
         Dim MyKey As RegistryKey = regKey.OpenSubKey(programKey)
         For Each kk In MyKey.GetSubKeyNames()
-            If kk.Equals(sAppName) Then
+            If kk.Equals(sAppName, StringComparison.OrdinalIgnoreCase) Then
                 Dim subKey1 As RegistryKey = MyKey.OpenSubKey(sAppName, True)
                 Try
                     ' ivyko is cleared only when the stored P3 decrypts without an exception. If

@@ -62,7 +62,7 @@ Partial Public Class MyCommands
         Dim Kelias As String = funkcijos.GetAssemblyPath()
         ' The assembly path is joined directly to the file name, so GetAssemblyPath must return it
         ' with a trailing separator.
-        constr = "Data Source=(LocalDB)\MSSQLLocalDB;AttachDbFilename=" & Kelias & "ZKada_DB2.mdf;Integrated Security=True;Connect Timeout=30"
+        constr = New SqlConnectionStringBuilder(My.Settings.ZKada_DbConnectionString) With {.AttachDBFilename = Kelias & "ZKada_DB2.mdf"}.ConnectionString
 
         Dim NR As RegistryKey
         Dim mano_sukurtas As Boolean = False
@@ -103,7 +103,7 @@ Partial Public Class MyCommands
                 NR = app_K.OpenSubKey(programKey) 'objektas Programos registras
                 Dim rez() As String = NR.GetSubKeyNames 'rez() = visų programos registro poraktių pavadinimai
                 For i = 0 To rez.Length - 1
-                    If rez(i).Equals(sAppName) Then
+                    If rez(i).Equals(sAppName, StringComparison.OrdinalIgnoreCase) Then
                         mano_sukurtas = True 'programos registro įrašas rastas
                         Dim NR2 As RegistryKey = NR.OpenSubKey(sAppName, True) 'NR2 registro įrašo objektas, kuriame yra duomenys
                         Try

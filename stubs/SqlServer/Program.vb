@@ -1,6 +1,7 @@
 ' Stands in for SQL Server LocalDB: a console server that speaks TDS 7.4 on 127.0.0.1 at the port given
 ' on its command line and keeps each database (the file AttachDbFilename names) as a SQLite file.
 ' Usage: dotnet SqlServer.dll <port> [--schema <script that builds a database file that does not exist>]
+'        [--create <database file to build now, as an installer places it>]
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -12,11 +13,14 @@ Module Program
 
     Function Main(args As String()) As Integer
         If args.Length < 1 OrElse Not Integer.TryParse(args(0), Nothing) Then
-            Console.Error.WriteLine("usage: SqlServer <port> [--schema <script>]")
+            Console.Error.WriteLine("usage: SqlServer <port> [--schema <script>] [--create <database file>]")
             Return 2
         End If
         For i = 1 To args.Length - 2
             If args(i) = "--schema" Then SchemaScript = IO.Path.GetFullPath(args(i + 1))
+        Next
+        For i = 1 To args.Length - 2
+            If args(i) = "--create" Then SqliteDatabase.Open(args(i + 1)).Dispose()
         Next
         Dim listener As New TcpListener(IPAddress.Loopback, CInt(args(0)))
         listener.Start()

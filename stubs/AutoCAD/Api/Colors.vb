@@ -57,7 +57,7 @@ Namespace Autodesk.AutoCAD.Colors
     End Enum
 
     Public Structure Transparency
-        Private ReadOnly meth As TransparencyMethod, a As Byte
+        Private meth As TransparencyMethod, a As Byte
         Public Sub New(alpha As Byte)
             meth = TransparencyMethod.ByAlpha : a = alpha
         End Sub

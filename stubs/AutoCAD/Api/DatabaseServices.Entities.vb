@@ -99,14 +99,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 LayerName = value
             End Set
         End Property
-        Public Property LayerId As ObjectId
-            Get
-                Return Db.Obj(Of LayerTable)(Db.LayerTableId)(LayerName)
-            End Get
-            Set(value As ObjectId)
-                LayerName = DirectCast(value.Obj, LayerTableRecord).Name
-            End Set
-        End Property
         Public Property Linetype As String
             Get
                 Return LtName
@@ -168,17 +160,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Set(value As Boolean)
                 Vis = value
             End Set
-        End Property
-        Public ReadOnly Property BlockId As ObjectId
-            Get
-                Return Owner
-            End Get
-        End Property
-        Public ReadOnly Property BlockName As String
-            Get
-                Dim b = TryCast(Owner.Obj, BlockTableRecord)
-                Return If(b Is Nothing, "", b.Name)
-            End Get
         End Property
 
         Public Sub SetDatabaseDefaults()
@@ -298,14 +279,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function GetPoint3dAt(index As Integer) As Point3d
             Return To3d(GetPoint2dAt(index), Elev)
         End Function
-        Public Function GetBulgeAt(index As Integer) As Double
-            Check(index)
-            Return Verts(index).Bulge
-        End Function
-        Public Sub SetBulgeAt(index As Integer, bulge As Double)
-            Check(index)
-            Dim v = Verts(index) : v.Bulge = bulge : Verts(index) = v
-        End Sub
         Public Overrides Property Closed As Boolean
             Get
                 Return IsClosed
@@ -314,23 +287,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 IsClosed = value
             End Set
         End Property
-        Public Property Plinegen As Boolean
-            Get
-                Return PlGen
-            End Get
-            Set(value As Boolean)
-                PlGen = value
-            End Set
-        End Property
-        Public Property Elevation As Double
-            Get
-                Return Elev
-            End Get
-            Set(value As Double)
-                Elev = value
-            End Set
-        End Property
-        Public Property Normal As Vector3d = New Vector3d(0, 0, 1)
 
         ' Segment i runs from vertex i to the next (the last one back to the first when closed).
         Friend ReadOnly Property SegmentCount As Integer
@@ -436,8 +392,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class Line
         Inherits Curve
         Friend P1 As Point3d, P2 As Point3d
-        Public Sub New()
-        End Sub
         Public Sub New(pointer1 As Point3d, pointer2 As Point3d)
             P1 = pointer1 : P2 = pointer2
         End Sub
@@ -472,11 +426,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Center As Point3d
         Public Property Radius As Double
         Public Property Normal As Vector3d = New Vector3d(0, 0, 1)
-        Public Sub New()
-        End Sub
-        Public Sub New(center As Point3d, normal As Vector3d, radius As Double)
-            Me.Center = center : Me.Normal = normal : Me.Radius = radius
-        End Sub
         Public Overrides ReadOnly Property Area As Double
             Get
                 Return Math.PI * Radius * Radius
@@ -488,11 +437,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
             Set(value As Boolean)
             End Set
-        End Property
-        Public ReadOnly Property Circumference As Double
-            Get
-                Return 2 * Math.PI * Radius
-            End Get
         End Property
         Public Overrides ReadOnly Property StartPoint As Point3d
             Get
@@ -555,20 +499,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         BottomCenter = 8
         BottomRight = 9
         BaseLeft = 20
-        BaseCenter = 21
-        BaseRight = 22
-        BaseAlign = 23
-        BottomAlign = 24
-        MiddleAlign = 25
-        TopAlign = 26
-        BaseFit = 27
-        BottomFit = 28
-        MiddleFit = 29
-        TopFit = 30
-        BaseMid = 31
-        BottomMid = 32
-        MiddleMid = 33
-        TopMid = 34
     End Enum
 
     Public Class DBText
@@ -581,7 +511,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property WidthFactor As Double = 1
         Public Property Oblique As Double
         Public Property Justify As AttachmentPoint = AttachmentPoint.BaseLeft
-        Public Property Normal As Vector3d = New Vector3d(0, 0, 1)
         Friend StyleId As ObjectId
         Public Property TextStyleId As ObjectId
             Get
@@ -718,7 +647,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Position As Point3d
         Public Property Rotation As Double
         Public Property ScaleFactors As Scale3d = New Scale3d(1)
-        Public Property Normal As Vector3d = New Vector3d(0, 0, 1)
         Public Sub New(position As Point3d, blockTableRecord As ObjectId)
             Me.Position = position : BtrId = blockTableRecord
         End Sub
@@ -746,7 +674,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Get
                 Dim origin = If(TryCast(BtrId.Obj, BlockTableRecord)?.Origin, Point3d.Origin)
                 Dim sc = ScaleFactors
-                Return Matrix3d.Displacement(Position - Point3d.Origin) * Matrix3d.Rotation(Rotation, Normal, Point3d.Origin) *
+                Return Matrix3d.Displacement(Position - Point3d.Origin) * Matrix3d.Rotation(Rotation, New Vector3d(0, 0, 1), Point3d.Origin) *
                     Matrix3d.Diagonal(sc.X, sc.Y, sc.Z) * Matrix3d.Displacement(Point3d.Origin - origin)
             End Get
         End Property
@@ -951,8 +879,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property HatchStyle As HatchStyle = HatchStyle.Normal
         Public Property Associative As Boolean
         Public Property BackgroundColor As Color = Color.FromColorIndex(ColorMethod.None, 257)
-        Public Property Elevation As Double
-        Public Property Normal As Vector3d = New Vector3d(0, 0, 1)
+        Friend Elevation As Double
 
         Public Sub SetHatchPattern(patType As HatchPatternType, patName As String)
             PatternType = patType : PatternName = patName

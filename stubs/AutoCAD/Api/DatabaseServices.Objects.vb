@@ -25,11 +25,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return ObjectId.Handle
             End Get
         End Property
-        Public ReadOnly Property OwnerId As ObjectId
-            Get
-                Return Owner
-            End Get
-        End Property
         Public ReadOnly Property Database As Database
             Get
                 Return IdE?.Db
@@ -44,16 +39,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public ReadOnly Property IsErased As Boolean
             Get
                 Return Erased
-            End Get
-        End Property
-        Public ReadOnly Property IsWriteEnabled As Boolean
-            Get
-                Return WriteEnabled
-            End Get
-        End Property
-        Public ReadOnly Property IsNewObject As Boolean
-            Get
-                Return IdE Is Nothing
             End Get
         End Property
         Public ReadOnly Property ExtensionDictionary As ObjectId
@@ -182,8 +167,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Ents As New List(Of ObjectId)
         Friend LayoutIdF As ObjectId
         Public Property Origin As Point3d
-        Public Property Comments As String = ""
-
         Public Function AppendEntity(entity As Entity) As ObjectId
             Dim id = Db.AddObject(entity, ObjectId)
             Ents.Add(id)
@@ -192,19 +175,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Ents.Where(Function(i) i.Live IsNot Nothing).ToList().GetEnumerator()
         End Function
-        Public ReadOnly Property LayoutId As ObjectId
-            Get
-                Return LayoutIdF
-            End Get
-        End Property
-        Public ReadOnly Property IsLayout As Boolean
+        Friend ReadOnly Property IsLayout As Boolean
             Get
                 Return Not LayoutIdF.IsNull
-            End Get
-        End Property
-        Public ReadOnly Property HasAttributeDefinitions As Boolean
-            Get
-                Return Ents.Any(Function(i) TypeOf i.Live Is AttributeDefinition)
             End Get
         End Property
     End Class
@@ -389,7 +362,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Items As New List(Of TypedValue)
         Public Property Data As ResultBuffer
             Get
-                Return New ResultBuffer(Items.ToArray())
+                Return If(Items.Count = 0, Nothing, New ResultBuffer(Items.ToArray()))
             End Get
             Set(value As ResultBuffer)
                 Items = If(value Is Nothing, New List(Of TypedValue), New List(Of TypedValue)(value.Items))
@@ -412,11 +385,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public ReadOnly Property BlockTableRecordId As ObjectId
             Get
                 Return BtrId
-            End Get
-        End Property
-        Public ReadOnly Property ModelType As Boolean
-            Get
-                Return LayoutName = "Model"
             End Get
         End Property
     End Class
@@ -447,9 +415,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function GetLayoutId(name As String) As ObjectId
             Return LayoutIdIn(Db, name)
         End Function
-        Public Function LayoutExists(name As String) As Boolean
-            Return Not GetLayoutId(name).IsNull
-        End Function
         Public Property CurrentLayout As String
             Get
                 Return If(Db.H.TileMode, "Model", Db.H.CurrentLayout)
@@ -468,7 +433,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Dim d = Db
             Dim srcId = GetLayoutId(copyname)
             If srcId.IsNull Then Throw New Exception(ErrorStatus.KeyNotFound, copyname)
-            If LayoutExists(newname) Then Throw New Exception(ErrorStatus.DuplicateRecordName, newname)
+            If Not GetLayoutId(newname).IsNull Then Throw New Exception(ErrorStatus.DuplicateRecordName, newname)
             Dim src = d.Obj(Of Layout)(srcId)
             Dim bt = d.Obj(Of BlockTable)(d.BlockTableId)
             d.TransactionManager.TopTransaction?.Remember(bt)

@@ -262,7 +262,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 StyleId = value
             End Set
         End Property
-        Public ReadOnly Property TableStyleName As String
+        Friend ReadOnly Property TableStyleName As String
             Get
                 Return If(TryCast(TableStyle.Obj, TableStyle)?.Name, "")
             End Get
@@ -277,13 +277,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return RowH.Sum()
             End Get
         End Property
-
-        Public Sub SetSize(numRows As Integer, numColumns As Integer)
-            While RowH.Count > numRows : DeleteRows(RowH.Count - 1, 1) : End While
-            While ColW.Count > numColumns : DeleteColumns(ColW.Count - 1, 1) : End While
-            If numRows > RowH.Count Then InsertRowsAndInherit(RowH.Count, RowH.Count - 1, numRows - RowH.Count)
-            If numColumns > ColW.Count Then InsertColumnsAndInherit(ColW.Count, ColW.Count - 1, numColumns - ColW.Count)
-        End Sub
 
         Private Sub CheckInsert(index As Integer, count As Integer, size As Integer)
             If index < 0 OrElse index > size OrElse count < 1 Then Throw New Exception(ErrorStatus.InvalidIndex, "insert at " & index & " of " & size)
@@ -332,14 +325,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Next
             ShiftMerges(False, col, numCols)
         End Sub
-        Public Sub DeleteColumns(col As Integer, numCols As Integer)
-            If col < 0 OrElse numCols < 1 OrElse col + numCols > ColW.Count OrElse numCols >= ColW.Count Then Throw New Exception(ErrorStatus.InvalidIndex, "delete columns " & col & "+" & numCols & " of " & ColW.Count)
-            ColW.RemoveRange(col, numCols)
-            For Each r In Data
-                r.RemoveRange(col, numCols)
-            Next
-            ShiftMerges(False, col, -numCols)
-        End Sub
         ' Moves merged ranges past an insertion or deletion; ranges that lose cells are unmerged.
         Private Sub ShiftMerges(rows As Boolean, at As Integer, n As Integer)
             Dim res As New List(Of MergeRange)
@@ -370,8 +355,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
         Public Sub UnmergeCells(range As CellRange)
             Merges.RemoveAll(Function(m) Overlaps(m, range))
-        End Sub
-        Public Sub GenerateLayout()
         End Sub
 
         Friend Overrides ReadOnly Property DxfName As String

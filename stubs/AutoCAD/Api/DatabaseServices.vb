@@ -81,7 +81,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     End Class
 
     Public Structure Handle
-        Private ReadOnly v As Long
+        Private v As Long
         Public Sub New(value As Long)
             v = value
         End Sub
@@ -149,11 +149,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return If(o Is Nothing OrElse o.Erased, Nothing, o)
             End Get
         End Property
-        Public Function GetObject(mode As OpenMode) As DBObject
-            Dim t = E?.Db?.TransactionManager.TopTransaction
-            If t Is Nothing Then Throw New Exception(ErrorStatus.NotApplicable, "no transaction")
-            Return t.GetObject(Me, mode)
-        End Function
         Public Shared Operator =(a As ObjectId, b As ObjectId) As Boolean
             Return a.E Is b.E
         End Operator
@@ -183,7 +178,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     End Class
 
     Public Structure TypedValue
-        Private ReadOnly code As Short, val As Object
+        Private code As Short, val As Object
         Public Sub New(typeCode As Integer, value As Object)
             code = CShort(typeCode) : val = value
         End Sub
@@ -315,7 +310,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
 
     ' The drawing's header variables, kept together so that saving and opening carry them.
     Friend Class HeaderVars
-        Friend BlockTable, LayerTable, LinetypeTable, TextStyleTable, DimStyleTable, RegAppTable, ViewportTable As ObjectId
+        Friend BlockTable, LayerTable, LinetypeTable, TextStyleTable, DimStyleTable, RegAppTable As ObjectId
         Friend NamedObjects As ObjectId
         Friend Clayer, Celtype, Textstyle, Dimstyle, Tablestyle As ObjectId
         Friend Cecolor As Colors.Color = Colors.Color.FromColorIndex(Colors.ColorMethod.ByLayer, 256)
@@ -390,12 +385,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Entries(h) = e
             End If
             Return New ObjectId(e)
-        End Function
-
-        Public Function GetObjectId(createIfNotFound As Boolean, objHandle As Handle, identifier As Integer) As ObjectId
-            Dim e As IdEntry = Nothing
-            If Entries.TryGetValue(objHandle.Value, e) AndAlso e.Obj IsNot Nothing AndAlso Not e.Removed Then Return New ObjectId(e)
-            Throw New Exception(ErrorStatus.KeyNotFound, objHandle.ToString())
         End Function
 
         Friend Function Obj(Of T As DBObject)(id As ObjectId) As T
@@ -638,7 +627,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
         Public Sub SaveAs(fileName As String, version As DwgVersion)
             DrawingFile.Write(Me, fileName)
-            Filename = fileName
+            Me.Filename = fileName
         End Sub
     End Class
 
@@ -656,11 +645,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public ReadOnly Property TopTransaction As Transaction
             Get
                 Return If(Stack.Count = 0, Nothing, Stack(Stack.Count - 1))
-            End Get
-        End Property
-        Public ReadOnly Property NumberOfActiveTransactions As Integer
-            Get
-                Return Stack.Count
             End Get
         End Property
         Public Function GetObject(id As ObjectId, mode As OpenMode) As DBObject

@@ -30,15 +30,8 @@ Namespace Autodesk.AutoCAD.EditorInput
 
     Public Class KeywordCollection
         Inherits List(Of Keyword)
-        Public Property [Default] As String = ""
         Public Overloads Sub Add(globalName As String)
-            Add(globalName, globalName, globalName)
-        End Sub
-        Public Overloads Sub Add(globalName As String, localName As String)
-            Add(globalName, localName, localName)
-        End Sub
-        Public Overloads Sub Add(globalName As String, localName As String, displayName As String)
-            MyBase.Add(New Keyword With {.GlobalName = globalName, .LocalName = localName, .DisplayName = displayName})
+            MyBase.Add(New Keyword With {.GlobalName = globalName, .LocalName = globalName, .DisplayName = globalName})
         End Sub
         ' The keyword the answer names: the whole name or a prefix that fits only one, without case.
         Friend Function Match(answer As String) As Keyword
@@ -49,26 +42,19 @@ Namespace Autodesk.AutoCAD.EditorInput
         End Function
         Friend Function Text() As String
             If Count = 0 Then Return ""
-            Return " [" & String.Join("/", Me.Select(Function(k) k.DisplayName)) & "]" & If([Default] <> "", " <" & [Default] & ">", "")
+            Return " [" & String.Join("/", Me.Select(Function(k) k.DisplayName)) & "]"
         End Function
     End Class
 
     Public MustInherit Class PromptOptions
         Public Property Message As String = ""
         Public ReadOnly Property Keywords As New KeywordCollection
-        Public Property AppendKeywordsToMessage As Boolean = True
         Protected Sub New(message As String)
             Me.Message = message
         End Sub
-        Public Sub SetMessageAndKeywords(messageAndKeywords As String, globalKeywords As String)
-            Message = messageAndKeywords
-            For Each k In globalKeywords.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-                Keywords.Add(k)
-            Next
-        End Sub
         Friend Function FullMessage() As String
             Dim m = If(Message, "")
-            If AppendKeywordsToMessage AndAlso Not m.Contains("[") Then m &= Keywords.Text()
+            If Not m.Contains("[") Then m &= Keywords.Text()
             Return m.TrimEnd(":"c, " "c) & ": "
         End Function
     End Class
@@ -76,13 +62,6 @@ Namespace Autodesk.AutoCAD.EditorInput
     Public Class PromptCornerOptions
         Inherits PromptOptions
         Public Property AllowNone As Boolean
-        Public Property BasePoint As Point3d
-        Public Property UseBasePoint As Boolean
-        Public Property UseDashedLine As Boolean
-        Public Sub New(message As String, basePoint As Point3d)
-            MyBase.New(message)
-            Me.BasePoint = basePoint
-        End Sub
         Protected Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -99,7 +78,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Inherits PromptOptions
         Public Property AllowSpaces As Boolean
         Public Property DefaultValue As String = ""
-        Public Property UseDefaultValue As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -108,13 +86,8 @@ Namespace Autodesk.AutoCAD.EditorInput
     Public Class PromptKeywordOptions
         Inherits PromptOptions
         Public Property AllowNone As Boolean
-        Public Property AllowArbitraryInput As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
-        End Sub
-        Public Sub New(messageAndKeywords As String, globalKeywords As String)
-            MyBase.New("")
-            SetMessageAndKeywords(messageAndKeywords, globalKeywords)
         End Sub
     End Class
 
@@ -123,7 +96,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Property AllowNone As Boolean
         Public Property AllowZero As Boolean = True
         Public Property AllowNegative As Boolean = True
-        Public Property UseDefaultValue As Boolean
         Protected Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -131,56 +103,28 @@ Namespace Autodesk.AutoCAD.EditorInput
 
     Public Class PromptIntegerOptions
         Inherits PromptNumericalOptions
-        Private dflt As Integer
         Public Property LowerLimit As Integer = Integer.MinValue
         Public Property UpperLimit As Integer = Integer.MaxValue
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
         Public Property DefaultValue As Integer
-            Get
-                Return dflt
-            End Get
-            Set(value As Integer)
-                dflt = value : UseDefaultValue = True
-            End Set
-        End Property
     End Class
 
     Public Class PromptDoubleOptions
         Inherits PromptNumericalOptions
-        Private dflt As Double
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
         Public Property DefaultValue As Double
-            Get
-                Return dflt
-            End Get
-            Set(value As Double)
-                dflt = value : UseDefaultValue = True
-            End Set
-        End Property
     End Class
 
     Public Class PromptEntityOptions
         Inherits PromptOptions
         Public Property AllowNone As Boolean
-        Private ReadOnly allowed As New List(Of Type)
-        Private reject As String = ""
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
-        Public Sub SetRejectMessage(message As String)
-            reject = message
-        End Sub
-        Public Sub AddAllowedClass(type As Type, exactMatch As Boolean)
-            allowed.Add(type)
-        End Sub
-        Friend Function Refuses(o As DBObject) As String
-            If allowed.Count = 0 OrElse allowed.Any(Function(t) t.IsInstanceOfType(o)) Then Return Nothing
-            Return If(reject = "", "Object is not allowed.", reject)
-        End Function
     End Class
 
     Public Class PromptNestedEntityOptions
@@ -193,12 +137,9 @@ Namespace Autodesk.AutoCAD.EditorInput
 
     Public Class PromptSelectionOptions
         Public Property MessageForAdding As String = ""
-        Public Property MessageForRemoval As String = ""
         Public Property SingleOnly As Boolean
         Public Property AllowDuplicates As Boolean
         Public Property AllowSubSelections As Boolean
-        Public Property RejectObjectsOnLockedLayers As Boolean
-        Public ReadOnly Property Keywords As New KeywordCollection
     End Class
 
     Public Class PromptResult
@@ -242,23 +183,17 @@ Namespace Autodesk.AutoCAD.EditorInput
     Public Class PromptEntityResult
         Inherits PromptResult
         Public ReadOnly Property ObjectId As ObjectId
-        Public ReadOnly Property PickedPoint As Point3d
-        Friend Sub New(status As PromptStatus, text As String, Optional id As ObjectId = Nothing, Optional picked As Point3d = Nothing)
+        Friend Sub New(status As PromptStatus, text As String, Optional id As ObjectId = Nothing)
             MyBase.New(status, text)
-            ObjectId = id : PickedPoint = picked
+            ObjectId = id
         End Sub
     End Class
 
     Public Class PromptNestedEntityResult
         Inherits PromptEntityResult
-        Private ReadOnly containers As ObjectId()
-        Friend Sub New(status As PromptStatus, text As String, Optional id As ObjectId = Nothing, Optional picked As Point3d = Nothing, Optional owners As ObjectId() = Nothing)
-            MyBase.New(status, text, id, picked)
-            containers = If(owners, New ObjectId() {})
+        Friend Sub New(status As PromptStatus, text As String, Optional id As ObjectId = Nothing)
+            MyBase.New(status, text, id)
         End Sub
-        Public Function GetContainers() As ObjectId()
-            Return containers
-        End Function
     End Class
 
     Public Class PromptSelectionResult
@@ -292,9 +227,6 @@ Namespace Autodesk.AutoCAD.EditorInput
                 Return New SelectedObject(ids(index))
             End Get
         End Property
-        Public Function GetObjectIds() As ObjectId()
-            Return ids.ToArray()
-        End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return ids.Select(Function(i) New SelectedObject(i)).ToList().GetEnumerator()
         End Function
@@ -420,9 +352,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Sub WriteMessage(message As String)
             Console.Write(message)
         End Sub
-        Public Sub WriteMessage(message As String, ParamArray parameter As Object())
-            Console.Write(String.Format(CultureInfo.CurrentCulture, message, parameter))
-        End Sub
 
         ' Prints the prompt and reads the answer: Nothing at the end of input or for a cancel word.
         Private Function Ask(message As String) As String
@@ -467,54 +396,34 @@ Namespace Autodesk.AutoCAD.EditorInput
             Loop
         End Function
 
-        Public Function GetString(message As String) As PromptResult
-            Return GetString(New PromptStringOptions(message))
-        End Function
+        ' The text as typed (up to the first space unless AllowSpaces).
         Public Function GetString(options As PromptStringOptions) As PromptResult
-            Dim m = options.FullMessage()
-            If options.UseDefaultValue AndAlso options.DefaultValue <> "" Then m = m.TrimEnd(":"c, " "c) & " <" & options.DefaultValue & ">: "
-            Console.Write(m.Replace(vbLf, Environment.NewLine))
-            Dim s = Session.NextInput()
-            If s Is Nothing OrElse s.Trim().Equals("cancel", StringComparison.OrdinalIgnoreCase) OrElse s.Trim().Equals("esc", StringComparison.OrdinalIgnoreCase) Then Return New PromptResult(PromptStatus.Cancel, "")
-            If Not options.AllowSpaces Then s = s.Trim().Split(" "c)(0)
-            If s = "" AndAlso options.UseDefaultValue Then s = options.DefaultValue
+            Dim s = Ask(options.FullMessage())
+            If s Is Nothing Then Return New PromptResult(PromptStatus.Cancel, "")
+            If Not options.AllowSpaces Then s = s.Split(" "c)(0)
             Return New PromptResult(PromptStatus.OK, s)
         End Function
 
-        Public Function GetKeywords(message As String, ParamArray globalKeywords As String()) As PromptResult
-            Dim o As New PromptKeywordOptions(message)
-            For Each k In globalKeywords
-                o.Keywords.Add(k)
-            Next
-            Return GetKeywords(o)
-        End Function
         Public Function GetKeywords(options As PromptKeywordOptions) As PromptResult
             Do
                 Dim s = Ask(options.FullMessage())
                 If s Is Nothing Then Return New PromptResult(PromptStatus.Cancel, "")
                 If s = "" Then
-                    If options.Keywords.Default <> "" Then Return New PromptResult(PromptStatus.OK, options.Keywords.Default)
                     If options.AllowNone Then Return New PromptResult(PromptStatus.None, "")
                     Say("Requires one of the keywords.") : Continue Do
                 End If
                 Dim k = options.Keywords.Match(s)
                 If k IsNot Nothing Then Return New PromptResult(PromptStatus.OK, k.GlobalName)
-                If options.AllowArbitraryInput Then Return New PromptResult(PromptStatus.OK, s)
                 Say("Invalid option keyword.")
             Loop
         End Function
 
-        Public Function GetInteger(message As String) As PromptIntegerResult
-            Return GetInteger(New PromptIntegerOptions(message))
-        End Function
+        ' A number within the limits; a keyword of the options gives PromptStatus.Keyword.
         Public Function GetInteger(options As PromptIntegerOptions) As PromptIntegerResult
-            Dim m = options.FullMessage()
-            If options.UseDefaultValue Then m = m.TrimEnd(":"c, " "c) & " <" & options.DefaultValue & ">: "
             Do
-                Dim s = Ask(m)
+                Dim s = Ask(options.FullMessage())
                 If s Is Nothing Then Return New PromptIntegerResult(PromptStatus.Cancel, "")
                 If s = "" Then
-                    If options.UseDefaultValue Then Return New PromptIntegerResult(PromptStatus.OK, "", options.DefaultValue)
                     If options.AllowNone Then Return New PromptIntegerResult(PromptStatus.None, "")
                     Say("Requires an integer value.") : Continue Do
                 End If
@@ -531,17 +440,11 @@ Namespace Autodesk.AutoCAD.EditorInput
             Loop
         End Function
 
-        Public Function GetDouble(message As String) As PromptDoubleResult
-            Return GetDouble(New PromptDoubleOptions(message))
-        End Function
         Public Function GetDouble(options As PromptDoubleOptions) As PromptDoubleResult
-            Dim m = options.FullMessage()
-            If options.UseDefaultValue Then m = m.TrimEnd(":"c, " "c) & " <" & options.DefaultValue.ToString(CultureInfo.InvariantCulture) & ">: "
             Do
-                Dim s = Ask(m)
+                Dim s = Ask(options.FullMessage())
                 If s Is Nothing Then Return New PromptDoubleResult(PromptStatus.Cancel, "")
                 If s = "" Then
-                    If options.UseDefaultValue Then Return New PromptDoubleResult(PromptStatus.OK, "", options.DefaultValue)
                     If options.AllowNone Then Return New PromptDoubleResult(PromptStatus.None, "")
                     Say("Requires a number.") : Continue Do
                 End If
@@ -557,71 +460,41 @@ Namespace Autodesk.AutoCAD.EditorInput
             Loop
         End Function
 
-        ' An object named by its handle (hex) or "last"; an optional ",x,y" or " x,y" after it is
-        ' the picked point.
-        Private Function PickObject(s As String, ByRef picked As Point3d) As ObjectId
-            Dim parts = s.Split({" "c}, 2, StringSplitOptions.RemoveEmptyEntries)
+        ' An object named by its handle (hex) or "last" (the newest entity), if it lives.
+        Private Function PickObject(s As String) As ObjectId
             Dim id As ObjectId
-            If parts(0).Equals("last", StringComparison.OrdinalIgnoreCase) Then
+            If s.Equals("last", StringComparison.OrdinalIgnoreCase) Then
                 id = Session.LastEntity(Db)
             Else
-                Dim h As Long
-                If Not Long.TryParse(parts(0), NumberStyles.HexNumber, CultureInfo.InvariantCulture, h) Then Return ObjectId.Null
-                Dim e As IdEntry = Nothing
-                If Not Db.Entries.TryGetValue(h, e) Then Return ObjectId.Null
+                Dim h As Long, e As IdEntry = Nothing
+                If Not Long.TryParse(s, NumberStyles.HexNumber, CultureInfo.InvariantCulture, h) OrElse Not Db.Entries.TryGetValue(h, e) Then Return ObjectId.Null
                 id = New ObjectId(e)
             End If
-            If id.Live Is Nothing OrElse Not TypeOf id.Live Is Entity Then Return ObjectId.Null
-            Dim p As Point3d
-            If parts.Length > 1 AndAlso ParsePoint(parts(1), p) Then
-                picked = p
-            Else
-                Dim ext = DirectCast(id.Live, Entity).Extents()
-                If TypeOf id.Live Is Curve Then
-                    picked = DirectCast(id.Live, Curve).StartPoint
-                ElseIf ext.HasValue Then
-                    picked = ext.Value.MinPoint
-                End If
-            End If
+            If Not TypeOf id.Live Is Entity Then Return ObjectId.Null
             Return id
         End Function
 
-        Public Function GetEntity(message As String) As PromptEntityResult
-            Return GetEntity(New PromptEntityOptions(message))
-        End Function
         Public Function GetEntity(options As PromptEntityOptions) As PromptEntityResult
             Do
                 Dim s = Ask(options.FullMessage())
                 If s Is Nothing Then Return New PromptEntityResult(PromptStatus.Cancel, "")
                 If s = "" Then Return New PromptEntityResult(PromptStatus.None, "")
-                Dim k = options.Keywords.Match(s)
-                If k IsNot Nothing AndAlso options.Keywords.Count > 0 Then Return New PromptEntityResult(PromptStatus.Keyword, k.GlobalName)
-                Dim p As Point3d
-                Dim id = PickObject(s, p)
+                Dim id = PickObject(s)
                 If id.IsNull OrElse TypeOf id.Live Is AttributeReference Then Say("No object found.") : Continue Do
-                Dim why = options.Refuses(id.Live)
-                If why IsNot Nothing Then Say(why) : Continue Do
-                Return New PromptEntityResult(PromptStatus.OK, "", id, p)
+                Return New PromptEntityResult(PromptStatus.OK, "", id)
             Loop
         End Function
 
-        ' As GetEntity, but an attribute (or other entity inside a block reference) may be named
-        ' by its own handle; its block references are the containers.
+        ' As GetEntity, but an attribute of a block reference may be named by its own handle.
         Public Function GetNestedEntity(options As PromptNestedEntityOptions) As PromptNestedEntityResult
             Do
                 Dim s = Ask(options.FullMessage())
                 If s Is Nothing Then Return New PromptNestedEntityResult(PromptStatus.Cancel, "")
                 If s = "" Then Return New PromptNestedEntityResult(PromptStatus.None, "")
-                Dim p As Point3d
-                Dim id = PickObject(s, p)
+                Dim id = PickObject(s)
                 If id.IsNull Then Say("No object found.") : Continue Do
-                Dim owners As New List(Of ObjectId)
-                If TypeOf id.Live.Owner.Live Is BlockReference Then owners.Add(id.Live.Owner)
-                Return New PromptNestedEntityResult(PromptStatus.OK, "", id, p, owners.ToArray())
+                Return New PromptNestedEntityResult(PromptStatus.OK, "", id)
             Loop
-        End Function
-        Public Function GetNestedEntity(message As String) As PromptNestedEntityResult
-            Return GetNestedEntity(New PromptNestedEntityOptions(message))
         End Function
 
         ' The entities of model space and of every paper layout (not those inside block definitions).
@@ -641,25 +514,22 @@ Namespace Autodesk.AutoCAD.EditorInput
             Return New PromptSelectionResult(PromptStatus.OK, New SelectionSet(ids))
         End Function
 
-        Public Function SelectAll() As PromptSelectionResult
-            Return SelectAll(Nothing)
-        End Function
         Public Function SelectAll(filter As SelectionFilter) As PromptSelectionResult
             Return Result(SpaceEntities(False).Where(Function(i) filter Is Nothing OrElse filter.Accepts(i.Live)).ToList())
         End Function
 
-        Public Function GetSelection() As PromptSelectionResult
-            Return GetSelection(New PromptSelectionOptions, Nothing)
-        End Function
         Public Function GetSelection(filter As SelectionFilter) As PromptSelectionResult
             Return GetSelection(New PromptSelectionOptions, filter)
         End Function
-        Public Function GetSelection(options As PromptSelectionOptions) As PromptSelectionResult
-            Return GetSelection(options, Nothing)
-        End Function
         ' Handles separated by spaces, "all" (the current space) or "last"; objects the filter
-        ' refuses are left out.
+        ' refuses are left out. A command flagged UsePickSet takes the pick-first selection instead.
         Public Function GetSelection(options As PromptSelectionOptions, filter As SelectionFilter) As PromptSelectionResult
+            If (Session.CommandFlags And CommandFlags.UsePickSet) <> 0 AndAlso implied.Any(Function(i) i.Live IsNot Nothing) Then
+                Dim pick = implied.Where(Function(i) i.Live IsNot Nothing AndAlso (filter Is Nothing OrElse filter.Accepts(i.Live))).ToList()
+                implied = {}
+                Say(pick.Count & " found (pick-first selection)")
+                Return Result(pick)
+            End If
             Do
                 Dim m = If(options.MessageForAdding <> "", options.MessageForAdding, vbLf & "Select objects")
                 Dim s = Ask(m.TrimEnd(":"c, " "c) & ": ")
@@ -670,8 +540,7 @@ Namespace Autodesk.AutoCAD.EditorInput
                     If w.Equals("all", StringComparison.OrdinalIgnoreCase) Then
                         ids.AddRange(SpaceEntities(True))
                     Else
-                        Dim p As Point3d
-                        Dim id = PickObject(w, p)
+                        Dim id = PickObject(w)
                         If id.IsNull OrElse TypeOf id.Live Is AttributeReference Then Say("No object found: " & w) : bad = True : Continue For
                         ids.Add(id)
                     End If
@@ -686,10 +555,6 @@ Namespace Autodesk.AutoCAD.EditorInput
             Loop
         End Function
 
-        Public Function SelectImplied() As PromptSelectionResult
-            Dim ids = implied.Where(Function(i) i.Live IsNot Nothing).ToList()
-            Return Result(ids)
-        End Function
         Public Sub SetImpliedSelection(selectedObjects As ObjectId())
             implied = If(selectedObjects, New ObjectId() {})
         End Sub
@@ -704,12 +569,7 @@ Namespace Autodesk.AutoCAD.EditorInput
         End Sub
         Public Sub Regen()
         End Sub
-        Public Sub UpdateScreen()
-        End Sub
         Public Function StartUserInteraction(hwnd As IntPtr) As EditorUserInteraction
-            Return New EditorUserInteraction
-        End Function
-        Public Function StartUserInteraction(modalForm As System.Windows.Forms.Control) As EditorUserInteraction
             Return New EditorUserInteraction
         End Function
     End Class

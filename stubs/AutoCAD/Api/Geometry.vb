@@ -5,7 +5,7 @@ Imports System.Globalization
 Namespace Autodesk.AutoCAD.Geometry
 
     Public Structure Tolerance
-        Private ReadOnly vec As Double, pt As Double
+        Private vec As Double, pt As Double
         Public Sub New(equalVector As Double, equalPoint As Double)
             vec = equalVector : pt = equalPoint
         End Sub
@@ -27,7 +27,7 @@ Namespace Autodesk.AutoCAD.Geometry
     End Structure
 
     Public Structure Point2d
-        Private ReadOnly px As Double, py As Double
+        Private px As Double, py As Double
         Public Sub New(x As Double, y As Double)
             px = x : py = y
         End Sub
@@ -46,7 +46,7 @@ Namespace Autodesk.AutoCAD.Geometry
                 Return New Point2d(0, 0)
             End Get
         End Property
-        Public Function GetDistanceTo(p As Point2d) As Double
+        Friend Function GetDistanceTo(p As Point2d) As Double
             Return Math.Sqrt((p.X - px) ^ 2 + (p.Y - py) ^ 2)
         End Function
         Public Function IsEqualTo(p As Point2d) As Boolean
@@ -55,62 +55,19 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Function IsEqualTo(p As Point2d, tol As Tolerance) As Boolean
             Return GetDistanceTo(p) <= tol.EqualPoint
         End Function
-        Public Function GetVectorTo(p As Point2d) As Vector2d
-            Return New Vector2d(p.X - px, p.Y - py)
-        End Function
-        Public Function Add(v As Vector2d) As Point2d
-            Return New Point2d(px + v.X, py + v.Y)
-        End Function
         Public Shared Operator =(a As Point2d, b As Point2d) As Boolean
             Return a.X = b.X AndAlso a.Y = b.Y
         End Operator
         Public Shared Operator <>(a As Point2d, b As Point2d) As Boolean
             Return Not a = b
         End Operator
-        Public Shared Operator -(a As Point2d, b As Point2d) As Vector2d
-            Return New Vector2d(a.X - b.X, a.Y - b.Y)
-        End Operator
-        Public Shared Operator +(a As Point2d, v As Vector2d) As Point2d
-            Return a.Add(v)
-        End Operator
         Public Overrides Function ToString() As String
             Return String.Format(CultureInfo.InvariantCulture, "({0},{1})", px, py)
         End Function
     End Structure
 
-    Public Structure Vector2d
-        Private ReadOnly vx As Double, vy As Double
-        Public Sub New(x As Double, y As Double)
-            vx = x : vy = y
-        End Sub
-        Public ReadOnly Property X As Double
-            Get
-                Return vx
-            End Get
-        End Property
-        Public ReadOnly Property Y As Double
-            Get
-                Return vy
-            End Get
-        End Property
-        Public ReadOnly Property Length As Double
-            Get
-                Return Math.Sqrt(vx * vx + vy * vy)
-            End Get
-        End Property
-        Public ReadOnly Property Angle As Double
-            Get
-                Dim a = Math.Atan2(vy, vx)
-                Return If(a < 0, a + 2 * Math.PI, a)
-            End Get
-        End Property
-        Public Overrides Function ToString() As String
-            Return String.Format(CultureInfo.InvariantCulture, "({0},{1})", vx, vy)
-        End Function
-    End Structure
-
     Public Structure Point3d
-        Private ReadOnly px As Double, py As Double, pz As Double
+        Private px As Double, py As Double, pz As Double
         Public Sub New(x As Double, y As Double, z As Double)
             px = x : py = y : pz = z
         End Sub
@@ -176,7 +133,7 @@ Namespace Autodesk.AutoCAD.Geometry
     End Structure
 
     Public Structure Vector3d
-        Private ReadOnly vx As Double, vy As Double, vz As Double
+        Private vx As Double, vy As Double, vz As Double
         Public Sub New(x As Double, y As Double, z As Double)
             vx = x : vy = y : vz = z
         End Sub
@@ -195,11 +152,6 @@ Namespace Autodesk.AutoCAD.Geometry
                 Return vz
             End Get
         End Property
-        Public Shared ReadOnly Property ZAxis As Vector3d
-            Get
-                Return New Vector3d(0, 0, 1)
-            End Get
-        End Property
         Public ReadOnly Property Length As Double
             Get
                 Return Math.Sqrt(vx * vx + vy * vy + vz * vz)
@@ -208,17 +160,14 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Function DivideBy(d As Double) As Vector3d
             Return New Vector3d(vx / d, vy / d, vz / d)
         End Function
-        Public Function MultiplyBy(d As Double) As Vector3d
+        Friend Function MultiplyBy(d As Double) As Vector3d
             Return New Vector3d(vx * d, vy * d, vz * d)
         End Function
-        Public Function GetNormal() As Vector3d
+        Friend Function GetNormal() As Vector3d
             Return DivideBy(Length)
         End Function
-        Public Function CrossProduct(v As Vector3d) As Vector3d
+        Friend Function CrossProduct(v As Vector3d) As Vector3d
             Return New Vector3d(vy * v.Z - vz * v.Y, vz * v.X - vx * v.Z, vx * v.Y - vy * v.X)
-        End Function
-        Public Function DotProduct(v As Vector3d) As Double
-            Return vx * v.X + vy * v.Y + vz * v.Z
         End Function
         Public Function TransformBy(m As Matrix3d) As Vector3d
             Return m.ApplyVector(Me)
@@ -256,16 +205,6 @@ Namespace Autodesk.AutoCAD.Geometry
         Private ReadOnly Property M As Double()
             Get
                 Return If(e, New Double() {1, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1, 0, 0, 0, 0, 1})
-            End Get
-        End Property
-        Public ReadOnly Property Item(row As Integer, col As Integer) As Double
-            Get
-                Return M(row * 4 + col)
-            End Get
-        End Property
-        Public Shared ReadOnly Property Identity As Matrix3d
-            Get
-                Return New Matrix3d
             End Get
         End Property
         Public Shared Function Displacement(v As Vector3d) As Matrix3d
@@ -311,12 +250,6 @@ Namespace Autodesk.AutoCAD.Geometry
             Next
             Return Make(r)
         End Operator
-        Public Function PostMultiplyBy(b As Matrix3d) As Matrix3d
-            Return Me * b
-        End Function
-        Public Function PreMultiplyBy(b As Matrix3d) As Matrix3d
-            Return b * Me
-        End Function
         Public Function Inverse() As Matrix3d
             ' Gauss-Jordan on the 4x4 matrix.
             Dim a(3, 7) As Double, src = M
@@ -380,7 +313,7 @@ Namespace Autodesk.AutoCAD.Geometry
     End Structure
 
     Public Structure Scale3d
-        Private ReadOnly sx As Double, sy As Double, sz As Double
+        Private sx As Double, sy As Double, sz As Double
         Public Sub New(s As Double)
             sx = s : sy = s : sz = s
         End Sub
@@ -414,7 +347,7 @@ Namespace Autodesk.AutoCAD.Geometry
 
     Public Class LineSegment2d
         Inherits Curve2d
-        Private ReadOnly p1 As Point2d, p2 As Point2d
+        Private p1 As Point2d, p2 As Point2d
         Public Sub New(startPoint As Point2d, endPoint As Point2d)
             p1 = startPoint : p2 = endPoint
         End Sub
@@ -439,7 +372,7 @@ Namespace Autodesk.AutoCAD.Geometry
     ' (StartAngle 0 .. EndAngle, counter-clockwise unless IsClockWise).
     Public Class CircularArc2d
         Inherits Curve2d
-        Private ReadOnly c As Point2d, r As Double, refAng As Double, sweep As Double, cw As Boolean
+        Private c As Point2d, r As Double, refAng As Double, sweep As Double, cw As Boolean
 
         ' bulgeFlag False: bulge is tan(sweep/4), as in a polyline; True: bulge is the arc's
         ' height over the chord.
@@ -477,19 +410,9 @@ Namespace Autodesk.AutoCAD.Geometry
                 Return r
             End Get
         End Property
-        Public ReadOnly Property StartAngle As Double
-            Get
-                Return 0
-            End Get
-        End Property
         Public ReadOnly Property EndAngle As Double
             Get
                 Return sweep
-            End Get
-        End Property
-        Public ReadOnly Property IsClockWise As Boolean
-            Get
-                Return cw
             End Get
         End Property
         ' The point reached after turning t radians from the start along the arc.
@@ -549,14 +472,6 @@ Namespace Autodesk.AutoCAD.Geometry
 
     Public Class Curve2dCollection
         Inherits List(Of Curve2d)
-    End Class
-
-    Public Class Point2dCollection
-        Inherits List(Of Point2d)
-    End Class
-
-    Public Class Point3dCollection
-        Inherits List(Of Point3d)
     End Class
 
 End Namespace

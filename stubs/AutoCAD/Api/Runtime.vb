@@ -8,10 +8,6 @@ Namespace Autodesk.AutoCAD.Runtime
         Modal = 0
         Transparent = 1
         UsePickSet = 2
-        Redraw = 4
-        NoPaperSpace = 64
-        NoTileMode = 32
-        Session = 2097152
     End Enum
 
     <AttributeUsage(AttributeTargets.Method, AllowMultiple:=True)>
@@ -46,7 +42,6 @@ Namespace Autodesk.AutoCAD.Runtime
     End Interface
 
     Public Enum ErrorStatus
-        OK = 0
         InvalidInput = 5
         KeyNotFound = 52
         DuplicateKey = 63
@@ -57,7 +52,6 @@ Namespace Autodesk.AutoCAD.Runtime
         InvalidIndex = 35
         FileNotFound = 290
         NotApplicable = 3
-        InvalidLayer = 42
         BadDxfSequence = 250
     End Enum
 

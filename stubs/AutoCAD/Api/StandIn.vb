@@ -17,28 +17,34 @@ Namespace AcadStandIn
         Public ReadLine As Func(Of String) = AddressOf Console.ReadLine
         ' Folders searched for support files (.lin) after the current folder.
         Public ReadOnly SupportPaths As New List(Of String)
-        Private ReadOnly queued As New Queue(Of String)
+        ' The flags of the command that runs (the host sets them): with UsePickSet, GetSelection
+        ' takes the pick-first selection.
+        Public Property CommandFlags As Autodesk.AutoCAD.Runtime.CommandFlags
+        Private ReadOnly pending As New Queue(Of String), active As New Queue(Of String)
 
-        ' Lines queued by SendStringToExecute come before typed ones.
+        ' The answer to a prompt: what a sent string left over, then a typed line.
         Public Function NextInput() As String
-            If queued.Count > 0 Then
-                Dim s = queued.Dequeue()
+            If active.Count > 0 Then
+                Dim s = active.Dequeue()
                 Console.WriteLine(s)
                 Return s
             End If
             Return ReadLine()
         End Function
-        Public ReadOnly Property HasQueuedInput As Boolean
-            Get
-                Return queued.Count > 0
-            End Get
-        End Property
-        ' A space or a new line ends each item, as at AutoCAD's command line.
+        ' The next line at the command prompt: strings sent while the last command ran come first.
+        Public Function NextCommandInput() As String
+            While pending.Count > 0
+                active.Enqueue(pending.Dequeue())
+            End While
+            Return NextInput()
+        End Function
+        ' A sent string runs once the current command has ended; a space or a new line ends
+        ' each item, as at AutoCAD's command line.
         Friend Sub QueueInput(text As String)
             Dim parts = text.Replace(vbCrLf, vbLf).Split(" "c, ControlChars.Lf, ControlChars.Cr)
             For i = 0 To parts.Length - 1
                 If i = parts.Length - 1 AndAlso parts(i) = "" Then Exit For
-                queued.Enqueue(parts(i))
+                pending.Enqueue(parts(i))
             Next
         End Sub
 
@@ -294,9 +300,19 @@ Namespace AcadStandIn
             End If
         End Sub
 
+        ' A structure is filled through a ValueType variable: an Object one would be copied by
+        ' Visual Basic at each use, losing the fields set.
         Private Function ReadFields(el As XElement, t As Type) As Object
-            Dim o = If(t.IsValueType, Activator.CreateInstance(t), FormatterServices.GetUninitializedObject(t))
             Dim byName = el.Elements("f").ToDictionary(Function(x) x.Attribute("n").Value)
+            If t.IsValueType Then
+                Dim box = DirectCast(Activator.CreateInstance(t), ValueType)
+                For Each f In ObjectState.Fields(t)
+                    Dim fe As XElement = Nothing
+                    If byName.TryGetValue(f.Name, fe) Then f.SetValue(box, ReadValue(fe, f.FieldType))
+                Next
+                Return box
+            End If
+            Dim o = FormatterServices.GetUninitializedObject(t)
             For Each f In ObjectState.Fields(t)
                 Dim fe As XElement = Nothing
                 If byName.TryGetValue(f.Name, fe) Then f.SetValue(o, ReadValue(fe, f.FieldType))
