@@ -10,12 +10,29 @@ Public Module Host
     Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
     Public ReadOnly Home As String = Path.Combine(Path.GetTempPath(), "zkada-tests-" & Process.GetCurrentProcess().Id)
     Private ReadOnly started As New Lazy(Of Process)(AddressOf Install)
+    Private database As String
 
     ''' <summary>Starts the host, types the lines and QUIT, and returns what the host printed.</summary>
     Public Function Run(ParamArray lines As String()) As String
         Dim unused = started.Value
         Return Start("AcadHost.exe", Path.Combine(Folder, "ZKADA.dll"), String.Join(vbLf, lines) & vbLf & "QUIT" & vbLf)
     End Function
+
+    ''' <summary>
+    ''' Points the plug-in's setting in this process at the stand-in, as the host's .config does for the
+    ''' host, and returns the connection string that Initialize makes of it.
+    ''' </summary>
+    Public Function UseDatabase() As String
+        Dim unused = started.Value
+        ZKADA.My.MySettings.Default("ZKada_DbConnectionString") = database
+        Return database
+    End Function
+
+    ''' <summary>Runs the updater again, as the installer does on an update.</summary>
+    Public Sub RunUpdater()
+        Dim unused = started.Value
+        Start("App.exe", "", "")
+    End Sub
 
     ''' <summary>A file in the test's own temporary folder.</summary>
     Public Function TempFile(name As String) As String
@@ -38,6 +55,7 @@ Public Module Host
                                                            Directory.Delete(Home, True)
                                                        End Sub
         Dim setting = "Data Source=127.0.0.1," & port & ";AttachDbFilename=ZKada_DB2.mdf;User ID=zkada;Password=zkada;Connect Timeout=30"
+        database = setting.Replace("ZKada_DB2.mdf", db)
         For Each exe In {"AcadHost.exe", "App.exe"}
             File.WriteAllText(Path.Combine(Folder, exe & ".config"),
                 "<?xml version=""1.0"" encoding=""utf-8""?><configuration><configSections><sectionGroup name=""applicationSettings"" type=""System.Configuration.ApplicationSettingsGroup, System, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089"">" &
