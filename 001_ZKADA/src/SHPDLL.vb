@@ -64,12 +64,12 @@ Public Class SHPDLL
 
     ' ---- .shp / .shx ----
 
-    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
-    Public Shared Function SHPOpen(pszShapeFile As String, pszAccess As String) As IntPtr
+    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl, EntryPoint:="SHPOpen")>
+    Private Shared Function NativeSHPOpen(pszShapeFile As String, pszAccess As String) As IntPtr
     End Function
 
-    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
-    Public Shared Function SHPCreate(pszShapeFile As String, nShapeType As ShapeType) As IntPtr
+    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl, EntryPoint:="SHPCreate")>
+    Private Shared Function NativeSHPCreate(pszShapeFile As String, nShapeType As ShapeType) As IntPtr
     End Function
 
     <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
@@ -101,12 +101,12 @@ Public Class SHPDLL
 
     ' ---- .dbf ----
 
-    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
-    Public Shared Function DBFOpen(pszDBFFile As String, pszAccess As String) As IntPtr
+    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl, EntryPoint:="DBFOpen")>
+    Private Shared Function NativeDBFOpen(pszDBFFile As String, pszAccess As String) As IntPtr
     End Function
 
-    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
-    Public Shared Function DBFCreate(pszDBFFile As String) As IntPtr
+    <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl, EntryPoint:="DBFCreate")>
+    Private Shared Function NativeDBFCreate(pszDBFFile As String) As IntPtr
     End Function
 
     <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
@@ -159,6 +159,28 @@ Public Class SHPDLL
     <DllImport(LibName, CallingConvention:=CallingConvention.Cdecl)>
     Public Shared Sub DBFClose(hDBF As IntPtr)
     End Sub
+
+    ' The code builds its paths with "\": Mono maps them for managed file calls (MONO_IOMAP), not
+    ' for the C library, so the four file openers hand it the path with the platform's separator.
+    Public Shared Function SHPOpen(pszShapeFile As String, pszAccess As String) As IntPtr
+        Return NativeSHPOpen(NativePath(pszShapeFile), pszAccess)
+    End Function
+
+    Public Shared Function SHPCreate(pszShapeFile As String, nShapeType As ShapeType) As IntPtr
+        Return NativeSHPCreate(NativePath(pszShapeFile), nShapeType)
+    End Function
+
+    Public Shared Function DBFOpen(pszDBFFile As String, pszAccess As String) As IntPtr
+        Return NativeDBFOpen(NativePath(pszDBFFile), pszAccess)
+    End Function
+
+    Public Shared Function DBFCreate(pszDBFFile As String) As IntPtr
+        Return NativeDBFCreate(NativePath(pszDBFFile))
+    End Function
+
+    Private Shared Function NativePath(path As String) As String
+        Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+    End Function
 
     ''' <summary>The text of a string field, decoded in the DBF's code page.</summary>
     Public Shared Function DBFReadStringAttribute(hDBF As IntPtr, iShape As Integer, iField As Integer) As String

@@ -24,10 +24,12 @@ Partial Public Class SklypoDuomenys
         Dim i As Integer
         Imones_veiklosTableAdapter.Connection.ConnectionString = MyCommands.constr
         Me.Imones_veiklosTableAdapter.Fill(Me.Zkada_dbDataSet.imones_veiklos)
-        Kartografine_medziagaTableAdapter.Connection.ConnectionString = MyCommands.constr
-        Me.Kartografine_medziagaTableAdapter.Fill(Me.Zkada_dbDataSet.kartografine_medziaga)
+        ' The coefficients are in before the map materials: SK6 takes the first material as they
+        ' are filled, and its SelectedIndexChanged looks the coefficient up at once.
         Ploto_paklaidos_koeficientaiTableAdapter.Connection.ConnectionString = MyCommands.constr
         Me.Ploto_paklaidos_koeficientaiTableAdapter.Fill(Me.Zkada_dbDataSet.ploto_paklaidos_koeficientai)
+        Kartografine_medziagaTableAdapter.Connection.ConnectionString = MyCommands.constr
+        Me.Kartografine_medziagaTableAdapter.Fill(Me.Zkada_dbDataSet.kartografine_medziaga)
         TacheometraiTableAdapter.Connection.ConnectionString = MyCommands.constr
         Me.TacheometraiTableAdapter.Fill(Me.Zkada_dbDataSet.tacheometrai)
         Referencinis_tinklasTableAdapter.Connection.ConnectionString = MyCommands.constr
@@ -62,7 +64,17 @@ Partial Public Class SklypoDuomenys
         Me.MiestasTableAdapter.Fill(Me.Zkada_dbDataSet.miestas)
         SeniunijaTableAdapter.Connection.ConnectionString = MyCommands.constr
         SavivaldybeTableAdapter.Connection.ConnectionString = MyCommands.constr
+        ' Mono's BindingSource checks a relation DataMember against the list its parent
+        ' BindingSource holds at that moment, and drops it while the parent is still unbound (as
+        ' in InitializeComponent), so the child lists showed the parent's rows. Each is set again
+        ' once its parent lists the parent table's rows: before the fill that gives it a current row.
+        SavivaldybekadastrovietoveBindingSource.DataMember = "savivaldybekadastro_vietove"
+        SavivaldybeseniunijaBindingSource.DataMember = "savivaldybeseniunija"
         Me.SavivaldybeTableAdapter.Fill(Me.Zkada_dbDataSet.savivaldybe)
+        SeniunijasodininkubendrijaBindingSource.DataMember = "seniunijasodininku_bendrija"
+        SeniunijakaimasBindingSource.DataMember = "seniunijakaimas"
+        SeniunijamiestelisBindingSource.DataMember = "seniunijamiestelis"
+        SeniunijamiestasBindingSource.DataMember = "seniunijamiestas"
         Me.SeniunijaTableAdapter.Fill(Me.Zkada_dbDataSet.seniunija)
 
         ServitutasTableAdapter.Connection.ConnectionString = MyCommands.constr

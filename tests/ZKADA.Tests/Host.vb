@@ -18,6 +18,12 @@ Public Module Host
         Return Start("AcadHost.exe", Path.Combine(Folder, "ZKADA.dll"), String.Join(vbLf, lines) & vbLf & "QUIT" & vbLf)
     End Function
 
+    ''' <summary>As Run, with the host started on a drawing file (the plug-in starts in that drawing).</summary>
+    Public Function RunOn(drawing As String, ParamArray lines As String()) As String
+        Dim unused = started.Value
+        Return Start("AcadHost.exe", Path.Combine(Folder, "ZKADA.dll") & " " & Quote(drawing), String.Join(vbLf, lines) & vbLf & "QUIT" & vbLf)
+    End Function
+
     ''' <summary>
     ''' Points the plug-in's setting in this process at the stand-in, as the host's .config does for the
     ''' host, and returns the connection string that Initialize makes of it.

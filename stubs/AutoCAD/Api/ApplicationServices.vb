@@ -54,10 +54,17 @@ Namespace Autodesk.AutoCAD.ApplicationServices
         Private active As Document
         Public Event DocumentActivated As DocumentCollectionEventHandler
 
-        Public ReadOnly Property MdiActiveDocument As Document
+        ' Setting it activates an open document.
+        Public Property MdiActiveDocument As Document
             Get
                 Return active
             End Get
+            Set(value As Document)
+                If Not docs.Contains(value) Then Throw New ArgumentException("the document is not open")
+                active = value
+                HostApplicationServices.WorkingDatabase = value.Database
+                RaiseEvent DocumentActivated(Me, New DocumentCollectionEventArgs(value))
+            End Set
         End Property
         Public ReadOnly Property Count As Integer
             Get

@@ -84,6 +84,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend LtScale As Double = 1
         Friend Transp As New Transparency(TransparencyMethod.ByLayer)
         Friend Vis As Boolean = True
+        ' The properties set on the entity (bits: layer, linetype, colour, lineweight, linetype
+        ' scale, transparency); when it is appended to a block the others take the drawing's current ones.
+        Friend Given As Integer
 
         Public Property Layer As String
             Get
@@ -97,6 +100,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                     value = DirectCast(lt(value).Obj, LayerTableRecord).Name
                 End If
                 LayerName = value
+                Given = Given Or 1
             End Set
         End Property
         Public Property Linetype As String
@@ -111,6 +115,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                     value = DirectCast(lt(value).Obj, LinetypeTableRecord).Name
                 End If
                 LtName = value
+                Given = Given Or 2
             End Set
         End Property
         Public Property Color As Color
@@ -119,6 +124,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
             Set(value As Color)
                 Col = value
+                Given = Given Or 4
             End Set
         End Property
         Public Property ColorIndex As Integer
@@ -127,6 +133,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
             Set(value As Integer)
                 Col = Color.FromColorIndex(If(value = 256, ColorMethod.ByLayer, If(value = 0, ColorMethod.ByBlock, ColorMethod.ByAci)), CShort(value))
+                Given = Given Or 4
             End Set
         End Property
         Public Property LineWeight As LineWeight
@@ -135,6 +142,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
             Set(value As LineWeight)
                 Lw = value
+                Given = Given Or 8
             End Set
         End Property
         Public Property LinetypeScale As Double
@@ -143,6 +151,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
             Set(value As Double)
                 LtScale = value
+                Given = Given Or 16
             End Set
         End Property
         Public Property Transparency As Transparency
@@ -151,6 +160,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
             Set(value As Transparency)
                 Transp = value
+                Given = Given Or 32
             End Set
         End Property
         Public Property Visible As Boolean
@@ -166,13 +176,17 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             SetDatabaseDefaults(Db)
         End Sub
         Public Sub SetDatabaseDefaults(sourceDatabase As Database)
-            Dim d = sourceDatabase
-            LayerName = DirectCast(d.Clayer.Obj, LayerTableRecord).Name
-            LtName = DirectCast(d.Celtype.Obj, LinetypeTableRecord).Name
-            Col = d.Cecolor
-            Lw = d.Celweight
-            LtScale = d.Celtscale
-            Transp = d.Cetransparency
+            Defaults(sourceDatabase, 0)
+        End Sub
+        ' The drawing's current properties, but for those of the bits kept.
+        Friend Sub Defaults(d As Database, keep As Integer)
+            If (keep And 1) = 0 Then LayerName = DirectCast(d.Clayer.Obj, LayerTableRecord).Name
+            If (keep And 2) = 0 Then LtName = DirectCast(d.Celtype.Obj, LinetypeTableRecord).Name
+            If (keep And 4) = 0 Then Col = d.Cecolor
+            If (keep And 8) = 0 Then Lw = d.Celweight
+            If (keep And 16) = 0 Then LtScale = d.Celtscale
+            If (keep And 32) = 0 Then Transp = d.Cetransparency
+            Given = 63
         End Sub
 
         Friend Overridable Function Extents() As Extents3d?
@@ -836,9 +850,24 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     ' A loop as AutoCAD hands it out: a polyline loop as bulge vertices, other loops as 2D curves.
     Public Class HatchLoop
         Private ReadOnly d As LoopData
+        Private ReadOnly verts As BulgeVertexCollection
         Friend Sub New(data As LoopData)
             d = data
         End Sub
+        ' A new loop for AppendLoop: a polyline loop takes its vertices in Polyline.
+        Public Sub New(loopType As HatchLoopTypes)
+            d = New LoopData With {.LoopType = loopType, .Poly = (loopType And HatchLoopTypes.Polyline) <> 0}
+            verts = New BulgeVertexCollection
+        End Sub
+        ' The loop's segments: a new loop's vertices, each to the next and the last back to the first.
+        Friend Function Data() As LoopData
+            If verts Is Nothing Then Return d
+            Dim l As New LoopData With {.LoopType = d.LoopType, .Poly = d.Poly}
+            For i = 0 To verts.Count - 1
+                l.Segs.Add(New HSeg With {.P1 = verts(i).Vertex, .P2 = verts((i + 1) Mod verts.Count).Vertex, .Bulge = verts(i).Bulge})
+            Next
+            Return l
+        End Function
         Public ReadOnly Property IsPolyline As Boolean
             Get
                 Return d.Poly
@@ -851,6 +880,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Property
         Public ReadOnly Property Polyline As BulgeVertexCollection
             Get
+                If verts IsNot Nothing Then Return verts
                 Dim c As New BulgeVertexCollection
                 If d.Poly Then c.AddRange(d.Segs.Select(Function(s) New BulgeVertex(s.P1, s.Bulge)))
                 Return c
@@ -908,6 +938,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                     Throw New Exception(ErrorStatus.InvalidInput, "boundary object " & id.ToString() & " is not a curve")
                 End If
             Next
+            If l.Segs.Count = 0 Then Throw New Exception(ErrorStatus.InvalidInput, "empty hatch boundary")
+            Loops.Add(l)
+        End Sub
+        Public Sub AppendLoop(hatchLoop As HatchLoop)
+            Dim l = hatchLoop.Data()
             If l.Segs.Count = 0 Then Throw New Exception(ErrorStatus.InvalidInput, "empty hatch boundary")
             Loops.Add(l)
         End Sub

@@ -167,7 +167,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Ents As New List(Of ObjectId)
         Friend LayoutIdF As ObjectId
         Public Property Origin As Point3d
+        ' An entity new to the drawing takes its current properties for those not set on it.
         Public Function AppendEntity(entity As Entity) As ObjectId
+            If entity.IdE Is Nothing Then entity.Defaults(Db, entity.Given)
             Dim id = Db.AddObject(entity, ObjectId)
             Ents.Add(id)
             Return id
@@ -365,7 +367,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return If(Items.Count = 0, Nothing, New ResultBuffer(Items.ToArray()))
             End Get
             Set(value As ResultBuffer)
-                Items = If(value Is Nothing, New List(Of TypedValue), New List(Of TypedValue)(value.Items))
+                ' A text value given as Nothing is kept as an empty string, as the database keeps it.
+                Items = If(value Is Nothing, New List(Of TypedValue), value.Items.Select(Function(t) If(t.Value Is Nothing, New TypedValue(t.TypeCode, ""), t)).ToList())
             End Set
         End Property
         Friend Overrides ReadOnly Property DxfName As String

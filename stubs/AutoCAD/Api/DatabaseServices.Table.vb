@@ -225,16 +225,19 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Property
     End Class
 
-    ' A new table has one row and one column; the insertion point is its top-left corner.
+    ' A new table has one row and one column; the insertion point is its top-left corner. As in
+    ' AutoCAD, a table is a block reference (Position, Bounds through BlockReference).
     Public Class Table
-        Inherits Entity
+        Inherits BlockReference
         Friend RowH As New List(Of Double) From {1}
         Friend RowStyle As New List(Of String) From {"_TITLE"}
         Friend ColW As New List(Of Double) From {2.5}
         Friend Data As New List(Of List(Of CellData)) From {New List(Of CellData) From {New CellData}}
         Friend Merges As New List(Of MergeRange)
         Friend StyleId As ObjectId
-        Public Property Position As Point3d
+        Public Sub New()
+            MyBase.New(Point3d.Origin, ObjectId.Null)
+        End Sub
 
         Friend Function Cell(r As Integer, c As Integer) As CellData
             Return Data(r)(c)

@@ -19,6 +19,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Start = 0
         Text = 1
         BlockName = 2
+        DimStyleName = 3
         LinetypeName = 6
         TextStyleName = 7
         LayerName = 8

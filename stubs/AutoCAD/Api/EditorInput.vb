@@ -137,6 +137,7 @@ Namespace Autodesk.AutoCAD.EditorInput
 
     Public Class PromptSelectionOptions
         Public Property MessageForAdding As String = ""
+        Public Property MessageForRemoval As String = ""
         Public Property SingleOnly As Boolean
         Public Property AllowDuplicates As Boolean
         Public Property AllowSubSelections As Boolean
@@ -521,6 +522,9 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Function GetSelection(filter As SelectionFilter) As PromptSelectionResult
             Return GetSelection(New PromptSelectionOptions, filter)
         End Function
+        Public Function GetSelection(options As PromptSelectionOptions) As PromptSelectionResult
+            Return GetSelection(options, Nothing)
+        End Function
         ' Handles separated by spaces, "all" (the current space) or "last"; objects the filter
         ' refuses are left out. A command flagged UsePickSet takes the pick-first selection instead.
         Public Function GetSelection(options As PromptSelectionOptions, filter As SelectionFilter) As PromptSelectionResult
@@ -555,8 +559,10 @@ Namespace Autodesk.AutoCAD.EditorInput
             Loop
         End Function
 
+        ' The objects show selected (gripped) in the drawing: here their handles are printed.
         Public Sub SetImpliedSelection(selectedObjects As ObjectId())
             implied = If(selectedObjects, New ObjectId() {})
+            Say("Selected: " & String.Join(" ", implied.Select(Function(i) i.Handle.ToString())))
         End Sub
 
         Public Function GetCurrentView() As ViewTableRecord

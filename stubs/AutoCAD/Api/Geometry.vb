@@ -160,8 +160,17 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Function DivideBy(d As Double) As Vector3d
             Return New Vector3d(vx / d, vy / d, vz / d)
         End Function
-        Friend Function MultiplyBy(d As Double) As Vector3d
+        Public Function MultiplyBy(d As Double) As Vector3d
             Return New Vector3d(vx * d, vy * d, vz * d)
+        End Function
+        Public Shared ReadOnly Property ZAxis As Vector3d
+            Get
+                Return New Vector3d(0, 0, 1)
+            End Get
+        End Property
+        ' Turned by the angle (radians) about the axis, counter-clockwise looking down the axis.
+        Public Function RotateBy(angle As Double, axis As Vector3d) As Vector3d
+            Return Matrix3d.Rotation(angle, axis, Point3d.Origin).ApplyVector(Me)
         End Function
         Friend Function GetNormal() As Vector3d
             Return DivideBy(Length)
@@ -193,6 +202,28 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Overrides Function ToString() As String
             Return String.Format(CultureInfo.InvariantCulture, "({0},{1},{2})", vx, vy, vz)
         End Function
+    End Structure
+
+    Public Structure CoordinateSystem3d
+        Private o As Point3d, x As Vector3d, y As Vector3d
+        Public Sub New(origin As Point3d, xAxis As Vector3d, yAxis As Vector3d)
+            o = origin : x = xAxis : y = yAxis
+        End Sub
+        Public ReadOnly Property Origin As Point3d
+            Get
+                Return o
+            End Get
+        End Property
+        Public ReadOnly Property Xaxis As Vector3d
+            Get
+                Return x
+            End Get
+        End Property
+        Public ReadOnly Property Yaxis As Vector3d
+            Get
+                Return y
+            End Get
+        End Property
     End Structure
 
     ' A 4x4 affine matrix, row-major, applied to column vectors as AutoCAD does.

@@ -121,10 +121,8 @@ Namespace AcadStandIn
         Public Function NewDrawing() As Database
             Return New Database(True, False)
         End Function
-        ' Makes a document for the database the active one, closing the one that was active.
+        ' Makes a document for the database the active one; the documents open before stay open.
         Public Sub OpenDocument(db As Database, name As String)
-            Dim old = Application.DocumentManager.MdiActiveDocument
-            If old IsNot Nothing Then Application.DocumentManager.Close(old)
             Application.DocumentManager.AddAndActivate(db, name)
         End Sub
         Public Function OpenDrawing(fileName As String) As Database
@@ -386,6 +384,9 @@ Namespace AcadStandIn
                 For Each id In ents
                     Entity(id.Live, "  ", w)
                 Next
+                If btr.ExtensionDictionary.Live IsNot Nothing AndAlso DirectCast(btr.ExtDict.Live, DBDictionary).Contains(BlockTableRecord.SortentsKey) Then
+                    w.WriteLine("  draw order, bottom first: " & String.Join(" ", db.Obj(Of DrawOrderTable)(btr.DrawOrderTableId).FullOrder().Select(Function(i) i.Handle.ToString())))
+                End If
             Next
             w.WriteLine("== Named objects")
             Dict(db.Obj(Of DBDictionary)(db.NamedObjectsDictionaryId), "  ", w)
@@ -397,6 +398,10 @@ Namespace AcadStandIn
             For Each t In {db.LinetypeTableId, db.TextStyleTableId, db.DimStyleTableId, db.RegAppTableId}
                 Dim tbl = db.Obj(Of SymbolTable)(t)
                 w.WriteLine("  " & tbl.GetType().Name.Replace("Table", "").ToLowerInvariant() & "s: " & String.Join(", ", tbl.Recs.Select(Function(i) Name(i)).Where(Function(s) s <> "")))
+            Next
+            w.WriteLine(String.Format(CultureInfo.InvariantCulture, "  ltscale {0}, celtscale {1}, dimassoc {2}", db.Ltscale, db.Celtscale, db.DimAssoc))
+            For Each d In db.Obj(Of DimStyleTable)(db.DimStyleTableId).Recs.Select(Function(i) TryCast(i.Live, DimStyleTableRecord)).Where(Function(r) r IsNot Nothing)
+                w.WriteLine(String.Format(CultureInfo.InvariantCulture, "  dimstyle {0}: dimscale {1}, dimtxt {2}, dimdec {3}, dimgap {4}, dimblk {5}", d.Name, d.Dimscale, d.Dimtxt, d.Dimdec, d.Dimgap, If(Name(d.Dimblk) = "", "default", Name(d.Dimblk))))
             Next
             Dim bt = db.Obj(Of BlockTable)(db.BlockTableId)
             w.WriteLine("  blocks: " & String.Join(", ", bt.Recs.Select(Function(i) TryCast(i.Live, BlockTableRecord)).Where(Function(b) b IsNot Nothing).
@@ -440,15 +445,21 @@ Namespace AcadStandIn
                 Case TypeOf e Is MText
                     Dim t = DirectCast(e, MText)
                     s &= " """ & t.Contents & """ at " & P(t.Location) & " height=" & N(t.TextHeight)
+                Case TypeOf e Is Table
+                    Dim t = DirectCast(e, Table)
+                    s &= " at " & P(t.Position) & " rows=" & t.RowH.Count & " columns=" & t.ColW.Count & " style=" & t.TableStyleName
                 Case TypeOf e Is BlockReference
                     Dim b = DirectCast(e, BlockReference)
                     s &= " block=" & b.Name & " at " & P(b.Position) & " scale=" & N(b.ScaleFactors.X) & " rotation=" & N(b.Rotation)
                 Case TypeOf e Is Hatch
                     Dim h = DirectCast(e, Hatch)
                     s &= " pattern=" & h.PatternName & " scale=" & N(h.PatternScale) & " area=" & N(h.Area) & " loops=" & h.NumberOfLoops
-                Case TypeOf e Is Table
-                    Dim t = DirectCast(e, Table)
-                    s &= " at " & P(t.Position) & " rows=" & t.RowH.Count & " columns=" & t.ColW.Count & " style=" & t.TableStyleName
+                Case TypeOf e Is AlignedDimension
+                    Dim d = DirectCast(e, AlignedDimension)
+                    s &= " style=" & d.DimensionStyleName & " from " & P(d.XLine1Point) & " to " & P(d.XLine2Point) & " measurement=" & N(d.Measurement) & " text at " & P(d.TextPosition)
+                Case TypeOf e Is RasterImage
+                    Dim r = DirectCast(e, RasterImage), cs = r.Orientation
+                    s &= " image=" & If(TryCast(r.ImageDefId.Live, RasterImageDef)?.SourceFileName, "") & " at " & P(cs.Origin) & " size " & N(cs.Xaxis.Length) & "x" & N(cs.Yaxis.Length) & If(r.ShowImage, "", " hidden")
                 Case TypeOf e Is Viewport
                     Dim vp = DirectCast(e, Viewport)
                     s &= " centre=" & P(vp.CenterPoint) & " view centre=" & P(vp.ViewCenter) & " scale=" & N(vp.CustomScale)
@@ -500,6 +511,9 @@ Namespace AcadStandIn
                         w.WriteLine(ind & it.Key & ": layout, tab " & DirectCast(o, Layout).TabOrder)
                     Case TypeOf o Is TableStyle
                         w.WriteLine(ind & it.Key & ": table style " & DirectCast(o, TableStyle).Name)
+                    Case TypeOf o Is RasterImageDef
+                        Dim img = DirectCast(o, RasterImageDef)
+                        w.WriteLine(ind & it.Key & ": image " & img.SourceFileName & If(img.IsLoaded, " loaded" & If(img.Width > 0, ", " & img.Width & "x" & img.Height & " px", ""), ""))
                     Case Else
                         w.WriteLine(ind & it.Key & ": " & o.ClassName)
                 End Select

@@ -3,9 +3,13 @@
 '   <command>            a [CommandMethod] by its global name (without case)
 '   <lisp fn> args...    a [LispFunction], args as numbers or "text"; the result is printed
 '   PLINE                points until an empty line, c or close closes; on the current layer
-'   OPEN file | SAVE [file] | LIST | QUIT
+'   HATCH                selected boundary objects hatched as the HP* variables say
+'   OPEN file | SAVE [file] | LIST | ZOOM (to extents) | QUIT
+'   NEW                  a new drawing; OPEN and NEW keep the drawings opened before open
+'   SWITCH [n]           lists the open drawings by number; with n, makes the n-th the active one
+'   DIMSTYLE [name]      shows the current dimension style; with a name, makes that one current
 ' Prompts read the next lines. While a form is open, lines starting with ! drive it:
-'   !set <control> <text>   !click <control>   !select <control> <index>
+'   !set <control> <text>   !click <control>   !dblclick <control>   !select <control> <index>
 '   !check <control> <index> on|off   !key <control> <key>   !dump   !shot <file.png>   !close
 Imports System.Collections.Concurrent
 Imports System.Drawing
@@ -26,10 +30,11 @@ Module Program
     Private ReadOnly typed As New ConcurrentQueue(Of String)
     Private eof As Boolean
     Private waiting As Boolean
+    Private posted As Boolean
     Private echo As Boolean
     Private ReadOnly commands As New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly lisp As New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
-    Private ReadOnly instances As New Dictionary(Of Type, Object)
+    Private ReadOnly instances As New Dictionary(Of Tuple(Of Type, Object), Object)
     Private ReadOnly apps As New List(Of IExtensionApplication)
     Private ReadOnly seenForms As New HashSet(Of Form)
 
@@ -84,6 +89,7 @@ Module Program
                 Report(ex)
             End Try
         Next
+        NoteForms()
 
         Do
             Console.Write(Environment.NewLine & "Command: ")
@@ -160,9 +166,18 @@ Module Program
     ' Once the input has ended, an open form is closed so that the run can end.
     Private Sub Tick(sender As Object, e As EventArgs)
         NoteForms()
-        If waiting Then Return
+        If waiting OrElse posted Then Return
         Dim l As String = Nothing
-        If typed.TryPeek(l) AndAlso l.StartsWith("!") AndAlso typed.TryDequeue(l) Then Drive(l)
+        ' The line runs from the form's message queue, not inside this Tick: a message box or form
+        ' that it opens gets ticks of its own (a timer does not fire again inside its own Tick).
+        If typed.TryPeek(l) AndAlso l.StartsWith("!") AndAlso typed.TryDequeue(l) AndAlso TopForm() IsNot Nothing Then
+            posted = True
+            TopForm().BeginInvoke(New Action(Sub()
+                                                 posted = False
+                                                 Drive(l)
+                                             End Sub))
+            Return
+        End If
         If eof AndAlso typed.IsEmpty AndAlso TopForm() IsNot Nothing Then
             Console.WriteLine(Environment.NewLine & "[input ended: closing form " & TopForm().Name & "]")
             TopForm().Close()
@@ -171,10 +186,14 @@ Module Program
 
     Private Sub NoteForms()
         For Each f As Form In Application.OpenForms
-            If seenForms.Add(f) Then Console.WriteLine(Environment.NewLine & "[form " & f.Name & " """ & f.Text & """ opened" & If(f.Modal, ", modal", "") & "]" & MessageText(f))
+            If seenForms.Add(f) Then Console.WriteLine(Environment.NewLine & "[form " & f.Name & " """ & f.Text & """ opened" & If(f.Modal, ", modal", "") & "]" & MessageText(f) & If(f.Modal, "", LabelsText(f)))
         Next
         seenForms.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
     End Sub
+    ' A modeless form (a notice that stays up while work goes on) is shown by what its labels say.
+    Private Function LabelsText(f As Form) As String
+        Return " " & String.Join(" | ", AllControls(f).OfType(Of Label)().Select(Function(l) l.Text.Replace(vbLf, " ")))
+    End Function
     ' A message box shows its text in a field, not a control.
     Private Function MessageText(f As Form) As String
         Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
@@ -197,7 +216,14 @@ Module Program
         Select Case name.ToUpperInvariant()
             Case "QUIT", "EXIT" : Return False
             Case "PLINE" : Pline()
+            Case "HATCH", "-HATCH", "BHATCH" : HatchObjects()
             Case "LIST" : Session.ListDrawing(doc.Database, Console.Out)
+            Case "ZOOM" : ZoomExtents(doc)
+            Case "NEW"
+                Session.OpenDocument(Session.NewDrawing(), "Drawing" & (AcadApp.DocumentManager.Count + 1) & ".dwg")
+                Console.WriteLine("New drawing " & AcadApp.DocumentManager.MdiActiveDocument.Name)
+            Case "SWITCH" : SwitchDocument(rest)
+            Case "DIMSTYLE" : CurrentDimStyle(doc.Database, rest)
             Case "OPEN"
                 If rest = "" Then rest = Session.NextInput()
                 Open(rest.Trim(""""c))
@@ -226,9 +252,10 @@ Module Program
     Private Function Invoke(m As MethodInfo, args As Object()) As Object
         Dim target As Object = Nothing
         If Not m.IsStatic Then
-            If Not instances.TryGetValue(m.DeclaringType, target) Then
+            Dim key = Tuple.Create(m.DeclaringType, CObj(AcadApp.DocumentManager.MdiActiveDocument))
+            If Not instances.TryGetValue(key, target) Then
                 target = Activator.CreateInstance(m.DeclaringType)
-                instances(m.DeclaringType) = target
+                instances(key) = target
             End If
         End If
         Return m.Invoke(target, args)
@@ -236,9 +263,35 @@ Module Program
 
     Private Sub Open(file As String)
         Dim db = Session.OpenDrawing(file)
-        instances.Clear()
         Session.OpenDocument(db, db.Filename)
         Console.WriteLine("Opened " & db.Filename)
+    End Sub
+
+    Private Sub SwitchDocument(arg As String)
+        Dim docs = AcadApp.DocumentManager.Cast(Of Autodesk.AutoCAD.ApplicationServices.Document)().ToList()
+        Dim n As Integer
+        If Integer.TryParse(arg, n) AndAlso n >= 1 AndAlso n <= docs.Count Then
+            AcadApp.DocumentManager.MdiActiveDocument = docs(n - 1)
+        ElseIf arg <> "" Then
+            Console.WriteLine("No drawing " & arg & ".")
+        End If
+        For i = 0 To docs.Count - 1
+            Console.WriteLine((i + 1) & " " & docs(i).Name & If(docs(i) Is AcadApp.DocumentManager.MdiActiveDocument, " (active)", ""))
+        Next
+    End Sub
+
+    ' AutoCAD's DIMSTYLE "Set Current".
+    Private Sub CurrentDimStyle(db As Database, name As String)
+        Using tr = db.TransactionManager.StartTransaction()
+            Dim table = DirectCast(tr.GetObject(db.DimStyleTableId, OpenMode.ForRead), DimStyleTable)
+            If name <> "" AndAlso Not table.Has(name) Then
+                Console.WriteLine("No dimension style " & name & ".")
+            ElseIf name <> "" Then
+                db.Dimstyle = table(name)
+            End If
+            Console.WriteLine("Current dimension style: " & DirectCast(tr.GetObject(db.Dimstyle, OpenMode.ForRead), DimStyleTableRecord).Name)
+            tr.Commit()
+        End Using
     End Sub
 
     ' Numbers become LISP integers or reals, anything else (quoted or not) text; no arguments
@@ -270,6 +323,53 @@ Module Program
         If TypeOf v Is ResultBuffer Then Return "(" & String.Join(" ", DirectCast(v, ResultBuffer).AsArray().Select(Function(t) LispText(t.Value))) & ")"
         Return Convert.ToString(v, CultureInfo.InvariantCulture)
     End Function
+
+    ' AutoCAD's ZOOM Extents: the view is centred on everything in model space.
+    Private Sub ZoomExtents(doc As Autodesk.AutoCAD.ApplicationServices.Document)
+        Dim lo = doc.Database.Extmin, hi = doc.Database.Extmax
+        If lo.X > hi.X Then Console.WriteLine("Nothing to zoom to.") : Return
+        Dim v = doc.Editor.GetCurrentView()
+        v.CenterPoint = New Point2d((lo.X + hi.X) / 2, (lo.Y + hi.Y) / 2)
+        v.Width = Math.Max(hi.X - lo.X, 1) : v.Height = Math.Max(hi.Y - lo.Y, 1)
+        doc.Editor.SetCurrentView(v)
+        Console.WriteLine("View centre " & v.CenterPoint.X.ToString(CultureInfo.InvariantCulture) & "," & v.CenterPoint.Y.ToString(CultureInfo.InvariantCulture))
+    End Sub
+
+    ' AutoCAD's HATCH by selected boundary objects, with the HP* variables: pattern HPNAME (scale
+    ' HPSCALE, angle HPANG in degrees), layer HPLAYER and colour HPCOLOR ("." the current ones),
+    ' HPTRANSPARENCY, HPASSOC, one hatch per object with HPSEPARATE 1; linetype the current one.
+    Private Sub HatchObjects()
+        Dim doc = AcadApp.DocumentManager.MdiActiveDocument, ed = doc.Editor, db = doc.Database
+        Dim r = ed.GetSelection(New PromptSelectionOptions With {.MessageForAdding = vbLf & "Select objects"})
+        If r.Status <> PromptStatus.OK Then Return
+        Dim ids = r.Value.Cast(Of SelectedObject)().Select(Function(o) o.ObjectId).ToArray()
+        Dim groups = If(Convert.ToInt32(AcadApp.GetSystemVariable("HPSEPARATE")) <> 0, ids.Select(Function(i) {i}).ToList(), New List(Of ObjectId()) From {ids})
+        Dim v = Function(n As String) Convert.ToString(AcadApp.GetSystemVariable(n), CultureInfo.InvariantCulture)
+        Using tr = db.TransactionManager.StartTransaction()
+            Dim btr = DirectCast(tr.GetObject(db.CurrentSpaceId, OpenMode.ForWrite), BlockTableRecord)
+            For Each g In groups
+                Dim h As New Hatch
+                h.SetDatabaseDefaults(db)
+                If v("HPLAYER") <> "." Then h.Layer = v("HPLAYER")
+                Dim aci As Short
+                If Short.TryParse(v("HPCOLOR"), aci) Then h.ColorIndex = aci
+                Dim pct As Integer
+                If Integer.TryParse(v("HPTRANSPARENCY"), pct) Then h.Transparency = New Autodesk.AutoCAD.Colors.Transparency(CByte(255 * (100 - pct) \ 100))
+                h.SetHatchPattern(HatchPatternType.PreDefined, v("HPNAME"))
+                h.PatternScale = Convert.ToDouble(AcadApp.GetSystemVariable("HPSCALE"))
+                h.PatternAngle = Convert.ToDouble(AcadApp.GetSystemVariable("HPANG")) * Math.PI / 180
+                btr.AppendEntity(h)
+                tr.AddNewlyCreatedDBObject(h, True)
+                h.Associative = Convert.ToInt32(AcadApp.GetSystemVariable("HPASSOC")) <> 0
+                For Each id In g
+                    h.AppendLoop(HatchLoopTypes.Outermost, New ObjectIdCollection({id}))
+                Next
+                h.EvaluateHatch(True)
+                Console.WriteLine(Environment.NewLine & "Hatch " & h.Handle.ToString() & " " & h.PatternName & ", area " & h.Area.ToString(CultureInfo.InvariantCulture))
+            Next
+            tr.Commit()
+        End Using
+    End Sub
 
     ' AutoCAD's PLINE, straight segments only.
     Private Sub Pline()
@@ -310,7 +410,8 @@ Module Program
     End Function
 
     ' A control, menu item or other part of the form by its name (the form's own fields first,
-    ' then the control tree), or a button by its text.
+    ' then the control tree), or a button by its text, or an unnamed control by its type (TextBox,
+    ' ComboBox#2 for the second one).
     Private Function Find(f As Form, name As String) As Object
         Dim flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
         Dim t = f.GetType()
@@ -332,7 +433,14 @@ Module Program
             Dim item = FindItem(ts.Items, name)
             If item IsNot Nothing Then Return item
         Next
-        Return AllControls(f).FirstOrDefault(Function(c) TypeOf c Is ButtonBase AndAlso String.Equals(c.Text.Replace("&", ""), name, StringComparison.OrdinalIgnoreCase))
+        Return If(AllControls(f).FirstOrDefault(Function(c) TypeOf c Is ButtonBase AndAlso String.Equals(c.Text.Replace("&", ""), name, StringComparison.OrdinalIgnoreCase)),
+                  Unnamed(f, name))
+    End Function
+    ' The n-th unnamed control of a type, in the order of the control tree: "TextBox", "ComboBox#2".
+    Private Function Unnamed(f As Form, name As String) As Control
+        Dim p = name.Split("#"c), n = 1
+        If p.Length = 2 AndAlso Not Integer.TryParse(p(1), n) Then Return Nothing
+        Return AllControls(f).Where(Function(c) c.Name = "" AndAlso c.GetType().Name = p(0)).Skip(n - 1).FirstOrDefault()
     End Function
     Private Function FindItem(items As ToolStripItemCollection, name As String) As ToolStripItem
         For Each it As ToolStripItem In items
@@ -386,6 +494,9 @@ Module Program
                 Else
                     Raise(target, "OnClick", EventArgs.Empty)
                 End If
+            Case "dblclick"
+                Raise(target, "OnDoubleClick", EventArgs.Empty)
+                Raise(target, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
             Case "select" : SelectIndex(target, Integer.Parse(arg, CultureInfo.InvariantCulture))
             Case "check"
                 Dim a = arg.Split(" "c), turnOn = a.Length < 2 OrElse a(1).ToLowerInvariant() <> "off"
@@ -459,6 +570,9 @@ Module Program
                 Dim g = DirectCast(target, DataGridView)
                 If g.CurrentCell Is Nothing Then Console.WriteLine(g.Name & " has no current cell") : Return
                 g.CurrentCell.Value = text
+            Case TypeOf target Is TreeView AndAlso target.GetType().GetProperty("SelectedPath") IsNot Nothing
+                ' A folder dialog's tree (Mono's FolderBrowserDialog) selects a folder by its path.
+                target.GetType().GetProperty("SelectedPath").SetValue(target, text)
             Case TypeOf target Is Control
                 DirectCast(target, Control).Text = text
             Case TypeOf target Is ToolStripItem

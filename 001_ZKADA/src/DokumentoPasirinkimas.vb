@@ -1,0 +1,3 @@
+Public Class DokumentoPasirinkimas
+
+End Class
