@@ -339,6 +339,12 @@ Partial Public Class SklypoDuomenys
 
     Private Sub SavivaldybeBindingSource_PositionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SavivaldybeBindingSource.PositionChanged
         clear_kad_kmmsb()
+        ' The wards of the chosen municipality (see Sklypas_Load). Mono tells the lists under the
+        ' wards of a new current ward, but not that none is left: ResetBindings(True) does.
+        If SavivaldybeBindingSource.Position >= 0 Then
+            SavivaldybeseniunijaBindingSource.Filter = "ID_savivaldybes = " & SavivaldybeBindingSource.Current("ID")
+            SavivaldybeseniunijaBindingSource.ResetBindings(True)
+        End If
     End Sub
 
 #Region "Veiklos pasirinkimai"

@@ -65,16 +65,20 @@ Partial Public Class SklypoDuomenys
         SeniunijaTableAdapter.Connection.ConnectionString = MyCommands.constr
         SavivaldybeTableAdapter.Connection.ConnectionString = MyCommands.constr
         ' Mono's BindingSource checks a relation DataMember against the list its parent
-        ' BindingSource holds at that moment, and drops it while the parent is still unbound (as
-        ' in InitializeComponent), so the child lists showed the parent's rows. Each is set again
-        ' once its parent lists the parent table's rows: before the fill that gives it a current row.
+        ' BindingSource holds at that moment and drops it while the parent is still unbound, as in
+        ' InitializeComponent: the child lists showed the parent's rows. The names are set again
+        ' here. A chained BindingSource also gets a new list on each parent row and announces it
+        ' before its position follows, so the lists chained below it asked for a row not there:
+        ' the wards are bound to their table and filtered by the chosen municipality instead (as
+        ' .NET's related view does; SavivaldybeBindingSource_PositionChanged), the lists under the
+        ' wards keep their relations.
         SavivaldybekadastrovietoveBindingSource.DataMember = "savivaldybekadastro_vietove"
-        SavivaldybeseniunijaBindingSource.DataMember = "savivaldybeseniunija"
-        Me.SavivaldybeTableAdapter.Fill(Me.Zkada_dbDataSet.savivaldybe)
+        SavivaldybeseniunijaBindingSource.DataSource = Zkada_dbDataSet.seniunija
         SeniunijasodininkubendrijaBindingSource.DataMember = "seniunijasodininku_bendrija"
         SeniunijakaimasBindingSource.DataMember = "seniunijakaimas"
         SeniunijamiestelisBindingSource.DataMember = "seniunijamiestelis"
         SeniunijamiestasBindingSource.DataMember = "seniunijamiestas"
+        Me.SavivaldybeTableAdapter.Fill(Me.Zkada_dbDataSet.savivaldybe)
         Me.SeniunijaTableAdapter.Fill(Me.Zkada_dbDataSet.seniunija)
 
         ServitutasTableAdapter.Connection.ConnectionString = MyCommands.constr

@@ -32,7 +32,7 @@ Partial Public Class SklypoDuomenys
             ' When I1 is unchecked, Uzsakovas stays empty and cell (5,1) is written blank.
             Uzsakovas = I8.Text & " " & I9.Text
         Else
-            Matininkas = "matininkas" & I10.Text
+            Matininkas = "matininkas " & I10.Text
         End If
 
 
@@ -566,7 +566,7 @@ Partial Public Class SklypoDuomenys
 
                 ' S2 has no trailing space here because the number goes into a separate cell (12,
                 ' 3).
-                ktxt = "Kadangi jūs neatvykote į sklypo, " + S2
+                ktxt = "Kadangi jūs neatvykote į sklypo," + S2
 
                 'Formuojamas kiekvienas fragmentas atskirame layoute
                 For Each KV As AcadObjektuValdymas.Kvietimas In kvietimai

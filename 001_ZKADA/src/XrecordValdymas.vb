@@ -471,6 +471,9 @@ Module XrecordValdymas
         Using t As Transaction = HostApplicationServices.WorkingDatabase.TransactionManager.StartTransaction()
             Dim entobjekt As Entity = t.GetObject(entid, OpenMode.ForRead)
             Dim extd As DBDictionary = Nothing
+            ' An entity without an extension dictionary has no rows; opening its null id throws
+            ' AutoCAD's own exception, which the SystemException below does not catch.
+            If entobjekt.ExtensionDictionary.IsNull Then Return
             Try
                 extd = t.GetObject(entobjekt.ExtensionDictionary, OpenMode.ForRead)
                 Dim numbers As Array = ExtDicEntryNumbers_ToArray_Sort(extd, DataTableName)

@@ -100,7 +100,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub Load()
             If Not File.Exists(SourceFileName) Then Throw New Exception(ErrorStatus.FileNotFound, SourceFileName)
             Try
-                Using img = System.Drawing.Image.FromFile(SourceFileName)
+                Using f = File.OpenRead(SourceFileName), img = System.Drawing.Image.FromStream(f)
                     Width = img.Width : Height = img.Height
                 End Using
             Catch ex As System.Exception

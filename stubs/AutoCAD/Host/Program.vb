@@ -4,6 +4,7 @@
 '   <lisp fn> args...    a [LispFunction], args as numbers or "text"; the result is printed
 '   PLINE                points until an empty line, c or close closes; on the current layer
 '   HATCH                selected boundary objects hatched as the HP* variables say
+'   -LAYER Make name     the layer made if missing and set current
 '   OPEN file | SAVE [file] | LIST | ZOOM (to extents) | QUIT
 '   NEW                  a new drawing; OPEN and NEW keep the drawings opened before open
 '   SWITCH [n]           lists the open drawings by number; with n, makes the n-th the active one
@@ -11,6 +12,9 @@
 ' Prompts read the next lines. While a form is open, lines starting with ! drive it:
 '   !set <control> <text>   !click <control>   !dblclick <control>   !select <control> <index>
 '   !check <control> <index> on|off   !key <control> <key>   !dump   !shot <file.png>   !close
+' A control is named by its name, a button also by its text, an unnamed control by its type
+' (TextBox, ComboBox#2 for the second one: the file name of a file dialog); !set on a folder
+' dialog's FolderBrowserTreeView selects that folder (one under HOME).
 Imports System.Collections.Concurrent
 Imports System.Drawing
 Imports System.Globalization
@@ -219,6 +223,7 @@ Module Program
             Case "HATCH", "-HATCH", "BHATCH" : HatchObjects()
             Case "LIST" : Session.ListDrawing(doc.Database, Console.Out)
             Case "ZOOM" : ZoomExtents(doc)
+            Case "-LAYER" : MakeLayer(doc.Database, rest)
             Case "NEW"
                 Session.OpenDocument(Session.NewDrawing(), "Drawing" & (AcadApp.DocumentManager.Count + 1) & ".dwg")
                 Console.WriteLine("New drawing " & AcadApp.DocumentManager.MdiActiveDocument.Name)
@@ -324,6 +329,23 @@ Module Program
         Return Convert.ToString(v, CultureInfo.InvariantCulture)
     End Function
 
+    ' AutoCAD's -LAYER with its Make option: the layer is made if missing and set current.
+    Private Sub MakeLayer(db As Database, rest As String)
+        Dim p = rest.Split({" "c}, 2, StringSplitOptions.RemoveEmptyEntries)
+        If p.Length < 2 OrElse Not p(0).StartsWith("M", StringComparison.OrdinalIgnoreCase) Then Console.WriteLine("-LAYER takes Make and a name.") : Return
+        Using tr = db.TransactionManager.StartTransaction()
+            Dim table = DirectCast(tr.GetObject(db.LayerTableId, OpenMode.ForWrite), LayerTable)
+            If Not table.Has(p(1)) Then
+                Dim rec As New LayerTableRecord With {.Name = p(1)}
+                table.Add(rec)
+                tr.AddNewlyCreatedDBObject(rec, True)
+            End If
+            db.Clayer = table(p(1))
+            tr.Commit()
+        End Using
+        Console.WriteLine("Current layer: " & p(1))
+    End Sub
+
     ' AutoCAD's ZOOM Extents: the view is centred on everything in model space.
     Private Sub ZoomExtents(doc As Autodesk.AutoCAD.ApplicationServices.Document)
         Dim lo = doc.Database.Extmin, hi = doc.Database.Extmax
@@ -415,14 +437,16 @@ Module Program
     Private Function Find(f As Form, name As String) As Object
         Dim flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
         Dim t = f.GetType()
+        ' Mono's IgnoreCase lookup folds only ASCII letters: a name such as ĮkeltiToolStripMenuItem2
+        ' is found by its exact spelling first.
         While t IsNot Nothing AndAlso t IsNot GetType(Form)
-            Dim p = t.GetProperty(name, flags Or BindingFlags.DeclaredOnly)
+            Dim p = If(t.GetProperty(name, (flags And Not BindingFlags.IgnoreCase) Or BindingFlags.DeclaredOnly), t.GetProperty(name, flags Or BindingFlags.DeclaredOnly))
             If p IsNot Nothing AndAlso p.GetIndexParameters().Length = 0 AndAlso GetType(System.ComponentModel.Component).IsAssignableFrom(p.PropertyType) Then
                 Dim v = p.GetValue(f)
                 If v IsNot Nothing Then Return v
             End If
             For Each fn In {name, "_" & name}
-                Dim fld = t.GetField(fn, flags Or BindingFlags.DeclaredOnly)
+                Dim fld = If(t.GetField(fn, (flags And Not BindingFlags.IgnoreCase) Or BindingFlags.DeclaredOnly), t.GetField(fn, flags Or BindingFlags.DeclaredOnly))
                 If fld IsNot Nothing AndAlso GetType(System.ComponentModel.Component).IsAssignableFrom(fld.FieldType) AndAlso fld.GetValue(f) IsNot Nothing Then Return fld.GetValue(f)
             Next
             t = t.BaseType
@@ -532,6 +556,12 @@ Module Program
     Private Sub Paint(f As Form, c As Control, bmp As Bitmap)
         Dim origin = f.PointToClient(c.PointToScreen(Point.Empty))
         If c.Width > 0 AndAlso c.Height > 0 Then c.DrawToBitmap(bmp, New Rectangle(origin, c.Size))
+        ' Mono paints a combo box without its text: the text is written over it.
+        If TypeOf c Is ComboBox AndAlso c.Text <> "" Then
+            Using g = Graphics.FromImage(bmp)
+                TextRenderer.DrawText(g, c.Text, c.Font, New Rectangle(origin.X + 3, origin.Y, c.Width - 20, c.Height), c.ForeColor, TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+            End Using
+        End If
         For i = c.Controls.Count - 1 To 0 Step -1
             If c.Controls(i).Visible Then Paint(f, c.Controls(i), bmp)
         Next
