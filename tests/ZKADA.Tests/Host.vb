@@ -55,7 +55,9 @@ Public Module Host
                                          "0 --schema", Quote(Path.Combine(Folder, "ZKada_DB2.sql")), "--create", Quote(db))) With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
         Dim server = Process.Start(info)
-        Dim port = server.StandardOutput.ReadLine().Split(":"c).Last()
+        Dim listening = server.StandardOutput.ReadLine()
+        If listening Is Nothing OrElse Not listening.StartsWith("listening on") Then Throw New InvalidOperationException("The SQL Server stand-in did not start: " & listening)
+        Dim port = listening.Split(":"c).Last()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
                                                            If Not server.HasExited Then server.Kill()
                                                            Directory.Delete(Home, True)
