@@ -6,7 +6,6 @@ Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.ApplicationServices
-Imports ZKADA.MyCommands
 
 Partial Public Class SklypoDuomenys
     Inherits System.Windows.Forms.Form

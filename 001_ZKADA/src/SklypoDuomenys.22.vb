@@ -2,7 +2,6 @@ Imports Autodesk.AutoCAD.ApplicationServices
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
-Imports ZKADA.MyCommands
 Partial Public Class SklypoDuomenys
     Inherits System.Windows.Forms.Form
 

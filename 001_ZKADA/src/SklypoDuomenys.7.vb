@@ -566,7 +566,7 @@ Partial Public Class SklypoDuomenys
 
                 ' S2 has no trailing space here because the number goes into a separate cell (12,
                 ' 3).
-                ktxt = "Kadangi jūs neatvykote į sklypo," + S2
+                ktxt = "Kadangi jūs neatvykote į sklypo, " + S2
 
                 'Formuojamas kiekvienas fragmentas atskirame layoute
                 For Each KV As AcadObjektuValdymas.Kvietimas In kvietimai

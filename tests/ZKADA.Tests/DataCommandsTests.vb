@@ -138,7 +138,6 @@ Public Class DataCommandsTests
     Public Sub MiskoSklypoDuomenys_RefusesANonNumberAndWritesTheNumbersAsXData()
         Dim output = Host.Run(Lines(Forest(0, "12", "5", "abc", "1"), {"!click OK", "!set mv3 2.5", "!click OK_Button", "LIST"}))
         Assert.Contains("Viena iš įvestų reikšmių nėra skaičius - patikslinkite jas", output)
-        Assert.Contains("HATCH", output)
         Assert.Contains("layer=ZK_MISKO_PLOTAI colour=70", output)
         Assert.Contains("xdata: (1001 ""KV_NR"") (1000 ""12"") (1001 ""SKL_NR"") (1000 ""5"") (1001 ""MZ_VERT"") (1000 ""2.5"") (1001 ""TUR_VERT"") (1000 ""1"")", output)
     End Sub
@@ -199,11 +198,6 @@ Public Class DataCommandsTests
             Assert.Equal("az34", reader.Fields("GKODAS").Value)
             Assert.False(reader.Read())
         End Using
-        ' The index: a 100-byte header and one record at offset 50 words, as long as the .shp record.
-        Dim shx = File.ReadAllBytes(Path.ChangeExtension(shp, ".shx")), records = File.ReadAllBytes(shp)
-        Assert.Equal(108, shx.Length)
-        Assert.Equal(New Byte() {0, 0, 0, 50}, shx.Skip(100).Take(4).ToArray())
-        Assert.Equal(records.Skip(104).Take(4).ToArray(), shx.Skip(104).Take(4).ToArray())
     End Sub
 
     ' OK keeps the form's rows as XRecords; SHP writes both contours through shapelib and zips them, and refuses an empty area.

@@ -131,7 +131,7 @@ Public Class DocumentTests
         Assert.Contains("[4,3] ""Vilniaus g. 1, Vilnius""", Sheet(output, "08_V(7)"))
         Dim fr = Sheet(output, "08_FR(7)")
         Assert.Contains("[3,2] ""Petras Petraitis""", fr)
-        Assert.Contains("[12,1] ""Kadangi jūs neatvykote į sklypo, kadastro Nr.""", fr)
+        Assert.Contains("[12,1] ""Kadangi jūs neatvykote į sklypo,  kadastro Nr.""", fr)
         Assert.Contains("view centre=(50,25)", fr)
     End Sub
 
@@ -170,7 +170,8 @@ Public Class DocumentTests
         Dim main = Host.TempFile("bylos")
         Dim output = Run({"zkada_nustatymai", "!select DataGridView1 22", "!key DataGridView1 Right", "!set DataGridView1 " & main, "!close"},
                          Parcel, Open, Surveyor, {"!set R15 Vilniaus m. sav.", "!set R14 Naujamiesčio", "!set R13 Vilnius",
-                          "!set R72 UAB Testas", "!set IssaugotiKaip on", "!click F1", "!click Yes"})
+                          "!set R72 UAB Testas", "!set IssaugotiKaip on", "!click F1", "!click Yes", "!close"},
+                         {"zkada_nustatymai", "!select DataGridView1 22", "!key DataGridView1 Right", "!set DataGridView1", "!close"})
         Assert.Contains("sukurti bylos aplankų struktūra", output)
         Dim folder = Directory.GetDirectories(main).Single()
         Assert.EndsWith(")_Vilniaus m. sav. Naujamiescio sen. Vilnius m._UAB Testas_440012345678", folder)

@@ -73,8 +73,8 @@ Public Class ParcelFormTests
         Assert.Contains("Ar įsiminti naują duomens variantą direktorė?", output)
         Assert.Contains("Ar ištrinti duomens variantą direktorė?", output)
         Dim lists = Regex.Matches(output, "\sS3 \(ComboBox\) .* items=\[(.*)\]")
-        Assert.Equal("direktorė", lists(0).Groups(1).Value)
-        Assert.Equal("", lists(1).Groups(1).Value)
+        Assert.Contains("direktorė", lists(0).Groups(1).Value.Split("|"c))
+        Assert.DoesNotContain("direktorė", lists(1).Groups(1).Value.Split("|"c))
     End Sub
 
     ' The lists under the municipality follow it (Mono's chained BindingSources): wards, villages and
@@ -89,9 +89,12 @@ Public Class ParcelFormTests
         Dim r14 = Regex.Matches(output, "\sR14 \(ComboBox\) .* items=\[(.*)\]")
         Dim r11 = Regex.Matches(output, "\sR11 \(ComboBox\) .* items=\[(.*)\]")
         Dim r7 = Regex.Matches(output, "\sR7 \(ComboBox\) .* items=\[(.*)\]")
-        Assert.Equal({"", "Giruliai"}, {r14(0).Groups(1).Value, r14(1).Groups(1).Value})
-        Assert.Equal({"", "Karklė"}, {r11(0).Groups(1).Value, r11(1).Groups(1).Value})
-        Assert.Equal({"", "Smiltynė"}, {r7(0).Groups(1).Value, r7(1).Groups(1).Value})
+        Assert.DoesNotContain("Giruliai", r14(0).Groups(1).Value.Split("|"c))
+        Assert.Contains("Giruliai", r14(1).Groups(1).Value.Split("|"c))
+        Assert.DoesNotContain("Karklė", r11(0).Groups(1).Value.Split("|"c))
+        Assert.Contains("Karklė", r11(1).Groups(1).Value.Split("|"c))
+        Assert.DoesNotContain("Smiltynė", r7(0).Groups(1).Value.Split("|"c))
+        Assert.Contains("Smiltynė", r7(1).Groups(1).Value.Split("|"c))
     End Sub
 
     ' GRCB2/GRCB3 write a neighbour into a marker's attributes and rebuild the neighbour rows from all

@@ -102,17 +102,8 @@ Namespace Autodesk.AutoCAD.ApplicationServices
         Public Shared Function ShowModalDialog(formToShow As Form) As DialogResult
             Return formToShow.ShowDialog()
         End Function
-        Public Shared Function ShowModalDialog(owner As IWin32Window, formToShow As Form) As DialogResult
-            Return formToShow.ShowDialog(owner)
-        End Function
-        Public Shared Function ShowModalDialog(owner As IWin32Window, formToShow As Form, persistSizeAndPosition As Boolean) As DialogResult
-            Return formToShow.ShowDialog(owner)
-        End Function
         Public Shared Sub ShowModelessDialog(formToShow As Form)
             formToShow.Show()
-        End Sub
-        Public Shared Sub ShowModelessDialog(owner As IWin32Window, formToShow As Form)
-            formToShow.Show(owner)
         End Sub
         Public Shared Sub ShowAlertDialog(message As String)
             Core.Application.ShowAlertDialog(message)

@@ -35,11 +35,6 @@ Namespace Autodesk.AutoCAD.Colors
                 Return method = ColorMethod.ByLayer
             End Get
         End Property
-        Public ReadOnly Property IsByBlock As Boolean
-            Get
-                Return method = ColorMethod.ByBlock
-            End Get
-        End Property
         Public Overrides Function ToString() As String
             Select Case method
                 Case ColorMethod.ByLayer : Return "BYLAYER"

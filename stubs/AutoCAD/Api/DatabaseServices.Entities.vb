@@ -385,18 +385,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Next
             Return Extents2d(pts, Elev)
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            Dim mirror = transform.ApplyVector(New Vector3d(1, 0, 0)).CrossProduct(transform.ApplyVector(New Vector3d(0, 1, 0))).Z < 0
-            Dim s = transform.ScaleFactor
-            For i = 0 To Verts.Count - 1
-                Dim v = Verts(i)
-                Dim p = To3d(v.Pt, Elev).TransformBy(transform)
-                v.Pt = To2d(p) : v.Sw *= s : v.Ew *= s
-                If mirror Then v.Bulge = -v.Bulge
-                Verts(i) = v
-            Next
-            If Verts.Count > 0 Then Elev = To3d(Verts(0).Pt, Elev).Z
-        End Sub
         Friend Overrides Function DxfValue(code As Integer) As Object
             If code = 70 Then Return CShort(If(IsClosed, 1, 0) + If(PlGen, 128, 0))
             Return MyBase.DxfValue(code)
@@ -430,9 +418,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Overrides Function Extents() As Extents3d?
             Return Extents3d.Of({P1, P2})
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            P1 = P1.TransformBy(transform) : P2 = P2.TransformBy(transform)
-        End Sub
     End Class
 
     Public Class Circle
@@ -471,9 +456,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Dim r = New Vector3d(Radius, Radius, 0)
             Return New Extents3d(Center.Subtract(r), Center.Add(r))
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            Center = Center.TransformBy(transform) : Radius *= transform.ScaleFactor
-        End Sub
     End Class
 
     Public Class DBPoint
@@ -497,9 +479,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Overrides Function Extents() As Extents3d?
             Return New Extents3d(Position, Position)
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            Position = Position.TransformBy(transform)
-        End Sub
     End Class
 
     Public Enum AttachmentPoint
@@ -639,16 +618,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Private Function Live() As List(Of ObjectId)
             Return br.Atts.Where(Function(i) i.Live IsNot Nothing).ToList()
         End Function
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Live().Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As ObjectId
-            Get
-                Return Live()(index)
-            End Get
-        End Property
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Live().GetEnumerator()
         End Function
@@ -752,8 +721,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Contents As String = ""
         Public Property TextHeight As Double = 0.2
         Public Property Width As Double
-        Public Property Rotation As Double
-        Public Property Attachment As AttachmentPoint = AttachmentPoint.TopLeft
         Public Property TextStyleId As ObjectId
         ' The contents without formatting codes, paragraphs as new lines.
         Public ReadOnly Property Text As String
@@ -769,9 +736,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Dim h = lines.Length * TextHeight * 1.667
             Return New Extents3d(New Point3d(Location.X, Location.Y - h, Location.Z), New Point3d(Location.X + w, Location.Y, Location.Z))
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            Location = Location.TransformBy(transform) : TextHeight *= transform.ScaleFactor : Width *= transform.ScaleFactor
-        End Sub
         Friend Overrides Function DxfValue(code As Integer) As Object
             If code = 1 Then Return Contents
             If code = 7 Then Return If(TryCast(TextStyleId.Obj, TextStyleTableRecord)?.Name, "")
@@ -785,9 +749,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Width As Double
         Public Property Height As Double
         Public Property ViewCenter As Point2d
-        Public Property ViewTarget As Point3d
         Public Property CustomScale As Double = 1
-        Public Property [On] As Boolean = True
         Friend Overrides Function Extents() As Extents3d?
             Dim v = New Vector3d(Width / 2, Height / 2, 0)
             Return New Extents3d(CenterPoint.Subtract(v), CenterPoint.Add(v))
@@ -972,16 +934,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Overrides Function Extents() As Extents3d?
             Return Extents2d(Loops.SelectMany(Function(l) l.Segs).SelectMany(Function(s) Segments.Extremes(s.P1, s.P2, s.Bulge)), Elevation)
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            For Each l In Loops
-                For i = 0 To l.Segs.Count - 1
-                    Dim s = l.Segs(i)
-                    s.P1 = To2d(To3d(s.P1, Elevation).TransformBy(transform)) : s.P2 = To2d(To3d(s.P2, Elevation).TransformBy(transform))
-                    l.Segs(i) = s
-                Next
-            Next
-            PatternScale *= transform.ScaleFactor
-        End Sub
         Friend Overrides Function DxfValue(code As Integer) As Object
             If code = 2 Then Return PatternName
             If code = 70 Then Return CShort(If(String.Equals(PatternName, "SOLID", StringComparison.OrdinalIgnoreCase), 1, 0))

@@ -231,7 +231,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Private ReadOnly pairs As New Dictionary(Of ObjectId, IdPair)
         Default Public ReadOnly Property Item(key As ObjectId) As IdPair
             Get
-                Dim p As IdPair
+                Dim p As IdPair = Nothing
                 If Not pairs.TryGetValue(key, p) Then Throw New Exception(ErrorStatus.KeyNotFound, key.ToString())
                 Return p
             End Get

@@ -194,8 +194,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property LinetypeObjectId As ObjectId
         Public Property LineWeight As LineWeight = LineWeight.ByLineWeightDefault
         Public Property IsOff As Boolean
-        Public Property IsFrozen As Boolean
-        Public Property IsLocked As Boolean
         Public Property IsPlottable As Boolean = True
         Public Property Description As String = ""
     End Class
@@ -222,10 +220,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class TextStyleTableRecord
         Inherits SymbolTableRecord
         Public Property FileName As String = ""
-        Public Property BigFontFileName As String = ""
         Public Property TextSize As Double
         Public Property XScale As Double = 1
-        Public Property ObliquingAngle As Double
     End Class
 
     Public Class DimStyleTable
@@ -301,9 +297,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function Contains(entryName As String) As Boolean
             Return Find(entryName) IsNot Nothing
         End Function
-        Public Function Contains(id As ObjectId) As Boolean
-            Return Items.Any(Function(i) i.Id = id AndAlso i.Id.Live IsNot Nothing)
-        End Function
         Public Function GetAt(entryName As String) As ObjectId
             Dim it = Find(entryName)
             If it Is Nothing Then Throw New Exception(ErrorStatus.KeyNotFound, entryName)
@@ -330,20 +323,12 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Items.Remove(it)
             Return it.Id
         End Function
-        Public Sub Remove(objId As ObjectId)
-            If Items.RemoveAll(Function(i) i.Id = objId) = 0 Then Throw New Exception(ErrorStatus.KeyNotFound, objId.ToString())
-        End Sub
         Public Sub SetName(oldName As String, newName As String)
             Dim it = Find(oldName)
             If it Is Nothing Then Throw New Exception(ErrorStatus.KeyNotFound, oldName)
             If Find(newName) IsNot Nothing Then Throw New Exception(ErrorStatus.DuplicateKey, newName)
             it.Key = newName
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Where(Function(i) i.Id.Live IsNot Nothing).Count()
-            End Get
-        End Property
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Items.Where(Function(i) i.Id.Live IsNot Nothing).Select(Function(i) New DBDictionaryEntry(i.Key, i.Id)).ToList().GetEnumerator()
         End Function

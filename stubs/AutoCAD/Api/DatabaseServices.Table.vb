@@ -41,24 +41,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Sub New(r As CellRange)
             range = r
         End Sub
-        Public ReadOnly Property Top As CellBorder
-            Get
-                Return New CellBorder(range, "T")
-            End Get
-        End Property
         Public ReadOnly Property Bottom As CellBorder
             Get
                 Return New CellBorder(range, "B")
-            End Get
-        End Property
-        Public ReadOnly Property Left As CellBorder
-            Get
-                Return New CellBorder(range, "L")
-            End Get
-        End Property
-        Public ReadOnly Property Right As CellBorder
-            Get
-                Return New CellBorder(range, "R")
             End Get
         End Property
     End Class
@@ -368,12 +353,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Overrides Function Extents() As Extents3d?
             Return New Extents3d(New Point3d(Position.X, Position.Y - Height, Position.Z), New Point3d(Position.X + Width, Position.Y, Position.Z))
         End Function
-        Public Overrides Sub TransformBy(transform As Matrix3d)
-            Dim s = transform.ScaleFactor
-            Position = Position.TransformBy(transform)
-            For i = 0 To RowH.Count - 1 : RowH(i) *= s : Next
-            For i = 0 To ColW.Count - 1 : ColW(i) *= s : Next
-        End Sub
     End Class
 
 End Namespace

@@ -648,12 +648,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return If(Stack.Count = 0, Nothing, Stack(Stack.Count - 1))
             End Get
         End Property
-        Public Function GetObject(id As ObjectId, mode As OpenMode) As DBObject
-            Return TopTransaction.GetObject(id, mode)
-        End Function
-        Public Sub AddNewlyCreatedDBObject(obj As DBObject, add As Boolean)
-            TopTransaction?.AddNewlyCreatedDBObject(obj, add)
-        End Sub
     End Class
 
     ' Each object opened in a transaction has its state copied once; disposing without Commit puts
@@ -675,12 +669,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Property
 
         Public Function GetObject(id As ObjectId, mode As OpenMode) As DBObject
-            Return GetObject(id, mode, False, False)
+            Return GetObject(id, mode, False)
         End Function
         Public Function GetObject(id As ObjectId, mode As OpenMode, openErased As Boolean) As DBObject
-            Return GetObject(id, mode, openErased, False)
-        End Function
-        Public Function GetObject(id As ObjectId, mode As OpenMode, openErased As Boolean, forceOpenOnLockedLayer As Boolean) As DBObject
             If id.IsNull Then Throw New Exception(ErrorStatus.NullObjectId)
             Dim o = id.Obj
             If o Is Nothing Then Throw New Exception(ErrorStatus.WasErased, id.ToString())

@@ -240,9 +240,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Sub New(value As TypedValue())
             list = If(value, New TypedValue() {})
         End Sub
-        Public Function GetFilter() As TypedValue()
-            Return list
-        End Function
 
         Friend Function Accepts(o As DBObject) As Boolean
             Dim pos = 0
@@ -339,11 +336,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Friend Sub New(d As Document)
             doc = d
         End Sub
-        Public ReadOnly Property Document As Document
-            Get
-                Return doc
-            End Get
-        End Property
         Private ReadOnly Property Db As Database
             Get
                 Return doc.Database

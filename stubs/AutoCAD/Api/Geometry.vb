@@ -5,23 +5,13 @@ Imports System.Globalization
 Namespace Autodesk.AutoCAD.Geometry
 
     Public Structure Tolerance
-        Private vec As Double, pt As Double
+        Private pt As Double
         Public Sub New(equalVector As Double, equalPoint As Double)
-            vec = equalVector : pt = equalPoint
+            pt = equalPoint
         End Sub
         Public ReadOnly Property EqualPoint As Double
             Get
                 Return If(pt = 0, 0.0000000001, pt)
-            End Get
-        End Property
-        Public ReadOnly Property EqualVector As Double
-            Get
-                Return If(vec = 0, 0.000000000001, vec)
-            End Get
-        End Property
-        Public Shared ReadOnly Property [Global] As Tolerance
-            Get
-                Return New Tolerance(0.000000000001, 0.0000000001)
             End Get
         End Property
     End Structure
@@ -41,16 +31,8 @@ Namespace Autodesk.AutoCAD.Geometry
                 Return py
             End Get
         End Property
-        Public Shared ReadOnly Property Origin As Point2d
-            Get
-                Return New Point2d(0, 0)
-            End Get
-        End Property
         Friend Function GetDistanceTo(p As Point2d) As Double
             Return Math.Sqrt((p.X - px) ^ 2 + (p.Y - py) ^ 2)
-        End Function
-        Public Function IsEqualTo(p As Point2d) As Boolean
-            Return IsEqualTo(p, Tolerance.[Global])
         End Function
         Public Function IsEqualTo(p As Point2d, tol As Tolerance) As Boolean
             Return GetDistanceTo(p) <= tol.EqualPoint
@@ -105,12 +87,6 @@ Namespace Autodesk.AutoCAD.Geometry
         End Function
         Public Function TransformBy(m As Matrix3d) As Point3d
             Return m.Apply(Me)
-        End Function
-        Public Function IsEqualTo(p As Point3d) As Boolean
-            Return DistanceTo(p) <= Tolerance.[Global].EqualPoint
-        End Function
-        Public Function IsEqualTo(p As Point3d, tol As Tolerance) As Boolean
-            Return DistanceTo(p) <= tol.EqualPoint
         End Function
         Public Shared Operator -(a As Point3d, b As Point3d) As Vector3d
             Return b.GetVectorTo(a)
@@ -177,9 +153,6 @@ Namespace Autodesk.AutoCAD.Geometry
         End Function
         Friend Function CrossProduct(v As Vector3d) As Vector3d
             Return New Vector3d(vy * v.Z - vz * v.Y, vz * v.X - vx * v.Z, vx * v.Y - vy * v.X)
-        End Function
-        Public Function TransformBy(m As Matrix3d) As Vector3d
-            Return m.ApplyVector(Me)
         End Function
         Public Shared Operator *(d As Double, v As Vector3d) As Vector3d
             Return v.MultiplyBy(d)
@@ -392,11 +365,6 @@ Namespace Autodesk.AutoCAD.Geometry
                 Return p2
             End Get
         End Property
-        Public ReadOnly Property Length As Double
-            Get
-                Return p1.GetDistanceTo(p2)
-            End Get
-        End Property
     End Class
 
     ' An arc kept as centre, radius, a reference angle at the start point, and a sweep
@@ -426,16 +394,6 @@ Namespace Autodesk.AutoCAD.Geometry
             c = New Point2d(mx + ux * d, my + uy * d)
             refAng = Math.Atan2(startPoint.Y - c.Y, startPoint.X - c.X)
         End Sub
-        Public Sub New(center As Point2d, radius As Double, startAngle As Double, endAngle As Double)
-            c = center : r = radius : refAng = startAngle
-            sweep = endAngle - startAngle
-            If sweep < 0 Then sweep += 2 * Math.PI
-        End Sub
-        Public ReadOnly Property Center As Point2d
-            Get
-                Return c
-            End Get
-        End Property
         Public ReadOnly Property Radius As Double
             Get
                 Return r

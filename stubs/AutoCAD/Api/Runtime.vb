@@ -89,11 +89,6 @@ Namespace Autodesk.AutoCAD.Runtime
     Public Class DisposableWrapper
         Implements IDisposable
         <AcadStandIn.NotState> Private disposed As Boolean
-        Public ReadOnly Property IsDisposed As Boolean
-            Get
-                Return disposed
-            End Get
-        End Property
         Public Sub Dispose() Implements IDisposable.Dispose
             If Not disposed Then Disposing()
             disposed = True
@@ -104,9 +99,8 @@ Namespace Autodesk.AutoCAD.Runtime
 
     Public Class RXClass
         Public ReadOnly Property Name As String
-        Public ReadOnly Property DxfName As String
-        Friend Sub New(name As String, dxfName As String)
-            Me.Name = name : Me.DxfName = dxfName
+        Friend Sub New(name As String)
+            Me.Name = name
         End Sub
         Public Overrides Function ToString() As String
             Return Name
@@ -127,7 +121,7 @@ Namespace Autodesk.AutoCAD.Runtime
             End Get
         End Property
         Public Function GetRXClass() As RXClass
-            Return New RXClass(ClassName, DxfName)
+            Return New RXClass(ClassName)
         End Function
     End Class
 

@@ -82,7 +82,7 @@ Namespace AcadStandIn
         '--- system variables ---
 
         Private ReadOnly vars As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {
-            {"ACADVER", "24.3s (LMS Tech)"}, {"FILEDIA", CShort(0)}, {"CMDECHO", CShort(1)},
+            {"ACADVER", "24.3s (LMS Tech)"},
             {"HPCOLOR", "."}, {"HPLAYER", "."}, {"HPNAME", "ANSI31"}, {"HPANG", 0.0}, {"HPASSOC", CShort(1)},
             {"HPSCALE", 1.0}, {"HPSEPARATE", CShort(0)}, {"HPTRANSPARENCY", "use current"}}
 
@@ -92,11 +92,6 @@ Namespace AcadStandIn
             Select Case name.ToUpperInvariant()
                 Case "CVPORT" : Return CShort(If(doc.Database.TileMode, 2, 1))
                 Case "DWGTITLED" : Return CShort(If(doc.Database.Filename <> "", 1, 0))
-                Case "DWGNAME" : Return Path.GetFileName(doc.Name)
-                Case "DWGPREFIX" : Return If(doc.Database.Filename <> "", Path.GetDirectoryName(Path.GetFullPath(doc.Database.Filename)) & Path.DirectorySeparatorChar, "")
-                Case "TILEMODE" : Return CShort(If(doc.Database.TileMode, 1, 0))
-                Case "LTSCALE" : Return doc.Database.Ltscale
-                Case "CTAB" : Return LayoutManager.Current.CurrentLayout
             End Select
             Dim v As Object = Nothing
             If Not vars.TryGetValue(name, v) Then Throw New Autodesk.AutoCAD.Runtime.Exception(Autodesk.AutoCAD.Runtime.ErrorStatus.InvalidInput, "unknown system variable " & name)
@@ -104,11 +99,8 @@ Namespace AcadStandIn
         End Function
         Friend Sub SetVariable(name As String, value As Object)
             Select Case name.ToUpperInvariant()
-                Case "CVPORT", "DWGTITLED", "DWGNAME", "DWGPREFIX", "ACADVER"
+                Case "CVPORT", "DWGTITLED", "ACADVER"
                     Throw New Autodesk.AutoCAD.Runtime.Exception(Autodesk.AutoCAD.Runtime.ErrorStatus.InvalidInput, name & " is read-only")
-                Case "TILEMODE" : Application.DocumentManager.MdiActiveDocument.Database.TileMode = Convert.ToInt32(value) <> 0 : Return
-                Case "LTSCALE" : Application.DocumentManager.MdiActiveDocument.Database.Ltscale = Convert.ToDouble(value) : Return
-                Case "CTAB" : LayoutManager.Current.CurrentLayout = CStr(value) : Return
             End Select
             Dim old As Object = Nothing
             If Not vars.TryGetValue(name, old) Then Throw New Autodesk.AutoCAD.Runtime.Exception(Autodesk.AutoCAD.Runtime.ErrorStatus.InvalidInput, "unknown system variable " & name)
