@@ -53,6 +53,7 @@ Partial Public Class MyCommands
                                         blah = False
                                     End If
                                 Next
+                                If Not blah Then Exit For
                             End If
                         Next
                     End Using

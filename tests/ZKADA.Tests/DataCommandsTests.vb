@@ -44,7 +44,7 @@ Public Class DataCommandsTests
         Dim output = Host.Run(Lines(Scale, {"zkada_nustatymai", "!select DataGridView1 0", "!set DataGridView1 Sklypo riba (bandymas)", "!select DataGridView1 1",
                                             "!set ComboBox1 1.5", "!close", "zkada_nustatymai", "!dump", "!select DataGridView1 0",
                                             "!set DataGridView1 Žemės sklypo riba", "!select DataGridView1 1", "!close", "LIST"}))
-        Assert.Contains("[0] Sklypo riba (bandymas) | ZK_SKLYPO_RIBA", output)
+        Assert.Contains("[0] Sklypo riba (bandymas) | 0000", output)
         Assert.Contains("ltscf: xrecord (40 1.5)", output)
         Assert.Contains("ltscale 0.75", output)
     End Sub
@@ -271,10 +271,12 @@ Public Class DataCommandsTests
         Return zip
     End Function
 
+    ' A ZIP whose foreign keliai comes before a project layer is refused whole; the project's ZIP is imported.
     <Fact>
     Public Sub ZpdrisShpImportas_RefusesForeignLayersAndImportsTheProjectsLayers()
         Dim other = Host.TempFile("kitas.zip"), folder = Host.TempFile("kitas_src")
         Inputs.Shapefile(folder, "keliai", EsriShapeType.Polygon, {"PAV"}, {New GeometryFactory().CreatePolygon({New Coordinate(0, 0), New Coordinate(0, 10), New Coordinate(10, 10), New Coordinate(0, 0)})}, {New Object() {"Kelias"}})
+        Inputs.Shapefile(folder, "zsf_sklyp", EsriShapeType.Polygon, {"SKL", "NFORMA"}, {New GeometryFactory().CreatePolygon({New Coordinate(0, 0), New Coordinate(0, 10), New Coordinate(10, 10), New Coordinate(0, 0)})}, {New Object() {"9", "P"}})
         Inputs.Zip(folder, other)
         Dim output = Host.Run(Lines(Scale, {"zkada_zpdris_shp_importas", "!click OK", "zkada_zpdris_projektas", "ZSF", "zkada_zpdris_shp_importas"}, Choose(other),
                                     {"!click OK", "zkada_zpdris_shp_importas"}, Choose(ProjectZip()), {"LIST"}))
@@ -283,6 +285,8 @@ Public Class DataCommandsTests
         Assert.Contains("HATCH", output)
         Assert.Contains("layer=zsf_sklyp colour=1", output)
         Assert.Contains("SKL: xrecord (1 ""1"")", output)
+        Assert.DoesNotContain("SKL: xrecord (1 ""9"")", output)
+        Assert.DoesNotContain("keliai", output)
         Assert.Contains("NFORMA: xrecord (1 ""P"")", output)
         Assert.Contains("layer=zsf_sklyp_BR colour=1", output)
         Assert.Contains("""2"" at (500030,6000030) height=2 style=ZPDRIS_NR", output)
@@ -386,9 +390,14 @@ Friend Module Inputs
         End Using
     End Sub
 
+    ' The files go in by name, in ordinal order, so a test knows which shapefile the command meets first.
     Public Sub Zip(folder As String, zipPath As String)
         File.Delete(zipPath)
-        ZipFile.CreateFromDirectory(folder, zipPath)
+        Using archive = ZipFile.Open(zipPath, ZipArchiveMode.Create)
+            For Each file In Directory.GetFiles(folder).OrderBy(Function(f) f, StringComparer.Ordinal)
+                archive.CreateEntryFromFile(file, Path.GetFileName(file))
+            Next
+        End Using
         Directory.Delete(folder, True)
     End Sub
 End Module

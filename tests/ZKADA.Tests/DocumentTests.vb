@@ -149,7 +149,7 @@ Public Class DocumentTests
         Assert.Contains("[12,0] ""Kita""", Sheet(output, "09_NV12"))
     End Sub
 
-    ' GEOMAT puts the data blocks and the coordinate texts into model space; "Šalinti" removes them
+    ' GEOMAT puts the data blocks and the coordinate texts into model space; "Šalinti" removes both
     ' (the boundary is then picked among all objects, the newest being GEOMAT's).
     <Fact>
     Public Sub F12_InsertsAndRemovesTheDataForGeoMatininkas()
@@ -162,6 +162,7 @@ Public Class DocumentTests
         Assert.Matches("TEXT \w+ .*""3"" at", parts(1))
         Assert.Contains("Duomenys 'GeoMatininkui' sėkmingai pašalinti", parts(1))
         Assert.DoesNotContain("block=DUOMENYS", parts(2))
+        Assert.DoesNotMatch("(?m)^\s*TEXT ", parts(2))
     End Sub
 
     ' F1 keeps the data and saves the drawing into a new case folder under the main folder.

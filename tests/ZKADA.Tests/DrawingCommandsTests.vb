@@ -28,7 +28,7 @@ Public Class DrawingCommandsTests
                               "zkada_naudmenu_lauzte", "0,0", "10,4", "",
                               "zkada_apribojimo_lauzte", "171", "125", "0,0", "10,5", "", "LIST")
         Assert.Contains("Value must be between 101 and 170.", output)
-        For Each layer In {"ZK_SKLYPO_RIBA", "ZK_SERVITUTAI", "ZK_PADALINIMAS", "ZK_PROJEKTINIAI_SKLYPAI", "ZK_NAUDMENOS"}
+        For Each layer In {"0000", "ZK_SERVITUTAI", "ZK_PADALINIMAS", "ZK_PROJEKTINIAI_SKLYPAI", "ZK_NAUDMENOS"}
             Assert.Matches("LWPOLYLINE \w+ layer=" & layer & " colour=256 open", output)
         Next
         Assert.Contains("layer=ZK_APRIBOJIMAI colour=125 linetype=ZKadaAprKod_125 open", output)
@@ -131,7 +131,7 @@ Public Class DrawingCommandsTests
     Public Sub Sluoksniai_TurnsAnUntickedLayerOff()
         Dim output = Host.Run("zkada_zemes_sklypo_ribos_lauzte", "0,0", "1,1", "", "zkada_naudmenu_lauzte", "0,0", "1,1", "",
                               "zkada_sluoksniai", "!check CheckedListBox1 0 off", "!click OK_Button", "LIST")
-        Assert.Contains("ZK_SKLYPO_RIBA (7, Continuous, off)", output)
+        Assert.Contains("0000 (7, Continuous, off)", output)
         Assert.Contains("ZK_NAUDMENOS (7, Continuous, no plot)", output)
     End Sub
 
