@@ -275,8 +275,9 @@ Public Class DataCommandsTests
     <Fact>
     Public Sub ZpdrisShpImportas_RefusesForeignLayersAndImportsTheProjectsLayers()
         Dim other = Host.TempFile("kitas.zip"), folder = Host.TempFile("kitas_src")
-        Inputs.Shapefile(folder, "keliai", EsriShapeType.Polygon, {"PAV"}, {New GeometryFactory().CreatePolygon({New Coordinate(0, 0), New Coordinate(0, 10), New Coordinate(10, 10), New Coordinate(0, 0)})}, {New Object() {"Kelias"}})
-        Inputs.Shapefile(folder, "zsf_sklyp", EsriShapeType.Polygon, {"SKL", "NFORMA"}, {New GeometryFactory().CreatePolygon({New Coordinate(0, 0), New Coordinate(0, 10), New Coordinate(10, 10), New Coordinate(0, 0)})}, {New Object() {"9", "P"}})
+        Dim triangle = New GeometryFactory().CreatePolygon({New Coordinate(0, 0), New Coordinate(0, 10), New Coordinate(10, 10), New Coordinate(0, 0)})
+        Inputs.Shapefile(folder, "keliai", EsriShapeType.Polygon, {"PAV"}, {triangle}, {New Object() {"Kelias"}})
+        Inputs.Shapefile(folder, "zsf_sklyp", EsriShapeType.Polygon, {"SKL", "NFORMA"}, {triangle}, {New Object() {"9", "P"}})
         Inputs.Zip(folder, other)
         Dim output = Host.Run(Lines(Scale, {"zkada_zpdris_shp_importas", "!click OK", "zkada_zpdris_projektas", "ZSF", "zkada_zpdris_shp_importas"}, Choose(other),
                                     {"!click OK", "zkada_zpdris_shp_importas"}, Choose(ProjectZip()), {"LIST"}))
