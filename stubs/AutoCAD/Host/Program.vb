@@ -174,7 +174,8 @@ Module Program
         Dim l As String = Nothing
         ' The line runs from the form's message queue, not inside this Tick: a message box or form
         ' that it opens gets ticks of its own (a timer does not fire again inside its own Tick).
-        If typed.TryPeek(l) AndAlso l.StartsWith("!") AndAlso typed.TryDequeue(l) AndAlso TopForm() IsNot Nothing Then
+        ' It waits for a modal form: a modeless notice still up (the start notice) does not take it.
+        If typed.TryPeek(l) AndAlso l.StartsWith("!") AndAlso If(TopForm()?.Modal, False) AndAlso typed.TryDequeue(l) Then
             posted = True
             TopForm().BeginInvoke(New Action(Sub()
                                                  posted = False
@@ -428,7 +429,7 @@ Module Program
 
     Private Function TopForm() As Form
         Dim forms = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
-        Return forms.LastOrDefault()
+        Return If(forms.LastOrDefault(Function(f) f.Modal), forms.LastOrDefault())
     End Function
 
     ' A control, menu item or other part of the form by its name (the form's own fields first,
