@@ -225,7 +225,7 @@ Partial Module AcadObjektuValdymas
                                 ' Everything after the first character is read as the number.
                                 ' With num = 5, S5 is erased, S6 becomes S5 and S7 becomes S6,
                                 ' while S1 to S4 stay. A suffix Val cannot read counts as 0.
-                                num1 = Right(Tident, Len(Tident) - 1)
+                                num1 = Mid(Tident, 2)
                                 If Val(num1) > num Then
                                     ' Opened for read and upgraded only when the text changes,
                                     ' so references that are not touched are not marked as
