@@ -42,12 +42,10 @@ Partial Module AcadObjektuValdymas
                 If eiles_nr > 1 Then LentelesTaskas = LentelesTaskas.Add(New Vector3d(0, -2, 0))
 
                 Lenta_insert_blkref("ZemesSklypoKadastroDuomenys6_P1", lentaKoncas, row, LentelesTaskas, 1, CurrentSpaceID, matomas)
-                Lenta_insert_blkref("ZemesSklypoKadastroDuomenys6_P1", lentaKoncas, row, LentelesTaskas, 1, CurrentSpaceID, matomas)
             Next
         Else
             ' With no items, the block is inserted with empty keys and values, giving a blank
             ' table.
-            insert_blkref("ZemesSklypoKadastroDuomenys6_P1", "", "", LentelesTaskas, 1, CurrentSpaceID, matomas)
             insert_blkref("ZemesSklypoKadastroDuomenys6_P1", "", "", LentelesTaskas, 1, CurrentSpaceID, matomas)
         End If
     End Sub
