@@ -21,9 +21,9 @@ Partial Module AcadObjektuValdymas
 
         If Radius > 0 Then
             ' This is the angle of a chord whose furthest gap from the arc equals tiksl. For
-            ' example, Radius 10 and tiksl 0.1 give 2·Acos(0.99) ≈ 0.2831 rad. tiksl must stay
-            ' between 0 and 2·Radius so the Acos argument stays within -1..1.
-            PointBulgeHex = 2 * Math.Acos((Radius - tiksl) / Radius)
+            ' example, Radius 10 and tiksl 0.1 give 2·Acos(0.99) ≈ 0.2831 rad. A tiksl
+            ' above 2·Radius is limited to a half turn, so the Acos argument stays within -1..1.
+            PointBulgeHex = 2 * Math.Acos(Math.Max(-1.0, (Radius - tiksl) / Radius))
             Dim EndAngle As Double = arc.EndAngle
             ' The count is based on EndAngle alone. With EndAngle 1.5708 and a step of 0.2831, the
             ' ratio is 5.549, so Fix gives 5 whole steps.
@@ -55,12 +55,12 @@ Partial Module AcadObjektuValdymas
         Using myT As Transaction = db.TransactionManager.StartTransaction
             Using currView As ViewTableRecord = ThisDrawing.Editor.GetCurrentView
                 Dim t As Matrix3d = New Matrix3d
-                t = Matrix3d.Rotation(-currView.ViewTwist, currView.ViewDirection, currView.Target)
+                t = Matrix3d.PlaneToWorld(currView.ViewDirection)
                 t = Matrix3d.Displacement(currView.Target - Point3d.Origin) * t
                 ' The matrices apply right to left. The view plane is mapped to world by
                 ' ViewDirection, then moved to Target, then rotated back by ViewTwist around the
                 ' view direction.
-                t = Matrix3d.PlaneToWorld(currView.ViewDirection) * t
+                t = Matrix3d.Rotation(-currView.ViewTwist, currView.ViewDirection, currView.Target) * t
 
                 ' CenterPoint is a 2D point in the view plane, so Z is 0 before the transform.
                 ScreenCenterPointWCS = New Point3d(currView.CenterPoint.X, currView.CenterPoint.Y, 0)
