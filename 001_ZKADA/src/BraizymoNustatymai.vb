@@ -21,7 +21,7 @@ Public Class BraizymoNustatymai
     ''' Load, saves the ratio and rescales the open drawing.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox1.TextChanged
-        If IsNumeric(ComboBox1.Text) Then
+        If IsNumeric(ComboBox1.Text) AndAlso CSng(ComboBox1.Text) > 0 Then
             Dim KoefMast As Single = ComboBox1.Text
             XrecordValdymas.SaveLTscaleKoef(KoefMast)
             ' Line-type scale is the ratio times MyCommands.mast, e.g. 1.5 × 2 = 3.
