@@ -597,6 +597,8 @@ Module funkcijos
         BlogasTxt = BlogasTxt.Replace("Ń", "č")
         BlogasTxt = BlogasTxt.Replace("¶", "Č")
         BlogasTxt = BlogasTxt.Replace("Ņ", "ę")
+        BlogasTxt = BlogasTxt.Replace("Ų", "ž")
+        BlogasTxt = BlogasTxt.Replace("Ę", "Ų")
         BlogasTxt = BlogasTxt.Replace("·", "Ę")
         BlogasTxt = BlogasTxt.Replace("Ó", "ė")
         BlogasTxt = BlogasTxt.Replace("ø", "Ė")
@@ -607,8 +609,6 @@ Module funkcijos
         BlogasTxt = BlogasTxt.Replace("×", "ū")
         BlogasTxt = BlogasTxt.Replace("Ē", "Ū")
         BlogasTxt = BlogasTxt.Replace("Ö", "ų")
-        BlogasTxt = BlogasTxt.Replace("Ę", "Ų")
-        BlogasTxt = BlogasTxt.Replace("Ų", "ž")
         BlogasTxt = BlogasTxt.Replace("Ļ", "Ž")
         Return (BlogasTxt)
     End Function
