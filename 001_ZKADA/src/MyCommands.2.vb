@@ -435,6 +435,7 @@ Partial Public Class MyCommands
 
         Else
             MsgBox("Parodytas objektas negali būti žemės sklypo ribos laužtė (nėra uždaroji arba ne tame sluoksnyje)!", vbOKOnly, "Klaida!")
+            Exit Sub
         End If
 
         ' tinka_ne is still True when the selection was not OK or nothing was processed.
