@@ -89,6 +89,7 @@ Partial Public Class MyCommands
             kor_pav_bl_pagal_kodas.Keywords.Add("PosūkioTaškas")
             kor_pav_bl_pagal_kodas.AllowNone = False
             Dim rez_kor_pav_bl = doc.Editor.GetKeywords(kor_pav_bl_pagal_kodas)
+            If rez_kor_pav_bl.Status <> PromptStatus.OK Then Exit Sub
             'įterpiamo bloko pavadinimas
             Dim nauj_pav As String = rib_zenklo_bl 'naujas parinktas pavadinimas
             Select Case rez_kor_pav_bl.StringResult
@@ -206,8 +207,8 @@ Partial Public Class MyCommands
 
                 'trinami visi blokai, kurių vietoje jau yra kitas blokas
                 For Each rib_eilute In RIBtable 'tikrina pagal X,Y elementus ar turi pasikartojimų
-                    taskas_x = CStr(rib_eilute.X)
-                    taskas_y = CStr(rib_eilute.Y)
+                    taskas_x = rib_eilute.X.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    taskas_y = rib_eilute.Y.ToString(System.Globalization.CultureInfo.InvariantCulture)
                     ' Rows already checked are left out, so each group of blocks at one point is
                     ' resolved once.
                     rib_sort_txt = "X = " & taskas_x & " AND " & "Y = " & taskas_y & "AND patikrintas = False"
@@ -244,8 +245,8 @@ Partial Public Class MyCommands
                     ' The counter is incremented before use, so the first vertex gets NR 1.
                     skaitiklis += 1
                     Dim taskas = pol.GetPoint3dAt(i)
-                    taskas_x = CStr(taskas.X)
-                    taskas_y = CStr(taskas.Y)
+                    taskas_x = taskas.X.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    taskas_y = taskas.Y.ToString(System.Globalization.CultureInfo.InvariantCulture)
                     ' Erased duplicates are excluded, so a vertex matches at most the one
                     ' surviving block.
                     rib_sort_txt = "X = " & taskas_x & " AND " & "Y = " & taskas_y & " AND istrintas = False"
