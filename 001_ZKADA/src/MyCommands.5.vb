@@ -71,6 +71,7 @@ Partial Public Class MyCommands
         pntOpt.Keywords.Add("PD")
         pntOpt.AllowNone = False
         Dim rUzr As PromptResult = acDoc.Editor.GetKeywords(pntOpt)
+        If rUzr.Status <> PromptStatus.OK Then Exit Sub
 
         Dim pintOptsRIBA As PromptIntegerOptions = New PromptIntegerOptions(vbLf & "Įvesk posūkio numerį:")
         pintOptsRIBA.DefaultValue = 1
@@ -119,6 +120,7 @@ Partial Public Class MyCommands
         pntOpt.Keywords.Add("PD")
         pntOpt.AllowNone = False
         Dim rUzr As PromptResult = acDoc.Editor.GetKeywords(pntOpt)
+        If rUzr.Status <> PromptStatus.OK Then Exit Sub
 
         'paprašom įvest posūkio numerį
         Dim pintOptsRIBA As PromptIntegerOptions = New PromptIntegerOptions(vbLf & "Įvesk posūkio numerį:")
