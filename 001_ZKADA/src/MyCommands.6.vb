@@ -94,7 +94,7 @@ Partial Public Class MyCommands
                                                 ' characters, "AB CD", dropping the space before the
                                                 ' word.
                                                 pastab = sav.Substring(kL - 1, sav.Length - kL + 1)
-                                                sav = sav.Substring(0, kL - 2)
+                                                sav = sav.Substring(0, Math.Max(kL - 2, 0))
                                             End If
                                             Dim masSav() As String = sav.Split(Chr(32))
                                             ' Every token except the last that is numeric or a
