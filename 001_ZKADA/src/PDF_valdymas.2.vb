@@ -44,6 +44,7 @@ Partial Module PDF_valdymas
         Dim temp1 As New Dictionary(Of String, CMapToUnicode)
 
         Dim pageFonts As PdfDictionary = page.Resources.Elements.GetDictionary("/Font")
+        If IsNothing(pageFonts) Then Return temp1
 
         For i = 0 To pageFonts.Elements.Count - 1
             Dim FontDict As PdfDictionary = pageFonts.Elements.GetDictionary(pageFonts.Elements.Keys(i))
@@ -63,12 +64,14 @@ Partial Module PDF_valdymas
         Dim temp1 As New Dictionary(Of String, CMapDifferences)
 
         Dim pageFonts As PdfDictionary = page.Resources.Elements.GetDictionary("/Font")
+        If IsNothing(pageFonts) Then Return temp1
 
         For i = 0 To pageFonts.Elements.Count - 1
             Dim FontDict As PdfDictionary = pageFonts.Elements.GetDictionary(pageFonts.Elements.Keys(i))
             If FontDict.Elements.ContainsKey("/Encoding") Then
                 Dim encodingElement As PdfItem = Nothing
                 FontDict.Elements.TryGetValue("/Encoding", encodingElement)
+                If TypeOf encodingElement Is PdfReference Then encodingElement = CType(encodingElement, PdfReference).Value
 
                 If Not IsNothing(encodingElement) Then
                     ' /Encoding may be a name or a dictionary; only the dictionary form carries a
@@ -161,7 +164,7 @@ Partial Module PDF_valdymas
         Dim bfchars = GetListOfStrings(toUnicodeString, "beginbfchar(.*?)endbfchar")
         Dim bfranges = GetListOfStrings(toUnicodeString, "beginbfrange(.*?)endbfrange")
 
-        Dim separator() As Char = {ControlChars.Lf}
+        Dim separator() As Char = {ControlChars.Cr, ControlChars.Lf}
 
         Dim tmp1() As String
 
@@ -278,13 +281,20 @@ Partial Module PDF_valdymas
             PDFText = PDFText.Replace("\)", ")")
 
 
-            For Each differenceChar In TextFontCMapDifferences.CMapChars
+            Dim textChars() As Char = PDFText.ToCharArray
+            For j = 0 To textChars.Length - 1
+                For Each differenceChar In TextFontCMapDifferences.CMapChars
 
-                ' Replacements run one after another over the whole string, in the order of the
-                ' array.
-                PDFText = PDFText.Replace(differenceChar.Character, differenceChar.UnicodeCharacter)
+                    ' Each character is replaced at most once, by the first matching entry of the
+                    ' array.
+                    If textChars(j) = differenceChar.Character Then
+                        textChars(j) = differenceChar.UnicodeCharacter
+                        Exit For
+                    End If
 
+                Next
             Next
+            PDFText = New String(textChars)
 
             result = PDFText
         Else
