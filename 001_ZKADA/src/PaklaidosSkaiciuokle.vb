@@ -106,7 +106,7 @@ Handles KartografineMedziagaComboBox.SelectedIndexChanged
             ' Material 9 takes the error as a share of the area in m²; the others use Koeficientas
             ' × √ha × 10000. For example, 10000 m² (1 ha) with a coefficient of 0.01 gives 100 m².
             If KartographineMedziaga <> 9 Then
-                Paklaida = CInt(Math.Round(Koeficientas * Math.Sqrt(SklypoPlotas_ha) * 10000, 0))
+                Paklaida = CInt(Math.Round(Koeficientas * Math.Sqrt(Math.Max(SklypoPlotas_ha, 0.0F)) * 10000, 0))
             Else
                 Paklaida = CInt(Math.Round(Koeficientas * SklypoPlotas, 0))
             End If
