@@ -87,8 +87,8 @@ Public Class Sklypai_Isvadai
         Slabel.Text = "Suprojektuoto sklypo duomenys (kontūrų - " & Psklypai.Count.ToString & " vnt., iš jų įsiterpusių - " & ISP.ToString & " vnt.)"
         Flabel.Text = "Faktiškai naudojamo sklypo duomenys (kontūrų - " & Fsklypai.Count.ToString & " vnt., iš jų įsiterpusių - " & ISF.ToString & " vnt.)"
         ' Today's date is the default until a stored date replaces it below.
-        R4.Value = FormatDateTime(DateString, DateFormat.ShortDate)
-        F4.Value = FormatDateTime(DateString, DateFormat.ShortDate)
+        R4.Value = Date.Today
+        F4.Value = Date.Today
 
         ' Export needs at least one designed and one actual outline.
         If Psklypai.Count > 0 And Fsklypai.Count > 0 Then
@@ -185,6 +185,8 @@ Public Class Sklypai_Isvadai
         If System.IO.Directory.Exists(ShapefilePath) = False Then
             System.IO.Directory.CreateDirectory(ShapefilePath)
         End If
+        Dim hSHP As IntPtr = IntPtr.Zero
+        Dim hDBF As IntPtr = IntPtr.Zero
         Try
             'isitikiname ar yra zip failas, jei yra istriname
             If System.IO.File.Exists(ZIPpath) Then
@@ -223,8 +225,8 @@ Public Class Sklypai_Isvadai
             End If
 
             'sukuriame faila shapefailas
-            Dim hSHP As IntPtr = SHPDLL.SHPCreate(shpFName, SHPDLL.ShapeType.Polygon)
-            Dim hDBF As IntPtr = SHPDLL.DBFCreate(shpDbfName)
+            hSHP = SHPDLL.SHPCreate(shpFName, SHPDLL.ShapeType.Polygon)
+            hDBF = SHPDLL.DBFCreate(shpDbfName)
             Dim UNI_NR, KAD_NR, PLOTAS, MAT_DATA, ADRESAS, TIPAS, PASTABA As Integer
             ' Field widths mirror the input limits: 14 for R1/R2/F1/F2, 50 for R5, and 254 for
             ' R7/F7. Keep them in step with MaxLength.
@@ -287,13 +289,21 @@ Public Class Sklypai_Isvadai
 
             ' Both files must be closed before zipping so they are complete and not held open.
             SHPDLL.SHPClose(hSHP)
+            hSHP = IntPtr.Zero
             SHPDLL.DBFClose(hDBF)
+            hDBF = IntPtr.Zero
 
             'sukuriame zip faila ir istriname tempini folderi
             IO.Compression.ZipFile.CreateFromDirectory(ShapefilePath, ZIPpath)
             ' Only the zip remains next to the drawing; the working folder is removed.
             IO.Directory.Delete(ShapefilePath, True)
         Catch exc As System.Exception
+            If hSHP <> IntPtr.Zero Then SHPDLL.SHPClose(hSHP)
+            If hDBF <> IntPtr.Zero Then SHPDLL.DBFClose(hDBF)
+            Try
+                If System.IO.Directory.Exists(ShapefilePath) Then System.IO.Directory.Delete(ShapefilePath, True)
+            Catch
+            End Try
             MsgBox("Įvyko klaida:" & vbLf & exc.Message & vbLf & "Klaidos vieta:" & vbLf & exc.StackTrace,
                    MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
                    "Klaida")
