@@ -37,6 +37,7 @@ Partial Public Class SklypoDuomenys
                     Dim peo As New PromptPointOptions("Rodyk duomenų 'GeoMatininkui' vietą:")
                     peo.AllowNone = False
                     Dim ppr As PromptPointResult = ed.GetPoint(peo)
+                    If ppr.Status <> PromptStatus.OK Then Exit Sub
                     midpt = ppr.Value
                 End Using
             End If
@@ -224,7 +225,7 @@ Partial Public Class SklypoDuomenys
                         ' vertex Y and then X, the same axis swap used when the rows were filled.
                         For kk As Integer = 0 To ribpol.NumberOfVertices - 1
                             Dim aPt As Point2d = ribpol.GetPoint2dAt(kk)
-                            If rowsrb(kk).Item(3) <> aPt.Y Or
+                            If kk >= indx OrElse rowsrb(kk).Item(3) <> aPt.Y OrElse
                                rowsrb(kk).Item(4) <> aPt.X Then
                                 rbskutsut = False 'jei netinka bent vienas taškas, tolesni tikrinimai nebevykdomi
                                 Exit For
@@ -239,7 +240,8 @@ Partial Public Class SklypoDuomenys
                             Dim rbpol As Polyline = DirectCast(trx.GetObject(pl, OpenMode.ForRead), Polyline)
                             For dn As Integer = 0 To rbpol.NumberOfVertices - 1
                                 Dim apt2 As Point2d = rbpol.GetPoint2dAt(dn)
-                                sqltext = "X = " & apt2.Y.ToString & " AND Y = " & apt2.X.ToString
+                                sqltext = "X = " & apt2.Y.ToString("R", System.Globalization.CultureInfo.InvariantCulture) &
+                                          " AND Y = " & apt2.X.ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                                 Dim rowsrb2() As DataRow = KZxyTbl.Select(sqltext, Nothing, DataViewRowState.CurrentRows)
                                 If rowsrb2.Length = 0 Then
                                     pknt = False
