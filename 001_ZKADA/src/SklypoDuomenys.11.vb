@@ -206,7 +206,7 @@ Partial Public Class SklypoDuomenys
                                                 ' which shifts later rows down. Column 0 of both
                                                 ' rows is then merged so one name spans the pair.
                                                 lines.InsertRows(i + iv, 5.33, 1)
-                                                lines.Rows.Item(lines.Rows.Count - 1).Style = "_DATA"
+                                                lines.Rows.Item(i + iv).Style = "_DATA"
                                                 lines.Cells(i + iv, 1).TextString = ListI.SubItems(6).Text
                                                 Dim rng1 As CellRange = CellRange.Create(lines, i + iv - 1, 0, i + iv, 0)
                                                 lines.MergeCells(rng1)
