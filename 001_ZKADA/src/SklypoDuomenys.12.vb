@@ -253,10 +253,9 @@ Partial Public Class SklypoDuomenys
                                             ' Points are matched to polyline vertices by position
                                             ' in NR order, so boundary marks must be numbered in
                                             ' vertex order from the first vertex. The match needs
-                                            ' exact equality. If there are fewer points than
-                                            ' vertices, dRow(v) throws and the outer Catch
-                                            ' abandons all changes.
-                                            If dRow(v).Item(3) <> sPoint2D.Y Or dRow(v).Item(4) <> sPoint2D.X Then ssutampa = False : Exit For
+                                            ' exact equality, and fewer points than vertices
+                                            ' do not match either.
+                                            If v >= I OrElse dRow(v).Item(3) <> sPoint2D.Y OrElse dRow(v).Item(4) <> sPoint2D.X Then ssutampa = False : Exit For
                                         Next
 
                                         Dim VisiRibPosukTaskaiYraKZxy As Boolean = True
@@ -270,7 +269,7 @@ Partial Public Class SklypoDuomenys
                                             Dim sPoint2d1 As Point2d
                                             For v As Integer = 0 To ribLine1.NumberOfVertices - 1
                                                 sPoint2d1 = ribLine1.GetPoint2dAt(v)
-                                                query = "X = " & sPoint2d1.Y.ToString & " AND Y = " & sPoint2d1.X.ToString
+                                                query = "X = " & sPoint2d1.Y.ToString("R", System.Globalization.CultureInfo.InvariantCulture) & " AND Y = " & sPoint2d1.X.ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                                                 Dim dRowRibPos() As DataRow = KZxy.Select(query, Nothing, DataViewRowState.CurrentRows)
                                                 If dRowRibPos.Length = 0 Then VisiRibPosukTaskaiYraKZxy = False : Exit For
                                             Next
@@ -282,20 +281,20 @@ Partial Public Class SklypoDuomenys
                                                 ' copy the formatting of the current last column.
                                                 aT.InsertColumnsAndInherit(Maxkchd, Maxkchd - 1, 4)
 
-                                                aT.Cells(1, Maxkchd).TextString = "Taško Nr."
-                                                aT.Cells(1, Maxkchd).Borders.Bottom.IsVisible = True
+                                                aT.Cells(0, Maxkchd).TextString = "Taško Nr."
+                                                aT.Cells(0, Maxkchd).Borders.Bottom.IsVisible = True
                                                 aT.Columns(Maxkchd).Width = 16
 
-                                                aT.Cells(1, Maxkchd + 1).TextString = "Kodas"
-                                                aT.Cells(1, Maxkchd + 1).Borders.Bottom.IsVisible = True
+                                                aT.Cells(0, Maxkchd + 1).TextString = "Kodas"
+                                                aT.Cells(0, Maxkchd + 1).Borders.Bottom.IsVisible = True
                                                 aT.Columns(Maxkchd + 1).Width = 11
 
-                                                aT.Cells(1, Maxkchd + 2).TextString = "X"
-                                                aT.Cells(1, Maxkchd + 2).Borders.Bottom.IsVisible = True
+                                                aT.Cells(0, Maxkchd + 2).TextString = "X"
+                                                aT.Cells(0, Maxkchd + 2).Borders.Bottom.IsVisible = True
                                                 aT.Columns(Maxkchd + 2).Width = 32
 
-                                                aT.Cells(1, Maxkchd + 3).TextString = "Y"
-                                                aT.Cells(1, Maxkchd + 3).Borders.Bottom.IsVisible = True
+                                                aT.Cells(0, Maxkchd + 3).TextString = "Y"
+                                                aT.Cells(0, Maxkchd + 3).Borders.Bottom.IsVisible = True
                                                 aT.Columns(Maxkchd + 3).Width = 32
 
                                                 Maxkchd = aT.Columns.Count
