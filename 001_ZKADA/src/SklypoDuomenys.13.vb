@@ -155,6 +155,8 @@ Partial Public Class SklypoDuomenys
                                             ' 2500 becomes "0.2500".
                                             dalis = CType(item.SubItems(3).Text, Integer) / 10000
                                             acTable.Cells(idx, 3).TextString = Format(dalis, "0.0000")
+                                        Else
+                                            acTable.Cells(idx, 3).TextString = ""
                                         End If
 
                                     End If
