@@ -121,6 +121,8 @@ Partial Public Class SklypoDuomenys
                     For Each lvi As ListViewItem In ADATA.Items
                         If IsNumeric(lvi.SubItems(1).Text) Then
                             musukodas = CInt(lvi.SubItems(1).Text)
+                        Else
+                            musukodas = 0
                         End If
                         Select Case musukodas
                             Case 120
@@ -146,21 +148,21 @@ Partial Public Class SklypoDuomenys
                     'PAZ.NVZ
                     NVZ1.Text = laukas
                     NVZ2.Text = antraste
-                    ' Val returns 0 for an empty box, so hectare fields that were never filled
+                    ' An empty box reads as 0, so hectare fields that were never filled
                     ' count as zero in the sums.
-                    NVZ4.Text = FormatNumber(Val(R42.Text) + Val(R43.Text) + Val(R44.Text) + Val(R46.Text) + Val(R47.Text), 4, TriState.True)
-                    NVZ5.Text = FormatNumber(Val(R48.Text) + Val(R49.Text) + Val(R50.Text) + Val(R51.Text) + Val(R52.Text), 4, TriState.True)
+                    NVZ4.Text = FormatNumber(ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text) + ha_reiksme(R46.Text) + ha_reiksme(R47.Text), 4, TriState.True)
+                    NVZ5.Text = FormatNumber(ha_reiksme(R48.Text) + ha_reiksme(R49.Text) + ha_reiksme(R50.Text) + ha_reiksme(R51.Text) + ha_reiksme(R52.Text), 4, TriState.True)
                     NVZ6.Text = R59.Text
                     ' This matches price rows whose range includes the score at both ends. The
-                    ' score text goes into the filter as entered, and it passed IsNumeric above.
-                    filtras = "nuo_NB <= " & NVZ6.Text & " AND iki_NB >= " & NVZ6.Text
+                    ' score goes into the filter in invariant form, and it passed IsNumeric above.
+                    filtras = "nuo_NB <= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND iki_NB >= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     BesaikisFiltras = Zkada_dbDataSet.NB_kaina.Select(filtras, Nothing, DataViewRowState.CurrentRows)
                     ' Only the first matching row is used. When no row matches, NVZ7 keeps its
                     ' earlier value, and NVK11 copies that value further down. Two decimals are
                     ' shown with grouping off. For example, 100 in the column at index 3 gives 100
                     ' / 3.4528 = "28.96".
                     If BesaikisFiltras.Length > 0 Then NVZ7.Text = FormatNumber(BesaikisFiltras(0)(3) / 3.4528, 2, , , TriState.False)
-                    NVZ25.Text = FormatNumber(Val(R45.Text), 4, TriState.True)
+                    NVZ25.Text = FormatNumber(ha_reiksme(R45.Text), 4, TriState.True)
                     ' The three fields default to "0.0000" and are replaced only when a matching
                     ' list row supplied a value.
                     NVZ12.Text = "0.0000"
@@ -176,26 +178,26 @@ Partial Public Class SklypoDuomenys
                     NVM1.Text = laukas
                     NVM2.Text = antraste
                     ' This is the same sum as NVZ5.
-                    NVM170.Text = FormatNumber(Val(R48.Text) + Val(R49.Text) + Val(R50.Text) + Val(R51.Text) + Val(R52.Text), 4, TriState.True)
-                    NVM177.Text = FormatNumber(Val(R46.Text) + Val(R47.Text), 4, TriState.True)
+                    NVM170.Text = FormatNumber(ha_reiksme(R48.Text) + ha_reiksme(R49.Text) + ha_reiksme(R50.Text) + ha_reiksme(R51.Text) + ha_reiksme(R52.Text), 4, TriState.True)
+                    NVM177.Text = FormatNumber(ha_reiksme(R46.Text) + ha_reiksme(R47.Text), 4, TriState.True)
                     NVM195.Text = "0.0000"
                     If reiksme115.Length > 0 Then NVM195.Text = reiksme115
                     ' This is NVZ4 without R46 and R47, which go to NVM177 instead.
-                    NVM197.Text = FormatNumber(Val(R42.Text) + Val(R43.Text) + Val(R44.Text), 4, TriState.True)
+                    NVM197.Text = FormatNumber(ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text), 4, TriState.True)
                     NVM206.Text = "matininkas"
                     NVM207.Text = I10.Text
                     NVM208.Text = R34.Text & ".9"
                     'PAZ.NVK
                     NVK1.Text = laukas
                     NVK2.Text = antraste
-                    NVK4.Text = FormatNumber(Val(R42.Text) + Val(R43.Text) + Val(R44.Text) + Val(R46.Text) + Val(R47.Text), 4, TriState.True)
+                    NVK4.Text = FormatNumber(ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text) + ha_reiksme(R46.Text) + ha_reiksme(R47.Text), 4, TriState.True)
                     ' R48 is left out here because it is reported separately in NVK6.
-                    NVK5.Text = FormatNumber(Val(R49.Text) + Val(R50.Text) + Val(R51.Text) + Val(R52.Text), 4, TriState.True)
-                    NVK6.Text = FormatNumber(Val(R48.Text), 4, TriState.True)
+                    NVK5.Text = FormatNumber(ha_reiksme(R49.Text) + ha_reiksme(R50.Text) + ha_reiksme(R51.Text) + ha_reiksme(R52.Text), 4, TriState.True)
+                    NVK6.Text = FormatNumber(ha_reiksme(R48.Text), 4, TriState.True)
                     NVK10.Text = R59.Text
                     ' This must run after NVZ7 is set, since it copies that value.
                     NVK11.Text = NVZ7.Text
-                    NVK41.Text = FormatNumber(Val(R45.Text), 4, TriState.True)
+                    NVK41.Text = FormatNumber(ha_reiksme(R45.Text), 4, TriState.True)
                     NVK29.Text = "0.0000"
                     NVK31.Text = "0.0000"
                     NVK33.Text = "0.0000"
@@ -222,4 +224,9 @@ Partial Public Class SklypoDuomenys
             MsgBox("Duomenys neperduoti! Pasitikrink našumo balą ir datą 'Pagr. duom. 2' kortelėje.", , "Klaida!")
         End If
     End Sub
+    Private Function ha_reiksme(tekstas As String) As Double
+        Dim rezultatas As Double
+        If Double.TryParse(tekstas, rezultatas) Then Return rezultatas
+        Return 0
+    End Function
 End Class
