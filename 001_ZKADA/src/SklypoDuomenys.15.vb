@@ -60,7 +60,7 @@ Partial Public Class SklypoDuomenys
                 ' 2.0 * 1.5 = 13.0. The filter is built from the formatted text, so it matches the
                 ' one-decimal figure shown, not the unrounded sum.
                 NVZ38.Text = FormatNumber(lenta + ks * 1.5, 1, True)
-                reiksme1 = NVZ38.Text
+                reiksme1 = CDec(NVZ38.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 ' Both range ends are inclusive. If ranges overlap, only the first matching row is
                 ' used. The coefficient is taken from column index 3.
                 querystring = "S_nuo <= " & reiksme1 & " AND S_iki >= " & reiksme1
@@ -69,6 +69,8 @@ Partial Public Class SklypoDuomenys
                 If dr.Length > 0 Then
                     m_k1 = dr(0).Item(3)
                     NVZ39.Text = FormatNumber(m_k1, 2, True)
+                Else
+                    NVZ39.Text = "0.00"
                 End If
             Else
                 ' Without an entry, the coefficient is shown as zero and m_k1 stays 0.
@@ -81,12 +83,14 @@ Partial Public Class SklypoDuomenys
                 lenta = Math.Round(lenta, 1)
                 NVZ40.Text = FormatNumber(lenta, 1, True)
                 NVZ41.Text = FormatNumber(lenta + ks * 1.5, 1, True)
-                reiksme2 = NVZ41.Text
+                reiksme2 = CDec(NVZ41.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 querystring = "S_nuo <= " & reiksme2 & " AND S_iki >= " & reiksme2
                 dr = Zkada_dbDataSet.K2_saviv.Select(querystring, Nothing, DataViewRowState.CurrentRows)
                 If dr.Length > 0 Then
                     m_k2 = dr(0).Item(3)
                     NVZ42.Text = FormatNumber(m_k2, 2, True)
+                Else
+                    NVZ42.Text = "0.00"
                 End If
             Else
                 NVZ41.Text = ""
@@ -98,12 +102,14 @@ Partial Public Class SklypoDuomenys
                 lenta = Math.Round(lenta, 1)
                 NVZ43.Text = FormatNumber(lenta, 1, True)
                 NVZ44.Text = FormatNumber(lenta + ks * 1.5, 1, True)
-                reiksme3 = NVZ44.Text
+                reiksme3 = CDec(NVZ44.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 querystring = "S_nuo <= " & reiksme3 & " AND S_iki >= " & reiksme3
                 dr = Zkada_dbDataSet.K3_apskr.Select(querystring, Nothing, DataViewRowState.CurrentRows)
                 If dr.Length > 0 Then
                     m_k3 = dr(0).Item(3)
                     NVZ45.Text = FormatNumber(m_k3, 2, True)
+                Else
+                    NVZ45.Text = "0.00"
                 End If
             Else
                 NVZ44.Text = ""
