@@ -556,7 +556,7 @@ Partial Public Class SklypoDuomenys
 
     ''' <summary>
     ''' Area left for the main use: the plot area in R0 minus the two other-use areas, with
-    ''' non-numeric ones counting as 0. CInt throws on non-numeric R0 and rounds halves to even, so
+    ''' non-numeric ones, R0 included, counting as 0. CInt rounds halves to even, so
     ''' 10.5 becomes 10. Example: R0 100, R18 60 and R20 40 give 0.
     ''' </summary>
     Private Function PagrBudoPlotas() As Integer
@@ -572,7 +572,12 @@ Partial Public Class SklypoDuomenys
 
         Dim VBsuma As Integer = VBplotas1 + VBplotas2
 
-        Return CInt(R0.Text) - VBsuma
+        Dim VBplotas0 As Integer = 0
+        If IsNumeric(R0.Text) Then
+            VBplotas0 = CInt(R0.Text)
+        End If
+
+        Return VBplotas0 - VBsuma
     End Function
 
     Private Sub BuduPlotai()
