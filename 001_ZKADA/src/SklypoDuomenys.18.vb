@@ -135,7 +135,7 @@ Partial Public Class SklypoDuomenys
                     ' Polyline.Area is positive either way, so holes are subtracted explicitly.
                     While Not IsNothing(miškoPoligonas)
                         Dim miskoPoligonab As List(Of IntPoint) = miškoPoligonas.Contour
-                        Dim polyIsternimui As New Polyline()
+                        Using polyIsternimui As New Polyline()
                         For a As Integer = 0 To miskoPoligonab.Count - 1
                             ' Dividing by 10000 restores drawing units, so Area is in square
                             ' drawing units, not Clipper units.
@@ -150,6 +150,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             Atstumas += polyIsternimui.Area
                         End If
+                        End Using
 
                         miškoPoligonas = miškoPoligonas.GetNext()
                     End While
@@ -330,11 +331,11 @@ Partial Public Class SklypoDuomenys
             R57.Items.Add(R29.Text)
             R74.Items.Clear()
             R74.Items.Add(R29.Text)
-            ' DateString is today's system date, offered as a second choice.
-            R74.Items.Add(FormatDateTime(DateString, DateFormat.ShortDate))
+            ' Today's date is offered as a second choice.
+            R74.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
             R70.Items.Clear()
             R70.Items.Add(R29.Text)
-            R70.Items.Add(FormatDateTime(DateString, DateFormat.ShortDate))
+            R70.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
         End If
     End Sub
     Private Sub NV6in9_Click(sender As Object, e As System.EventArgs) Handles NV6in9.Click
@@ -422,7 +423,7 @@ Partial Public Class SklypoDuomenys
     End Sub
 
     Private Sub NV9_KD_Click(sender As Object, e As System.EventArgs) Handles NV9_KD.Click
-        If IsNumeric(NVM204.Text) And IsNumeric(NVM205.Text) Then
+        If IsNumeric(NVM204.Text) And IsNumeric(NVM205.Text) And IsNumeric(NVM203.Text) Then
             ' NVM203 is the multiplier for the planting total. The "forest only" button sets it to
             ' 1.
             Dim Kiek As Double = CDbl(NVM203.Text)
@@ -442,9 +443,9 @@ Partial Public Class SklypoDuomenys
             If IsNumeric(NVM198.Text) Then miškoT = CSng(NVM198.Text)
             If IsNumeric(NVM200.Text) Then KR = CSng(NVM200.Text)
 
-            Dim žeksl% = 0
-            ' žeksl is Integer, so the first value is rounded to a whole number before the second
-            ' is added. For example, 2.5 becomes 2, then adding 1.6 gives 3.6, which rounds to 4.
+            Dim žeksl As Single = 0
+            ' žeksl is Single, so both values are added without rounding. For example, 2.5 plus
+            ' 1.6 gives 4.1.
             If IsNumeric(NVM175.Text) Then žeksl = CSng(NVM175.Text)
             If IsNumeric(NVM182.Text) Then žeksl += CSng(NVM182.Text)
 
