@@ -32,7 +32,7 @@ Partial Public Class SklypoDuomenys
     Private Sub NV12_KD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NV12_KD.Click
         Dim PPP_KD_99 As Integer
         Dim LSR_KD_99 As Integer
-        If IsNumeric(NVK51.Text) Then
+        If IsNumeric(NVK51.Text) And IsNumeric(NVK49.Text) Then
             ' Assigning the text to an Integer rounds the price to a whole number.
             Dim Nekilnojamojo_kaina As Integer = NVK51.Text
             Dim LSR_KD_30 As Integer
@@ -210,7 +210,7 @@ Partial Public Class SklypoDuomenys
                         Dim Contour As List(Of IntPoint) = Polyginas.Contour
                         ' This polyline is only used to measure area and is never added to the
                         ' database.
-                        Dim pl As Polyline = New Polyline
+                        Using pl As Polyline = New Polyline
                         For s As Integer = 0 To Contour.Count - 1 Step 1
                             pl.AddVertexAt(s, New Point2d(Contour(s).X / 10000, Contour(s).Y / 10000), 0.0, 0.0, 0.0)
                         Next
@@ -222,6 +222,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             BendrasPlotas = BendrasPlotas + pl.Area
                         End If
+                        End Using
                         Polyginas = Polyginas.GetNext
                     Loop
                     ' Hatches are sorted by their linetype name, and any other linetype adds
