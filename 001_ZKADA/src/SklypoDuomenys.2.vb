@@ -179,12 +179,12 @@ Partial Public Class SklypoDuomenys
         TabControl1.SelectTab(2)
         ' Today's date, in the current culture's short format, is offered as a ready choice in
         ' each date list.
-        R27.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
-        R29.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
-        R30.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
-        R71.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
-        R74.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
-        R70.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
+        R27.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
+        R29.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
+        R30.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
+        R71.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
+        R74.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
+        R70.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
         collectionG = GroupBox7.Controls
         collectionGB6 = GroupBox12.Controls
         collectionGB8 = GroupBox13.Controls
@@ -318,8 +318,8 @@ Partial Public Class SklypoDuomenys
         kadastro_numeriai()
         '#####################################################################################################
         TabControl1.SelectTab(6)
-        K7.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
-        K12.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate))
+        K7.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
+        K12.Items.Add(FormatDateTime(Today, DateFormat.ShortDate))
         '###
         funkcijos.data_to_listview_control(KVDATA, "kvietimas")
         '###
@@ -336,20 +336,20 @@ Partial Public Class SklypoDuomenys
         funkcijos.data_to_listview_control(SRDATA, "servitutas")
         '#########################################################################################################
         TabControl1.SelectTab(9)
-        ' DateString holds no time, so CDate gives midnight and both times show the same value. In
+        ' Today holds no time, so it is midnight and both times show the same value. In
         ' a 24-hour culture the entry reads as today's date followed by "00:00-00:00", a template
         ' for the user to edit.
-        SK3.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate) & ", " &
-             FormatDateTime(CDate(DateString), DateFormat.ShortTime) & "-" &
-             FormatDateTime(CDate(DateString), DateFormat.ShortTime)
+        SK3.Items.Add(FormatDateTime(Today, DateFormat.ShortDate) & ", " &
+             FormatDateTime(Today, DateFormat.ShortTime) & "-" &
+             FormatDateTime(Today, DateFormat.ShortTime)
         )
-        SK4.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate) & ", " &
-             FormatDateTime(CDate(DateString), DateFormat.ShortTime) & "-" &
-             FormatDateTime(CDate(DateString), DateFormat.ShortTime)
+        SK4.Items.Add(FormatDateTime(Today, DateFormat.ShortDate) & ", " &
+             FormatDateTime(Today, DateFormat.ShortTime) & "-" &
+             FormatDateTime(Today, DateFormat.ShortTime)
          )
-        SK5.Items.Add(FormatDateTime(CDate(DateString), DateFormat.ShortDate) & ", " &
-             FormatDateTime(CDate(DateString), DateFormat.ShortTime) & "-" &
-             FormatDateTime(CDate(DateString), DateFormat.ShortTime))
+        SK5.Items.Add(FormatDateTime(Today, DateFormat.ShortDate) & ", " &
+             FormatDateTime(Today, DateFormat.ShortTime) & "-" &
+             FormatDateTime(Today, DateFormat.ShortTime))
         ' With no record, the row has 11 elements (0 to 10). The loop starts at 1, so element 0 is
         ' never shown.
         skaiciavimuRow = CType(XrecordValdymas.ReadDataRow(MyCommands.ribosID, "skaiciavimai", 1), String())    'parenkama eilutė įrašomi duomenys
