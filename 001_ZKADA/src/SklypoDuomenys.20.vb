@@ -83,12 +83,12 @@ Partial Public Class SklypoDuomenys
         'naudojama  GalimiUzsakovai(); - nauja 17.04.12
 
         Dim tempArr As String(,) = New String(0, 0) {}
-        ' Counting pass: one slot per row with a name (2) or a company (4), plus one more per row
-        ' with a proxy (16). Two owners, one with a proxy, give indx = 2 and three rows.
+        ' Counting pass: one slot per row with a name (2), a company (4) or a proxy (16), plus one
+        ' more per row with a proxy. Two owners, one with a proxy, give indx = 2 and three rows.
         Dim indx As Integer = -1
 
         For Each lvi As ListViewItem In SDATA.Items
-            If (lvi.SubItems(2).Text.Length > 0 Or lvi.SubItems(4).Text.Length > 0) Then indx += 1
+            If (lvi.SubItems(2).Text.Length > 0 Or lvi.SubItems(4).Text.Length > 0 Or lvi.SubItems(16).Text.Length > 0) Then indx += 1
             If (lvi.SubItems(16).Text.Length > 0) Then indx += 1 'jei yra įgaliotas asmuo
         Next
 
@@ -295,7 +295,7 @@ Partial Public Class SklypoDuomenys
                     ' (13) are skipped.
                     If pazymeta(i) = False Then 'nenagrinejom dublikatu
                         If (LVI.SubItems(14).Text.Length > 0) _
-                                    AndAlso (LVI.SubItems(14).Text.Substring(0, 2) = "2.") Then
+                                    AndAlso LVI.SubItems(14).Text.StartsWith("2.") Then
                             _RA_dalyvis = Nothing
                             _RA_dalyvis.Savininkas = KviestinisAkte(LVI.SubItems(1).Text)
                             _RA_dalyvis.SklypoNumeris = ""
@@ -303,7 +303,7 @@ Partial Public Class SklypoDuomenys
                             RA_dalyvisList.Add(_RA_dalyvis)
                             For x = i + 1 To KVDATA.Items.Count - 1
                                 Dim LVI1 = KVDATA.Items.Item(x)
-                                If LVI.SubItems(13).Text = LVI1.SubItems(13).Text Then
+                                If (LVI.SubItems(13).Text = LVI1.SubItems(13).Text) And (LVI.SubItems(13).Text.Length > 0) Then
                                     pazymeta(x) = True
                                 End If
                             Next
