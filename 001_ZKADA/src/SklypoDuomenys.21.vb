@@ -104,7 +104,7 @@ Partial Public Class SklypoDuomenys
                                         ' For "12-5", the text before the first "-" is "12", which
                                         ' must equal the block's NR attribute.
                                         indx = InStr(str1, "-", CompareMethod.Text)
-                                        If Strings.Left(str1, indx - 1) = xPaz Then
+                                        If indx > 0 AndAlso Strings.Left(str1, indx - 1) = xPaz Then
                                             Praejo = True
                                             ' Counts updated blocks for the final message. Each
                                             ' block counts once, using its first matching row.
@@ -233,6 +233,7 @@ Partial Public Class SklypoDuomenys
                         End Using
                     End If
                 Catch Ex As Exception
+                    count = 0
                     MsgBox("Klaida: " & Ex.Message, MsgBoxStyle.OkOnly, "Klaida!")
                 Finally
                     acur.End()
