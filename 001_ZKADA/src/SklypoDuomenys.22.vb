@@ -41,10 +41,10 @@ Partial Public Class SklypoDuomenys
                     Dim gret_rbz_set As SelectionSet = gret_rbz_selection.Value
                     For Each gret_rbz_ID As SelectedObject In gret_rbz_set
                         If Not IsDBNull(gret_rbz_ID) Then
-                            GretRbzOID = gret_rbz_ID.ObjectId
+                            Dim pickedOID As ObjectId = gret_rbz_ID.ObjectId
                             ' The block is opened for write because missing attributes may be
                             ' appended to it below.
-                            Dim gret_rbzBR As BlockReference = tr.GetObject(GretRbzOID, OpenMode.ForWrite)
+                            Dim gret_rbzBR As BlockReference = tr.GetObject(pickedOID, OpenMode.ForWrite)
                             Dim gret_rbzATTR As AttributeReference = tr.GetObject(blkrefattr(gret_rbzBR.ObjectId, "KODAS"), OpenMode.ForRead)
                             ' Only markers whose KODAS is "R" become editable. Any other pick
                             ' leaves the form unchanged.
@@ -63,6 +63,11 @@ Partial Public Class SklypoDuomenys
                                 GretRbzOID = gret_rbz_ID.ObjectId
                                 gret_rbzATTR = tr.GetObject(blkrefattr(GretRbzOID, "NR"), OpenMode.ForRead)
                                 G0.Text = gret_rbzATTR.TextString
+                                G2.Text = ""
+                                G3.Text = ""
+                                G4.Text = ""
+                                G5.Text = ""
+                                G6.Text = ""
                                 Dim acTextStyleTbl As TextStyleTable = tr.GetObject(db.TextStyleTableId, OpenMode.ForRead)
                                 Dim pastAttrID As ObjectId = blkrefattr(GretRbzOID, "KADASTRO_NR")
                                 ' A missing attribute is created empty here rather than skipped.
