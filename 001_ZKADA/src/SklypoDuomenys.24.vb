@@ -127,7 +127,7 @@ Partial Public Class SklypoDuomenys
                     Dim X As PolyNode = polyTree.GetFirst()
                     While Not IsNothing(X)
                         Dim contour As List(Of IntPoint) = X.Contour
-                        Dim hpol_con As New Polyline()
+                        Using hpol_con As New Polyline()
                         For coord As Integer = 0 To contour.Count - 1
                             ' Undo the 10000 scale so that Polyline.Area comes out in drawing
                             ' units squared again.
@@ -142,6 +142,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             hplotas += hpol_con.Area
                         End If
+                        End Using
                         X = X.GetNext()
                     End While
                     aprib_plotas(APKod) += hplotas
@@ -175,6 +176,7 @@ Partial Public Class SklypoDuomenys
                     aprib_plotas(i) = sklypo_plotas
                     MsgBox("Apribojimo, kurio kodas yra " + i.ToString + ", plotas yra didesnis už sklypo plotą " + (vms_p - sklypo_plotas).ToString + " m²" + vbLf +
                            "Jis bus prilygintas sklypo plotui", vbOKOnly, "Perspėjimas")
+                    vms_p = sklypo_plotas
                 End If
 
                 sk += 1
@@ -303,6 +305,7 @@ Partial Public Class SklypoDuomenys
                         Dim servit_pazymejimui As PromptPointOptions = New PromptPointOptions(vbLf + "Rodyk servituto identifikatoriaus vietą:")
                         servit_pazymejimui.AllowNone = False
                         Dim servit_sk As PromptPointResult = ed.GetPoint(servit_pazymejimui)
+                        If servit_sk.Status <> PromptStatus.OK Then Exit Sub
                         Dim br_id As ObjectId = get_blkref(sr_blok_n, "IND", "S" + T0.Text, MyCommands.ZKadaDB.nustatymai.FindByID(3).Layer)
                         ' An existing block whose IND value is "S" plus the row ID is moved rather
                         ' than inserted again.
