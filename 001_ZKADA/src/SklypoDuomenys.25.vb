@@ -117,7 +117,7 @@ Partial Public Class SklypoDuomenys
                     Dim node As ClipperLib.PolyNode = solution2.GetFirst
                     While Not IsNothing(node)
                         Dim contour As List(Of ClipperLib.IntPoint) = node.Contour
-                        Dim pl As New Polyline()
+                        Using pl As New Polyline()
                         For i = 0 To contour.Count - 1
                             pl.AddVertexAt(i, New Point2d(contour(i).X / 10000, contour(i).Y / 10000), 0, 0, 0)
                         Next
@@ -128,6 +128,7 @@ Partial Public Class SklypoDuomenys
                             plotas += -pl.Area
                         Else : plotas += pl.Area
                         End If
+                        End Using
                         node = node.GetNext
                     End While
                     ' Areas are rounded to whole square units, so a piece under 0.5 rounds to 0
