@@ -351,9 +351,10 @@ Partial Public Class SklypoDuomenys
                 For Each rowv As ZKada_DbDataSet.JDtipaiRow In Zkada_dbDataSet.JDtipai
                     doklaikinas.SBduom3.Items.Add(rowv.Juridiniu_dokumentu_tipai)
                 Next
-                ' ShowModalDialog shows the form modal to the AutoCAD window. Only OK saves; any
-                ' other result discards everything entered in the dialog.
-                If Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(doklaikinas) = Windows.Forms.DialogResult.OK Then
+                ' ShowModalDialog shows the form modal to the AutoCAD window. Only OK with a
+                ' non-empty name not already listed saves; anything else discards the dialog data.
+                If Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(doklaikinas) = Windows.Forms.DialogResult.OK AndAlso doklaikinas.SBduom1.Text <> "" AndAlso R63.FindStringExact(doklaikinas.SBduom1.Text) = -1 Then
+                    naujas = doklaikinas.SBduom1.Text
                     Dim dr As ZKada_DbDataSet.sodininku_bendrijaRow
                     dr = Zkada_dbDataSet.sodininku_bendrija.Newsodininku_bendrijaRow
                     ' The stored name comes from the dialog rather than from R63, so an edit made
@@ -369,6 +370,7 @@ Partial Public Class SklypoDuomenys
                     Dim i = R63.FindStringExact(naujas)
                     R63.SelectedIndex = i
                 End If
+                doklaikinas.Dispose()
             End If
         End If
     End Sub
