@@ -220,9 +220,8 @@ Partial Public Class SklypoDuomenys
         If R41.SelectedIndex > -1 Then
             Dim ID% = R41.SelectedValue
             Dim jd As ZKada_DbDataSet.juridinis_dokumentasRow = Zkada_dbDataSet.juridinis_dokumentas.FindByID(ID)
-            R36.Text = ""
-            ' R39 is not cleared here, so a null date keeps the previous value. R36 is cleared but
-            ' never refilled.
+            R39.Text = ""
+            ' R39 is cleared first, so a null date leaves it empty.
             R40.Text = ""
             R68.Text = ""
             If Not jd.IsDataNull Then
@@ -393,20 +392,19 @@ Partial Public Class SklypoDuomenys
     End Sub
     Private Sub R63_SelectedIndexChanged(sender As Object, e As EventArgs) Handles R63.SelectedIndexChanged
         Dim sav_bendr_id As Integer = R63.SelectedValue
-        ' A null field clears its text box, unlike R41_SelectedIndexChanged, which leaves R39
-        ' unchanged.
+        ' A null field clears its text box, as in R41_SelectedIndexChanged.
         If sav_bendr_id > 0 Then
-            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).JD_data) Then
+            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).Item("JD_data")) Then
                 R39.Text = Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).JD_data
             Else
                 R39.Text = ""
             End If
-            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).JD_tipas) Then
+            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).Item("JD_tipas")) Then
                 R40.Text = Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).JD_tipas
             Else
                 R40.Text = ""
             End If
-            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).JD_numeris) Then
+            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).Item("JD_numeris")) Then
                 R41.Text = Zkada_dbDataSet.sodininku_bendrija.FindByID(sav_bendr_id).JD_numeris
             Else
                 R41.Text = ""
@@ -426,11 +424,12 @@ Partial Public Class SklypoDuomenys
         pasikeitesavivaldybe = False
         ' NVZ6 holds the value formatted to one decimal, so an unformatted R59 such as 45 against
         ' 45.0 counts as a change and the recalculation runs again.
-        If NVZ6.Text <> R59.Text Then
+        If NVZ6.Text <> R59.Text AndAlso IsNumeric(R59.Text) Then
             NVZ6.Text = FormatNumber(R59.Text, 1, TriState.True, TriState.UseDefault, TriState.UseDefault)
             NVK10.Text = NVZ6.Text
             ' Both range bounds are inclusive, and only the first matching price row is used.
-            Dim selection As String = "nuo_NB <= " & NVZ6.Text & " AND iki_NB >= " & NVZ6.Text
+            Dim nb As String = CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+            Dim selection As String = "nuo_NB <= " & nb & " AND iki_NB >= " & nb
             Dim foundRows() As DataRow
             foundRows = Zkada_dbDataSet.NB_kaina.Select(selection, Nothing, DataViewRowState.CurrentRows)
             If foundRows.Length > 0 Then
@@ -520,7 +519,7 @@ Partial Public Class SklypoDuomenys
                 ' Allowed error in square metres is the coefficient times the square root of the
                 ' hectares times 10000. For example, a coefficient of 0.01 and 1.2345 ha give 0.01
                 ' * 1.1111 * 10000 = 111.
-                bepaklaida = Math.Round(koeficientas * Math.Sqrt(plotasha) * 10000, 0)
+                bepaklaida = Math.Round(koeficientas * Math.Sqrt(Math.Max(plotasha, 0.0F)) * 10000, 0)
             Else
                 ' For source 9 the coefficient is applied straight to the square metres, not to
                 ' the root of the area.
