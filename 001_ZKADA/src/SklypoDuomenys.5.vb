@@ -191,7 +191,7 @@ Partial Public Class SklypoDuomenys
         If R8.Focused = True And Len(R8.Text) >= 4 And R7.SelectedValue > 0 Then
             Dim naujas_seniunijos_kodas As String = InputBox("Redaguok esamus duomenis:", "Duomenų redagavimas", Strings.Left(R8.Text, 4))
             ' Only exactly four digits are accepted. Any other input is ignored.
-            If naujas_seniunijos_kodas <> "" And Len(naujas_seniunijos_kodas) = 4 And IsNumeric(naujas_seniunijos_kodas) Then
+            If naujas_seniunijos_kodas <> "" And Len(naujas_seniunijos_kodas) = 4 And naujas_seniunijos_kodas Like "####" Then
                 Dim senas_kvkodas As String = Strings.Right(R8.Text, Len(R8.Text) - 4)
                 Zkada_dbDataSet.kadastro_vietove.FindByID(R7.SelectedValue).Vietoves_Nr = CInt(naujas_seniunijos_kodas)
                 R8.Text = naujas_seniunijos_kodas & senas_kvkodas
