@@ -190,6 +190,7 @@ Partial Public Class SklypoDuomenys
                         rastasNuoKurio = "PRIDEDAMA. Įgaliojimo kopija."
                     Else
                         el_pastas = lvi.SubItems(17).Text
+                        rastasNuoKurio = ""
                         If lvi.SubItems(2).Text.Length > 0 Then
                             ' Columns 3 and 4 form the signature suffix only when column 2 holds
                             ' the name.
@@ -414,7 +415,7 @@ Partial Public Class SklypoDuomenys
                                     Dim InitialDataLen As Integer = CType(acEnt, Table).Rows.Count - 23
                                     If AtsakNr > InitialDataLen Then
                                         CType(acEnt, Table).InsertRowsAndInherit(19, 18, AtsakNr - InitialDataLen)
-                                        For i = 19 To 19 + AtsakNr
+                                        For i = 19 To 18 + AtsakNr
                                             CType(acEnt, Table).Rows(i).Style = "_HEADER"
                                         Next
                                     Else
