@@ -289,6 +289,7 @@ Module XrecordValdymas
                 ' The stored real comes back as text from ReadXrecordData and is converted to
                 ' Single here.
                 mastelis = CType(ReadXrecordData(myXrec), String())(0)
+                t.Commit()
                 Return mastelis
             Catch ex As Exception
                 ' On any failure the alert is shown and 0 is returned.
@@ -357,6 +358,7 @@ Module XrecordValdymas
                     t.AddNewlyCreatedDBObject(myXrec, True)
                 End Try
                 ltscf = CType(ReadXrecordData(myXrec), String())(0)
+                t.Commit()
                 Return ltscf
             Catch ex As Exception
                 Application.ShowAlertDialog("Klaida, nes " & ex.Message & "!")
