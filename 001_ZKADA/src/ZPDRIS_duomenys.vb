@@ -308,9 +308,8 @@ Public Class ZPDRIS_duomenys
                                     Dim rb As IEnumerator = xRec.Data.GetEnumerator
                                     rb.MoveNext()
                                     Dim TV As TypedValue = rb.Current
-                                    ' With late binding, an empty string compares equal to
-                                    ' Nothing, so empty stored values are skipped.
-                                    If TV.Value <> Nothing Then
+                                    ' Missing or empty stored values are skipped.
+                                    If TV.Value IsNot Nothing AndAlso TV.Value.ToString.Length > 0 Then
 
                                         Dim i = 0
 
