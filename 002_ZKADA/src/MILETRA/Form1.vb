@@ -16,11 +16,13 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Dim softwareKey As RegistryKey = Nothing
+        Dim key As RegistryKey = Nothing
         Try
-            Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software", True)
+            softwareKey = Registry.CurrentUser.OpenSubKey("Software", True)
             ' If this subkey is absent, key becomes Nothing and the next GetValue throws, so the
             ' form reports the error and closes.
-            key = key.OpenSubKey(programKey)
+            key = softwareKey.OpenSubKey(programKey)
 
             Dim AcadInstalled As Boolean
             ' A missing value converts to False, so that variant's folder is never read.
@@ -64,6 +66,9 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgBox("Nepavyko atnaujinti programos 'ZKada' duomenų lentelių" + vbLf + ex.Message, vbCritical, "Klaida")
             Me.Close()
+        Finally
+            If key IsNot Nothing Then key.Close()
+            If softwareKey IsNot Nothing Then softwareKey.Close()
         End Try
 
 
