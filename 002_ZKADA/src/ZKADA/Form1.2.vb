@@ -76,16 +76,18 @@ Partial Public Class Form1
 
             Try
                 'connect to db
-                Dim oConnecton1 As New SqlConnection(constr)
+                Using oConnecton1 As New SqlConnection(constr)
                 ' The CREATE TABLE uses its own connection built from constr, not the adapter's
                 ' connection. constr must therefore hold the full string, and the branch above
                 ' ensures that when it was passed empty.
                 oConnecton1.Open()
-                Dim cmd As New SqlCommand(sqlZPDRIS_EO_savybesTable, oConnecton1) With {.CommandType = CommandType.Text}
+                Using cmd As New SqlCommand(sqlZPDRIS_EO_savybesTable, oConnecton1) With {.CommandType = CommandType.Text}
                 ' The whole CREATE TABLE statement runs as one batch. It fails if dbo already has
                 ' a table of this name, and that error goes to the same message box as a failed
                 ' refill.
                 cmd.ExecuteNonQuery()
+                End Using
+                End Using
 
 
                 ' This keeps the adapter on the database the table was just created in, so the
