@@ -54,13 +54,15 @@ Partial Public Class Form1
                                    ")"
 
             Try
-                Dim cnn As New SqlConnection(constr)
+                Using cnn As New SqlConnection(constr)
                 ' ExecuteNonQuery needs an open connection, so Open must come first. A failure to
                 ' open is handled by the same Catch as a failure in CREATE.
                 cnn.Open()
-                Dim cmd As New SqlCommand(strSQL, cnn)
+                Using cmd As New SqlCommand(strSQL, cnn)
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
+                End Using
+                End Using
 
                 ' The adapter is pointed at constr again and refilled, so the DataTable matches
                 ' the newly created, empty table before the rows are replaced.
@@ -103,7 +105,7 @@ Partial Public Class Form1
             Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(107, "DUJU_NAFTOS_AZ", "az821/magistralinių dujotiekių ir naftotiekių (produktotiekių) vamzdynų;az822/talpyklų kondensatui laikyti ir dujoms iš jo pašalinti;az823/kitų magistralinių dujotiekių ir naftotiekių (produktotiekių) įrenginių ir statinių (stočių, uždarymo įtaisų, valymo ir diagnozavimo įtaisų paleidimo ir priėmimo kamerų, slėgio ribojimo mazgų)", "Magistralinių dujotiekių ir naftotiekių (produktotiekių) apsaugos zonos (III skyrius, penktasis skirsnis)")
             Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(108, "NAFTOS_AZ", "az621/naftos ir naftos produktų, išskyrus suskystintas naftos dujas, talpyklų (toliau – naftos ir naftos produktų talpyklos);az622/skystųjų degalų kolonėlių", "Naftos ir naftos produktų įrenginių apsaugos zonos (III skyrius, aštuntasis skirsnis)")
             Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(109, "SKIRSTOM_DUJU_AZ", "az601/dujotiekių vamzdynų;az602/dujų slėgio reguliavimo įrenginių;az603/katodinių saugos įrenginių;az604/suskystintų gamtinių dujų įrenginių", "Skirstomųjų dujotiekių apsaugos zonos (III skyrius, šeštasis skirsnis)")
-            Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(110, "SUSKYST_DUJU_AZ", "az631/antžeminių suskystintų naftos dujų rezervuarų;az632/požeminių suskystintų naftos dujų rezervuarų;az633/suskystintų naftos dujų dujinimo įrenginių;az634grupinių suskystintų naftos dujų balionų įrenginių;az635/suskystintų naftos dujų kolonėlių;az636/suskystintų naftos dujų balionų pildymo, siurblinės ir (ar) kompresorinės (dujų pildymo posto, dujų pildymo stoties) pastatų;az637/suskystintų naftos dujų balionų sandėlių;az638/suskystintų naftos dujų balionų sandėliavimo aikštelių ir (ar) konteinerių", "Suskystintų naftos dujų įrenginių apsaugos zonos (III skyrius, devintasis skirsnis)")
+            Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(110, "SUSKYST_DUJU_AZ", "az631/antžeminių suskystintų naftos dujų rezervuarų;az632/požeminių suskystintų naftos dujų rezervuarų;az633/suskystintų naftos dujų dujinimo įrenginių;az634/grupinių suskystintų naftos dujų balionų įrenginių;az635/suskystintų naftos dujų kolonėlių;az636/suskystintų naftos dujų balionų pildymo, siurblinės ir (ar) kompresorinės (dujų pildymo posto, dujų pildymo stoties) pastatų;az637/suskystintų naftos dujų balionų sandėlių;az638/suskystintų naftos dujų balionų sandėliavimo aikštelių ir (ar) konteinerių", "Suskystintų naftos dujų įrenginių apsaugos zonos (III skyrius, devintasis skirsnis)")
             Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(111, "DRAUSTINIAI", "st07/kultūriniai draustiniai", "Kultūriniai draustiniai (V skyrius, septintasis skirsnis)")
             Me.ZKada_DbDataSet.SZNS_sluoksniai.AddSZNS_sluoksniaiRow(112, "BIOSFERA", "st25/biosferos rezervatas", "Biosferos rezervatai (V skyrius, dvidešimt penktasis skirsnis)")
             ' SHP_sluoksnis is not unique. BIOSFERA, DRAUSTINIAI, SANITARINES_AZ, ST_AZ and
