@@ -44,11 +44,13 @@ Partial Public Class Form1
 )"
 
             Try
-                Dim myConnection = New SqlClient.SqlConnection(constr)
-                myConnection.Open()
-                Dim myCommand = New SqlClient.SqlCommand(sLenteles_Susikurimo_SQL, myConnection)
-                myCommand.CommandType = CommandType.Text
-                myCommand.ExecuteNonQuery()
+                Using myConnection = New SqlClient.SqlConnection(constr)
+                    myConnection.Open()
+                    Using myCommand = New SqlClient.SqlCommand(sLenteles_Susikurimo_SQL, myConnection)
+                        myCommand.CommandType = CommandType.Text
+                        myCommand.ExecuteNonQuery()
+                    End Using
+                End Using
 
                 ' Points the adapter at the same database the table was just created in.
                 SZNS_klasifikatoriaiTableAdapter.Connection.ConnectionString = constr
