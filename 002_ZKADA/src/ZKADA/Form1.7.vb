@@ -56,14 +56,16 @@ Partial Public Class Form1
 
                 ' Built from the same string the adapter now holds, so the table is created in the
                 ' database that the adapter reads.
-                Dim dbConnection As New SqlConnection(constr)
+                Using dbConnection As New SqlConnection(constr)
                 dbConnection.Open()
-                Dim sqlCreateTableCmd As New SqlCommand(sqlCreateTable, dbConnection)
+                Using sqlCreateTableCmd As New SqlCommand(sqlCreateTable, dbConnection)
                 sqlCreateTableCmd.CommandType = CommandType.Text
                 ' This throws if the table already exists, which happens when the Fill above
                 ' failed for some other reason. The Catch then reports the error, and the existing
                 ' rows are left untouched.
                 sqlCreateTableCmd.ExecuteNonQuery()
+                End Using
+                End Using
                 Me.SZNS_atributiniai_laukaiTableAdapter.Connection.ConnectionString = constr
                 ' The table has just been created, so this Fill loads no rows. The delete loop
                 ' below then finds nothing, and the list goes into an empty table. A failure here
