@@ -50,11 +50,13 @@ Partial Public Class Form1
                 ' This connection uses constr, which by now holds either the caller's string or
                 ' the adapter's own. The ALTER therefore targets the same database the adapter
                 ' reads.
-                Dim con7 As SqlConnection = New SqlConnection(constr)
-                con7.Open()
-                Dim cmd7 As SqlCommand = New SqlCommand(qr7, con7)
-                cmd7.CommandType = CommandType.Text
-                cmd7.ExecuteNonQuery()
+                Using con7 As SqlConnection = New SqlConnection(constr)
+                    con7.Open()
+                    Using cmd7 As SqlCommand = New SqlCommand(qr7, con7)
+                        cmd7.CommandType = CommandType.Text
+                        cmd7.ExecuteNonQuery()
+                    End Using
+                End Using
                 Me.ZPDRIS_sluoksniaiTableAdapter.Connection.ConnectionString = constr
                 ' The table is filled again after the ALTER. If this Fill fails too, the catch
                 ' reports it and sets kl, so nothing below runs.
