@@ -123,11 +123,12 @@ Partial Public Class SklypoDuomenys
                         kam_kam = " įgaliotasis asmuo " + item.SubItems(16).Text
                         kam = kam_kam
                         kam_pav = item.SubItems(18).Text
-                        ' israsai is declared outside the loop and is never cleared. Once one
-                        ' owner has a representative, every later owner also gets the attachment
+                        ' israsai is declared outside the loop, so it is cleared for each owner
+                        ' without a representative, and only owners with one get the attachment
                         ' line.
                         israsai = "PRIDEDAMA. Įgaliojimo kopija."
                     Else
+                        israsai = ""
                         kam_pav = item.SubItems(17).Text
                         ' The signature suffix is built only from columns 3 and 4, and only when
                         ' column 2 is set.
@@ -362,7 +363,7 @@ Partial Public Class SklypoDuomenys
                                         ' row 18. For example, with 24 rows and 4 sub-areas, 3
                                         ' rows are added, so rows 19–22 hold the list.
                                         T.InsertRowsAndInherit(19, 18, iskart - lentelej)
-                                        For j As Integer = 19 To 19 + iskart
+                                        For j As Integer = 19 To 18 + iskart
                                             T.Rows(j).Style = "_HEADER"
                                         Next
 
