@@ -575,32 +575,32 @@ Module AcadObjektuValdymas
         Dim ed As Editor = doc.Editor
         Dim db As Database = doc.Database
 
-        ' Exactly 16 slots, 0 to 15. The inner <AND … AND> pair admits only TEXT on layer 0000,
+        ' Exactly 21 slots, 0 to 20. The inner <AND … AND> pair admits only TEXT on layer 0000,
         ' and the outer OR adds it to the block-name tests.
-        Dim cm(15) As TypedValue
+        Dim cm(20) As TypedValue
         cm.SetValue(New TypedValue(-4, "<OR"), 0)
         cm.SetValue(New TypedValue(DxfCode.BlockName, "SKLYPO_ADRESAS"), 1)
         cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys4"), 2)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys41"), 2)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "Zemes_naudmenu_eksplikacija_pildymas"), 3)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys41"), 3)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "Zemes_naudmenu_eksplikacija_pildymas"), 4)
 
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys5"), 4)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys6_P"), 5)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys6_P1"), 5)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys7_P"), 6)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys7_P1"), 6)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys5"), 5)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys6_P"), 6)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys6_P1"), 7)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys7_P"), 8)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys7_P1"), 9)
 
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys8_P"), 7)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys8_P1"), 7)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "SERVITUTAI_P"), 8)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "SERVITUTAI_P1"), 8)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "GRETIMYBE_1"), 9)
-        cm.SetValue(New TypedValue(DxfCode.BlockName, "DUOMENYS"), 10)
-        cm.SetValue(New TypedValue(-4, "<AND"), 11)
-        cm.SetValue(New TypedValue(DxfCode.LayerName, "0000"), 12)
-        cm.SetValue(New TypedValue(DxfCode.Start, "Text"), 13)
-        cm.SetValue(New TypedValue(-4, "AND>"), 14)
-        cm.SetValue(New TypedValue(-4, "OR>"), 15)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys8_P"), 10)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "ZemesSklypoKadastroDuomenys8_P1"), 11)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "SERVITUTAI_P"), 12)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "SERVITUTAI_P1"), 13)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "GRETIMYBE_1"), 14)
+        cm.SetValue(New TypedValue(DxfCode.BlockName, "DUOMENYS"), 15)
+        cm.SetValue(New TypedValue(-4, "<AND"), 16)
+        cm.SetValue(New TypedValue(DxfCode.LayerName, "0000"), 17)
+        cm.SetValue(New TypedValue(DxfCode.Start, "Text"), 18)
+        cm.SetValue(New TypedValue(-4, "AND>"), 19)
+        cm.SetValue(New TypedValue(-4, "OR>"), 20)
 
         Dim fil As New SelectionFilter(cm)
         Dim psr As PromptSelectionResult = ed.SelectAll(fil)
@@ -1818,7 +1818,7 @@ Module AcadObjektuValdymas
                             Dim attref As Teigha.DatabaseServices.AttributeReference = trans.GetObject(blkrefattr(blkref.ObjectId, atrtag), Teigha.DatabaseServices.OpenMode.ForRead)
                             If Not IsNothing(attref) Then
                                 Dim sk1 As String = attref.TextString
-                                sk3 = Right(sk1, Len(sk1) - 1)
+                                sk3 = Mid(sk1, 2)
                                 If Val(sk3) > num Then
                                     attref.UpgradeOpen()
                                     ' The rewritten value always starts with "S", whatever the
@@ -2028,10 +2028,8 @@ Module AcadObjektuValdymas
                         LentelesTaskas = LentelesTaskas.Add(New Teigha.Geometry.Vector3d(0, -2, 0))
                     End If
                     Lenta_insert_blkref("ZemesSklypoKadastroDuomenys6_P1", atr_tag, atr_value, LentelesTaskas, 1, CurrentSpaceID, matomas)
-                    Lenta_insert_blkref("ZemesSklypoKadastroDuomenys6_P1", atr_tag, atr_value, LentelesTaskas, 1, CurrentSpaceID, matomas)
                 Next
             Else
-                insert_blkref("ZemesSklypoKadastroDuomenys6_P1", "", "", LentelesTaskas, 1, CurrentSpaceID, matomas)
                 insert_blkref("ZemesSklypoKadastroDuomenys6_P1", "", "", LentelesTaskas, 1, CurrentSpaceID, matomas)
             End If
         End If
@@ -2515,7 +2513,7 @@ Module AcadObjektuValdymas
         Dim radius As Double = arc.Radius
         Dim npnts As Integer
         If radius > 0 Then
-            dAlfa = 2 * Math.Acos((radius - tiksl) / radius)
+            dAlfa = 2 * Math.Acos(Math.Max(-1.0, (radius - tiksl) / radius))
             Dim EndAngle As Double = arc.EndAngle
             ' EndAngle is used here as the swept angle in radians.
             npnts = CInt(Math.Truncate(EndAngle / dAlfa))
@@ -2547,9 +2545,9 @@ Module AcadObjektuValdymas
                 Dim WcsDcsMtx As Teigha.Geometry.Matrix3d
                 WcsDcsMtx = New Teigha.Geometry.Matrix3d
                 ' Translate DCS coordinates to WCS
-                WcsDcsMtx = Teigha.Geometry.Matrix3d.Rotation(-actView.ViewTwist, actView.ViewDirection, actView.Target)
+                WcsDcsMtx = Teigha.Geometry.Matrix3d.PlaneToWorld(actView.ViewDirection)
                 WcsDcsMtx = Teigha.Geometry.Matrix3d.Displacement(actView.Target - Teigha.Geometry.Point3d.Origin) * WcsDcsMtx
-                WcsDcsMtx = Teigha.Geometry.Matrix3d.PlaneToWorld(actView.ViewDirection) * WcsDcsMtx
+                WcsDcsMtx = Teigha.Geometry.Matrix3d.Rotation(-actView.ViewTwist, actView.ViewDirection, actView.Target) * WcsDcsMtx
                 Point3d = New Teigha.Geometry.Point3d(actView.CenterPoint.X, actView.CenterPoint.Y, 0)
                 Point3d = Point3d.TransformBy(WcsDcsMtx)
             End Using
@@ -2659,6 +2657,7 @@ Module AcadObjektuValdymas
                 Dim Planc As Teigha.DatabaseServices.Polyline = _
                         trans.GetObject(Planci(i), Teigha.DatabaseServices.OpenMode.ForWrite, False)
                 For v As Integer = 0 To Planc.NumberOfVertices - 1
+                    If v > Planc.NumberOfVertices - 1 Then Exit For
                     If v > 0 Then
                         Dim v1 As Teigha.Geometry.Point2d = Planc.GetPoint2dAt(v)
                         Dim v0 As Teigha.Geometry.Point2d = Planc.GetPoint2dAt(v - 1)
