@@ -126,6 +126,7 @@ Partial Public Class MyCommands
                             shpF.CreateEmpty = True
 
                             shpF.Open(shpFailas, eShapeType.Polygon)
+                            Try
 
 
                             'Sukuriam lentelės (feature class) laukus
@@ -177,13 +178,9 @@ Partial Public Class MyCommands
                                         acCount += 1
 
                                         If myAtributaiMasyvas(acCount).Length > 0 Then
-                                            ' VB Select Case does not fall through, so types 5,
-                                            ' 6 and 9 match empty branches and their fields stay
-                                            ' unset. Only type 10 copies the raw string.
+                                            ' Types 5, 6, 9 and 10 copy the raw string.
                                             Select Case lauk.Tipo_ID
-                                                Case 5 To 6
-                                                Case 9
-                                                Case 10
+                                                Case 5 To 6, 9, 10
                                                     shpF.Fields.Item(acCount).Value = myAtributaiMasyvas.GetValue(acCount)
                                                 Case 8
                                                     shpF.Fields.Item(acCount).Value = CDate(myAtributaiMasyvas.GetValue(acCount)) 'DateValue
@@ -211,6 +208,9 @@ Partial Public Class MyCommands
                                     sk += 1
                                 End If
                             Next
+                            Finally
+                                shpF.Close()
+                            End Try
                             shpF = Nothing
 
                             AcEd.WriteMessage(vbLf & "Sluoksnyje '" & vSL & "' eksportuota objektų: " & sk.ToString)
