@@ -48,11 +48,14 @@ Partial Public Class MyCommands
                             Exit For
                         End If
                         ' Each inner pass ends True only if some classifier row matches this
-                        ' entry, and the outer loop overwrites the flag per .shp entry. An archive
+                        ' entry, and the outer loop stops at the first .shp entry left False. An archive
                         ' with no .shp entries, or an empty classifier, leaves it False and the
                         ' import stops.
                         yraProjSluoksniai = False
                     Next
+                    If Not yraProjSluoksniai Then
+                        Exit For
+                    End If
                 End If
             Next
         End Using
@@ -63,7 +66,7 @@ Partial Public Class MyCommands
             Exit Sub
         End If
         '--------------------------------------------------
-        Dim tempShp As String = Path.GetDirectoryName(shpZipArchyvas) & "\" & Path.GetFileNameWithoutExtension(shpZipArchyvas)
+        Dim tempShp As String = Path.Combine(Path.GetTempPath(), Path.GetFileNameWithoutExtension(shpZipArchyvas) & "_" & Guid.NewGuid.ToString("N"))
         '--------------------------------------------------
         'jei senų failų aplankalas yra, jį ištrinam
         If Directory.Exists(tempShp) Then
@@ -74,6 +77,7 @@ Partial Public Class MyCommands
         'sukuriam
         Directory.CreateDirectory(tempShp)
         'Archyvuojame (sukuriam laikiną direktoriją ir į ją išarchyvuojam
+        Try
         System.IO.Compression.ZipFile.ExtractToDirectory(shpZipArchyvas, tempShp)
         '--------------------------------------------------
         Using t As Transaction = db.TransactionManager.StartTransaction()
@@ -109,6 +113,8 @@ Partial Public Class MyCommands
                         Dim fnames() As String = Nothing
                         Dim ftypes() As SHPDLL.DBFFieldType = Nothing
                         pHandleDBF = SHPDLL.DBFOpen(dbfFailas, "rb")
+                        Dim pm1 As ProgressMeter = Nothing
+                        Try
                         ' The value is the last field index, not the count. With no fields it is
                         ' −1, and the arrays and loops stay empty.
                         shpieSkaicius = SHPDLL.DBFGetFieldCount(pHandleDBF) - 1
@@ -141,7 +147,7 @@ Partial Public Class MyCommands
                         db.Celweight = -1
                         db.Cetransparency = New Transparency(TransparencyMethod.ByLayer)
                         If nShapes > 0 Then
-                            Dim pm1 As New ProgressMeter
+                            pm1 = New ProgressMeter
                             ' The meter counts shapes, so it restarts for each file.
                             pm1.SetLimit(nShapes)
                             pm1.Start("Importuojame erdvinius objektus iš " & failoVardas & ".shp:")
@@ -178,6 +184,7 @@ Partial Public Class MyCommands
                                     ' database-resident polylines.
                                     Dim poly As Hatch = New Hatch()
                                     poly.SetDatabaseDefaults()
+                                    poly.Layer = failoVardas
                                     poly.SetHatchPattern(HatchPatternType.PreDefined, "SOLID")
                                     ' This alpha is a starting value. A matching rule replaces it
                                     ' at the styling step.
@@ -415,6 +422,7 @@ Partial Public Class MyCommands
                                                         tekstas.Height = mast * 4
                                                         tekstas.Rotation = 0
                                                         tekstas.Justify = AttachmentPoint.MiddleCenter
+                                                        tekstas.AlignmentPoint = taskoPozicija
                                                         ' The style is looked up after the possible creation
                                                         ' above in the same transaction, so it is present
                                                         ' here.
@@ -466,11 +474,11 @@ Partial Public Class MyCommands
                                                     Dim salyga As String = Sal.Salyga
                                                     If salyga.Length > 0 Then
                                                         Dim salygosDalys() As String = salyga.Split("&")
+                                                        salygosTenkinamos = True
                                                         For Each salygaS As String In salygosDalys
-                                                            If Salygos.Contains(salygaS) Then
-                                                                salygosTenkinamos = True
-                                                            Else
+                                                            If Not Salygos.Split("&").Contains(salygaS) Then
                                                                 salygosTenkinamos = False
+                                                                Exit For
                                                             End If
                                                         Next
                                                         If salygosTenkinamos Then
@@ -563,21 +571,29 @@ Partial Public Class MyCommands
                             Next
                             pm1.Stop()
                             pm1.Dispose()
+                            pm1 = Nothing
+                        End If
+                        Finally
+                        If pm1 IsNot Nothing Then
+                            pm1.Stop()
+                            pm1.Dispose()
                         End If
                         ' Both native handles are closed before the next file is opened.
                         SHPDLL.SHPClose(hReadSHP)
                         If dbfOk Then
                             SHPDLL.DBFClose(pHandleDBF)
                         End If
+                        End Try
                     Else
                         MsgBox("Nerastas " & failoVardas & ".shx failas", MsgBoxStyle.OkOnly, "Klaida!")
                     End If
                 End If
             Next
             ' All layers go in one transaction. An exception before this point discards every
-            ' drawn object and skips the folder cleanup below.
+            ' drawn object, and the folder is still removed below.
             t.Commit()
         End Using
+        Finally
 
 
         '---------------------------------------------------------------------------------
@@ -586,5 +602,6 @@ Partial Public Class MyCommands
         If Directory.Exists(tempShp) Then
             Directory.Delete(tempShp, True)
         End If
+        End Try
     End Sub
 End Class
