@@ -370,6 +370,7 @@ Partial Public Class MyCommands
                     ed.WriteMessage(vbLf + "Baigta.")
                 End If
             Else
+                neVisi = False
                 MsgBox("Parodytas objektas negali būti žemės sklypo ribos laužtė (nėra uždaroji arba ne tame sluoksnyje)!", vbOKOnly, "Klaida!")
             End If
             If neVisi = True Then
