@@ -340,11 +340,13 @@ Partial Public Class MyCommands
                             ' Every coordinate is copied first, because SetPointAt below
                             ' overwrites vertices that still have to be read.
                             Dim PL_arr(PLVert, 1) As Double
+                            Dim PL_bulge(PLVert) As Double
                             Dim StartIndex As Integer = -1
                             For i = 0 To PLVert
                                 Dim Tasco As Teigha.Geometry.Point2d = PL.GetPoint2dAt(i)
                                 PL_arr(i, 0) = Tasco.X
                                 PL_arr(i, 1) = Tasco.Y
+                                PL_bulge(i) = PL.GetBulgeAt(i)
                                 ' Only an exact match counts, so the point has to be snapped onto
                                 ' a vertex. If it is not, StartIndex stays -1 and nothing is
                                 ' moved.
@@ -357,8 +359,10 @@ Partial Public Class MyCommands
                                 For i = 0 To PLVert
                                     If StartIndex + i <= PLVert Then ' Jei tiesiogiai nueinama iki laužtės galo
                                         PL.SetPointAt(i, New Teigha.Geometry.Point2d(PL_arr(StartIndex + i, 0), PL_arr(StartIndex + i, 1)))
+                                        PL.SetBulgeAt(i, PL_bulge(StartIndex + i))
                                     Else
                                         PL.SetPointAt(i, New Teigha.Geometry.Point2d(PL_arr(StartIndex + i - PLVert - 1, 0), PL_arr(StartIndex + i - PLVert - 1, 1)))
+                                        PL.SetBulgeAt(i, PL_bulge(StartIndex + i - PLVert - 1))
                                     End If
                                 Next
                             End If
