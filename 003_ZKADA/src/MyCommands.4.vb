@@ -54,8 +54,8 @@ Partial Public Class MyCommands
         typedVal5.SetValue(New TypedValue(DxfCode.Operator, "<OR"), 3)
         ' The filter accepts only lightweight polylines on the boundary layer whose value here is
         ' 1 or 129.
-        typedVal5.SetValue(New TypedValue(DxfCode.PolylineVertexCount, 1), 4)
-        typedVal5.SetValue(New TypedValue(DxfCode.PolylineVertexCount, 129), 5)
+        typedVal5.SetValue(New TypedValue(DxfCode.Int16, 1), 4)
+        typedVal5.SetValue(New TypedValue(DxfCode.Int16, 129), 5)
         typedVal5.SetValue(New TypedValue(DxfCode.Operator, "OR>"), 6)
         typedVal5.SetValue(New TypedValue(DxfCode.Operator, "AND>"), 7)
         Dim selectionFilter5 As New SelectionFilter(typedVal5)
@@ -157,6 +157,7 @@ Partial Public Class MyCommands
             Dim result_formoskodinimas As PromptResult = _
                 doc.Editor.GetKeywords( _
                     options_formoskodinimas)
+            If result_formoskodinimas.Status <> PromptStatus.OK Then Exit Sub
 
 
             ' Any result other than the two keywords falls back to block R.
@@ -290,7 +291,7 @@ Partial Public Class MyCommands
                 Next item
 
                 For Each wfrow As ZKada_DbDataSet.RibRow In wfs
-                    filtras = "X = " & wfrow.X & " AND Y = " & wfrow.Y & "AND patikrintas = False"
+                    filtras = "X = " & wfrow.X.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND Y = " & wfrow.Y.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND patikrintas = False"
                     rusiavimas = "kriterijus"
 
                     ' Rows at one coordinate are sorted by kriterijus. Element 0 is the block that
@@ -331,7 +332,7 @@ Partial Public Class MyCommands
                     Dim poly_risa_vertex As Point3d
                     poly_risa_vertex = poly_risa.GetPoint3dAt(trinimo_taskas)
                     'Kiekvienai naujai viršūnei reikia patikrinti ir vėlgi pagal X,Y reikšme ar bloko RIBOŽENKLIS reikšmė jau įrašyta
-                    filtras = "X = " & poly_risa_vertex.X & " AND Y = " & poly_risa_vertex.Y & " AND istrintas = False"
+                    filtras = "X = " & poly_risa_vertex.X.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND Y = " & poly_risa_vertex.Y.ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND istrintas = False"
                     rib_row = wfs.Select(filtras, Nothing, DataViewRowState.CurrentRows)
 
                     ' Only vertices with no surviving block get a new one. Erased duplicates are
