@@ -77,6 +77,7 @@ Partial Public Class MyCommands
             Options.AllowNone = False
             'Get the selection
             Dim Result As PromptResult = acDoc.Editor.GetKeywords(Options)
+            If Result.Status <> PromptStatus.OK Then Exit Sub
 
             Dim acPoo As PromptIntegerOptions
             acPoo = New PromptIntegerOptions("" & vbLf & "Įvesk posūkio numerį:")
@@ -137,6 +138,7 @@ Partial Public Class MyCommands
             Options.AllowNone = False
 
             Dim Result As PromptResult = acDoc.Editor.GetKeywords(Options)
+            If Result.Status <> PromptStatus.OK Then Exit Sub
 
             Dim acPoo As PromptIntegerOptions
             acPoo = New PromptIntegerOptions("" & vbLf & "Įvesk posūkio numerį:")
@@ -351,7 +353,7 @@ Partial Public Class MyCommands
                             Dim acAliDim As New AlignedDimension()
                             acAliDim.SetDatabaseDefaults()
                             vek = pirmasPoint.GetVectorTo(acPt3dReal)
-                            vek = vek.RotateBy(-90, Vector3d.ZAxis)
+                            vek = vek.RotateBy(-Math.PI / 2, Vector3d.ZAxis)
                             ' The direction is reduced to unit length, then scaled to the text
                             ' height plus 1.5 × mast. With Dimtxt 2.5 and mast 1 the offset is
                             ' 4.0.
