@@ -107,7 +107,7 @@ Partial Public Class MyCommands
                                                 ' The owner text keeps what lies before it, minus
                                                 ' the one character right before the word.
                                                 patik_duom = priklnuostanat.Substring(indexPat - 1, priklnuostanat.Length - indexPat + 1)
-                                                priklnuostanat = priklnuostanat.Substring(0, indexPat - 2)
+                                                priklnuostanat = priklnuostanat.Substring(0, Math.Max(indexPat - 2, 0))
                                             End If
 
                                             Dim savininkas As String() = priklnuostanat.Split(" "c)
@@ -137,7 +137,7 @@ Partial Public Class MyCommands
                                         ' The line after the owner text ends the owner list when
                                         ' it holds either closing phrase. Later lines are read as
                                         ' records again only after another "Savininkas" line.
-                                        If pdfas(sk_vl + 4).Contains("Duomenų gavėjas") Or pdfas(sk_vl + 4).Contains("Atkreipiame dėmesį") Then
+                                        If pdfas.Length > sk_vl + 4 AndAlso (pdfas(sk_vl + 4).Contains("Duomenų gavėjas") Or pdfas(sk_vl + 4).Contains("Atkreipiame dėmesį")) Then
                                             visi_savininkai = False
                                         End If
 
