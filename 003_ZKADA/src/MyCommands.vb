@@ -298,7 +298,7 @@ Partial Public Class MyCommands
             Try
                 'kartu su inicializacija nuskaitome ir mastelio faktoriu
 
-                Dim oDocLock As DocumentLock = Bricscad.ApplicationServices.Application.DocumentManager.MdiActiveDocument.LockDocument
+                Using oDocLock As DocumentLock = Bricscad.ApplicationServices.Application.DocumentManager.MdiActiveDocument.LockDocument
                 Dim oDoc As Document = Bricscad.ApplicationServices.Application.DocumentManager.MdiActiveDocument
                 Dim oEditor As Editor = oDoc.Editor
                 Dim oDB As Database = oDoc.Database
@@ -344,6 +344,7 @@ Partial Public Class MyCommands
                 ' mast is the scale factor divided by 1000. For example, mast 0.5 prints "M
                 ' 1:500".
                 oEditor.WriteMessage(vbLf & "(ZKada) Brėžinio mastelis M 1:" & mast * 1000 & vbLf)
+                End Using
 
             Catch
             End Try
@@ -376,7 +377,7 @@ end_if:
 
         ' The lock is taken on the document that just became current, and it is released before
         ' writing to the command line.
-        Dim oDocLock As DocumentLock = Bricscad.ApplicationServices.Application.DocumentManager.MdiActiveDocument.LockDocument
+        Using oDocLock As DocumentLock = Bricscad.ApplicationServices.Application.DocumentManager.MdiActiveDocument.LockDocument
         'masteli daugiklis
         mast = XrecordValdymas.ReadMastelis()
         ZPDRISprojID = XrecordValdymas.ReadZPDRIS_projektotipas()
@@ -385,6 +386,7 @@ end_if:
         oDocLock.Dispose()
 
         oEditor.WriteMessage(vbLf & "(ZKada) Brėžinio mastelis M 1:" & mast * 1000 & vbLf)
+        End Using
 
     End Sub
 
