@@ -200,7 +200,7 @@ Partial Public Class SklypoDuomenys
                                                 ' goes on a new row directly below, and column 0 is
                                                 ' merged across both rows.
                                                 ztab.InsertRows(ste + papildome, 5.33, 1)
-                                                ztab.Rows.Item(ztab.Rows.Count - 1).Style = "_DATA"
+                                                ztab.Rows.Item(ste + papildome).Style = "_DATA"
                                                 ztab.Cells.Item(ste + papildome, 1).TextString = pp.SubItems(6).Text
                                                 Dim minr As CellRange = CellRange.Create(ztab, ste + papildome - 1, 0, ste + papildome, 0)
                                                 ztab.MergeCells(minr)
