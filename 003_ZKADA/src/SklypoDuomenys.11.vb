@@ -294,11 +294,9 @@ Partial Public Class SklypoDuomenys
                                             Dim vertex = ribaopk.GetPoint2dAt(i)
                                             ' Sorted point i is matched against polyline vertex i,
                                             ' so ascending point numbers must follow the vertex
-                                            ' order of the boundary. The check also reads as many
-                                            ' points as the boundary has vertices; with fewer
-                                            ' points the index runs past the array and the outer
-                                            ' Catch reports it.
-                                            If SRowsFilter(i).Item(3) <> vertex.Y Or SRowsFilter(i).Item(4) <> vertex.X Then
+                                            ' order of the boundary. Fewer points than vertices
+                                            ' fail the check.
+                                            If i >= eiluciu OrElse SRowsFilter(i).Item(3) <> vertex.Y OrElse SRowsFilter(i).Item(4) <> vertex.X Then
                                                 Eibaopk = False
                                                 Exit For
                                             End If
@@ -311,7 +309,7 @@ Partial Public Class SklypoDuomenys
                                             Dim ribaIsiterpusi As Polyline = acTrans.GetObject(ribaitrp, OpenMode.ForRead)
                                             For i As Integer = 0 To ribaIsiterpusi.NumberOfVertices - 1
                                                 Dim vertex = ribaIsiterpusi.GetPoint2dAt(i)
-                                                filter = "X = " & vertex.Y.ToString & " AND Y = " & vertex.X.ToString
+                                                filter = "X = " & vertex.Y.ToString("R", System.Globalization.CultureInfo.InvariantCulture) & " AND Y = " & vertex.X.ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                                                 ' An exact match is needed: every vertex of every
                                                 ' inserted boundary must equal the X and Y of some
                                                 ' marker row, with axes swapped as above.
@@ -334,18 +332,18 @@ Partial Public Class SklypoDuomenys
                                             ' columns, each copied from the last column.
                                             While eiluciu > tblcolunmCount * table_empty / 4 'kiek nuskaitytu eiluciu tiek koordinaciu i table, o jei nuskaitytu eiluciu daugiau nei koordinaciu table tai dauginame koordinaciu stulpeliu kiekis seku su antrasciu
                                                 table.InsertColumnsAndInherit(tblcolunmCount, tblcolunmCount - 1, 4)
-                                                table.Cells(1, tblcolunmCount).TextString = "Taško Nr."
-                                                table.Cells(1, tblcolunmCount).Borders.Bottom.IsVisible = True
+                                                table.Cells(0, tblcolunmCount).TextString = "Taško Nr."
+                                                table.Cells(0, tblcolunmCount).Borders.Bottom.IsVisible = True
                                                 table.Columns(tblcolunmCount).Width = 16
-                                                table.Cells(1, tblcolunmCount + 1).TextString = "Kodas"
-                                                table.Cells(1, tblcolunmCount + 1).Borders.Bottom.IsVisible = True
+                                                table.Cells(0, tblcolunmCount + 1).TextString = "Kodas"
+                                                table.Cells(0, tblcolunmCount + 1).Borders.Bottom.IsVisible = True
                                                 table.Columns(tblcolunmCount + 1).Width = 11
-                                                table.Cells(1, tblcolunmCount + 2).TextString = "X"
+                                                table.Cells(0, tblcolunmCount + 2).TextString = "X"
 
-                                                table.Cells(1, tblcolunmCount + 2).Borders.Bottom.IsVisible = True
+                                                table.Cells(0, tblcolunmCount + 2).Borders.Bottom.IsVisible = True
                                                 table.Columns(tblcolunmCount + 2).Width = 32
-                                                table.Cells(1, tblcolunmCount + 3).TextString = "Y"
-                                                table.Cells(1, tblcolunmCount + 3).Borders.Bottom.IsVisible = True
+                                                table.Cells(0, tblcolunmCount + 3).TextString = "Y"
+                                                table.Cells(0, tblcolunmCount + 3).Borders.Bottom.IsVisible = True
                                                 table.Columns(tblcolunmCount + 3).Width = 32
                                                 tblcolunmCount = table.Columns.Count
                                             End While
