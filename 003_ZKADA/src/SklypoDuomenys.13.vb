@@ -108,7 +108,7 @@ Partial Public Class SklypoDuomenys
                     ' If several rows share a code, the last one wins. Rows with any other code
                     ' are ignored.
                     For Each lvi As ListViewItem In ADATA.Items
-                        Dim itm As Integer
+                        Dim itm As Integer = 0
                         If IsNumeric(lvi.SubItems(1).Text) Then itm = lvi.SubItems(1).Text
                         Select Case itm
                             Case 120
@@ -130,14 +130,13 @@ Partial Public Class SklypoDuomenys
                     'Žiniaraštis Nr. 1
                     NVZ1.Text = savin
                     NVZ2.Text = adr
-                    ' The Val sums read the already-formatted hectare texts. Val stops at the
-                    ' first character it cannot parse.
-                    NVZ4.Text = FormatNumber(Val(R42.Text) + Val(R43.Text) + Val(R44.Text) + Val(R46.Text) + Val(R47.Text), 4, TriState.True)
-                    NVZ5.Text = FormatNumber(Val(R48.Text) + Val(R49.Text) + Val(R50.Text) + Val(R51.Text) + Val(R52.Text), 4, TriState.True)
+                    ' The sums read the already-formatted hectare texts; an empty box reads as 0.
+                    NVZ4.Text = FormatNumber(ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text) + ha_reiksme(R46.Text) + ha_reiksme(R47.Text), 4, TriState.True)
+                    NVZ5.Text = FormatNumber(ha_reiksme(R48.Text) + ha_reiksme(R49.Text) + ha_reiksme(R50.Text) + ha_reiksme(R51.Text) + ha_reiksme(R52.Text), 4, TriState.True)
                     NVZ6.Text = R59.Text
                     ' Both bounds are inclusive. A score equal to one range's iki_NB and the next
                     ' range's nuo_NB matches both rows, and the first row returned is used.
-                    Dim paieika As String = "nuo_NB <= " & NVZ6.Text & " AND iki_NB >= " & NVZ6.Text
+                    Dim paieika As String = "nuo_NB <= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND iki_NB >= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
                     'Perkeliame duomenis iš Nb_kaina lenteles:
                     Dim MyRows() As DataRow = Zkada_dbDataSet.NB_kaina.Select(paieika, Nothing, DataViewRowState.CurrentRows)
                     ' With no matching row, NVZ7 keeps whatever it held before, and NVK11 copies
@@ -148,7 +147,7 @@ Partial Public Class SklypoDuomenys
                         ' handles it.
                         NVZ7.Text = FormatNumber(MyRows(0)(3) / 3.4528, 2,,, TriState.False)
                     End If
-                    NVZ25.Text = FormatNumber(Val(R45.Text), 4, TriState.True)
+                    NVZ25.Text = FormatNumber(ha_reiksme(R45.Text), 4, TriState.True)
                     ' Defaults keep these fields at 0.0000 instead of blank when the list has no
                     ' matching row.
                     NVZ12.Text = "0.0000"
@@ -167,11 +166,11 @@ Partial Public Class SklypoDuomenys
 
                     NVM1.Text = savin
                     NVM2.Text = adr
-                    NVM170.Text = FormatNumber(Val(R48.Text) + Val(R49.Text) + Val(R50.Text) + Val(R51.Text) + Val(R52.Text), 4, TriState.True)
-                    NVM177.Text = FormatNumber(Val(R46.Text) + Val(R47.Text), 4, TriState.True)
+                    NVM170.Text = FormatNumber(ha_reiksme(R48.Text) + ha_reiksme(R49.Text) + ha_reiksme(R50.Text) + ha_reiksme(R51.Text) + ha_reiksme(R52.Text), 4, TriState.True)
+                    NVM177.Text = FormatNumber(ha_reiksme(R46.Text) + ha_reiksme(R47.Text), 4, TriState.True)
                     NVM195.Text = "0.0000"
                     If Dalijimas_kitas_sklypas.Length > 0 Then NVM195.Text = Dalijimas_kitas_sklypas
-                    NVM197.Text = FormatNumber(Val(R42.Text) + Val(R43.Text) + Val(R44.Text), 4, TriState.True)
+                    NVM197.Text = FormatNumber(ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text), 4, TriState.True)
                     NVM206.Text = "matininkas"
                     NVM207.Text = I10.Text
                     NVM208.Text = R34.Text & ".9"
@@ -179,16 +178,16 @@ Partial Public Class SklypoDuomenys
                     'Žiniaraštis Nr. 4
                     NVK1.Text = savin
                     NVK2.Text = adr
-                    NVK4.Text = FormatNumber(Val(R42.Text) + Val(R43.Text) + Val(R44.Text) + Val(R46.Text) + Val(R47.Text), 4, TriState.True)
+                    NVK4.Text = FormatNumber(ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text) + ha_reiksme(R46.Text) + ha_reiksme(R47.Text), 4, TriState.True)
                     ' Unlike NVZ5 and NVM170, this total leaves out R48, which goes to NVK6 on its
                     ' own. For example, R48 = 0.1000 and R49 = 0.2000 give NVK5 = 0.2000 and NVK6
                     ' = 0.1000.
-                    NVK5.Text = FormatNumber(Val(R49.Text) + Val(R50.Text) + Val(R51.Text) + Val(R52.Text), 4, TriState.True)
-                    NVK6.Text = FormatNumber(Val(R48.Text), 4, TriState.True)
+                    NVK5.Text = FormatNumber(ha_reiksme(R49.Text) + ha_reiksme(R50.Text) + ha_reiksme(R51.Text) + ha_reiksme(R52.Text), 4, TriState.True)
+                    NVK6.Text = FormatNumber(ha_reiksme(R48.Text), 4, TriState.True)
                     NVK10.Text = R59.Text
                     ' This must stay after NVZ7 is set, because it copies the sheet 1 price.
                     NVK11.Text = NVZ7.Text
-                    NVK41.Text = FormatNumber(Val(R45.Text), 4, TriState.True)
+                    NVK41.Text = FormatNumber(ha_reiksme(R45.Text), 4, TriState.True)
                     NVK29.Text = "0.0000"
                     NVK31.Text = "0.0000"
                     NVK33.Text = "0.0000"
@@ -213,4 +212,9 @@ Partial Public Class SklypoDuomenys
             MsgBox("Duomenys neperduoti! Pasitikrink našumo balą ir datą 'Pagr. duom. 2' kortelėje.", MsgBoxStyle.OkOnly, "Klaida!")
         End If
     End Sub
+    Private Function ha_reiksme(tekstas As String) As Double
+        Dim rezultatas As Double
+        If Double.TryParse(tekstas, rezultatas) Then Return rezultatas
+        Return 0
+    End Function
 End Class
