@@ -131,17 +131,17 @@ Partial Public Class SklypoDuomenys
                         mvClipper.AddPath(polygonMetinis, PolyType.ptSubject, True)
                     Next
 
-                    'Sujungimas
+                    'Sankirta
                     Dim plotuMedis As New PolyTree()
                     'Clipping
-                    mvClipper.Execute(ClipType.ctUnion, plotuMedis) ' pridedu visus polygonus kurie ne miske
+                    mvClipper.Execute(ClipType.ctIntersection, plotuMedis) ' paimu tik polygonu dali, esancia miske
 
                     Dim plotas As Double = 0
                     Dim mazgas As PolyNode = plotuMedis.GetFirst()
                     Do Until IsNothing(mazgas)
                         'Get contour only
                         Dim coutnour As List(Of IntPoint) = mazgas.Contour
-                        Dim newPolyLine As New Polyline()
+                        Using newPolyLine As New Polyline()
                         For i = 0 To coutnour.Count - 1
                             newPolyLine.AddVertexAt(i, New Point2d(coutnour(i).X / 10000, coutnour(i).Y / 10000), 0, 0, 0)
                         Next
@@ -157,6 +157,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             plotas += newPolyLine.Area 'randu polygonu plota
                         End If
+                        End Using
                         mazgas = mazgas.GetNext()
                     Loop
                     ' Area is rounded to whole square units before conversion to hectares. For
@@ -414,14 +415,14 @@ Partial Public Class SklypoDuomenys
 
     Private Sub NV9_KD_Click(sender As Object, e As EventArgs)
         Dim KDklasifikaciniaiPlotai As Double
-        If IsNumeric(NVM204.Text) And IsNumeric(NVM205.Text) Then
-            KDklasifikaciniaiPlotai = NVM203.Text
+        If IsNumeric(NVM204.Text) And IsNumeric(NVM205.Text) And IsNumeric(NVM203.Text) Then
+            KDklasifikaciniaiPlotai = CDbl(NVM203.Text)
             Dim KdAktyvus As Integer = NVM204.Text
             Dim miskas As Integer = NVM205.Text
             Dim vejoZeme As Single = 0
             Dim kietDanga As Single = 0
             Dim suma As Integer
-            Dim kietDangaIsAtsk As Integer
+            Dim kietDangaIsAtsk As Single
             Dim KdLikutis As Integer
             Dim sumaKD As Integer
             'pradedu gruoda klasifikacinius KD plotus
