@@ -8,9 +8,9 @@ Partial Public Class SklypoDuomenys
     Inherits System.Windows.Forms.Form
 
     Private Sub NV12_KD_Click(sender As Object, e As EventArgs)
-        ' Only NVK51 is checked. NVK49 must also hold a number, because CDbl is applied to it
+        ' Both NVK51 and NVK49 are checked. NVK49 must hold a number, because CDbl is applied to it
         ' directly.
-        If IsNumeric(NVK51.Text) Then
+        If IsNumeric(NVK51.Text) AndAlso IsNumeric(NVK49.Text) Then
             Dim naud0 As Integer = CInt(NVK51.Text)
             Dim sum1 As Integer
             Dim KD As Double = CDbl(NVK49.Text)
@@ -171,7 +171,7 @@ Partial Public Class SklypoDuomenys
                     ' alike. Hole areas are subtracted and outer areas are added.
                     While Not IsNothing(pf)
                         Dim HPloop As List(Of IntPoint) = pf.Contour
-                        Dim p_line As New Teigha.DatabaseServices.Polyline
+                        Using p_line As New Teigha.DatabaseServices.Polyline
                         For i = 0 To HPloop.Count - 1
                             ' Dividing by 10000 undoes the scaling before the area is measured in
                             ' drawing units.
@@ -185,6 +185,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             plota += p_line.Area
                         End If
+                        End Using
 
                         pf = pf.GetNext()
                     End While
