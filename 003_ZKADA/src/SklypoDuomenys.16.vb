@@ -39,9 +39,9 @@ Partial Class SklypoDuomenys
         Dim SavininkuSarasas(0, 0) As String
         Dim StrIndex As Integer = -1
         For Each item As ListViewItem In SDATA.Items
-            If item.SubItems(2).Text.Length > 0 Or item.SubItems(4).Text.Length > 0 Then
-                ' Each owner with a company or person name takes one slot, and a proxy in column
-                ' 16 takes one more.
+            If item.SubItems(2).Text.Length > 0 Or item.SubItems(4).Text.Length > 0 Or item.SubItems(16).Text.Length > 0 Then
+                ' Each owner row with a company or person name or a proxy takes one slot, and a
+                ' proxy in column 16 takes one more.
                 StrIndex = StrIndex + 1
             End If
             If item.SubItems(16).Text.Length > 0 Then
@@ -227,7 +227,7 @@ Partial Class SklypoDuomenys
                         ' Rows whose column 14 starts with "2." are added once, with an empty
                         ' parcel number. Later rows with the same invitation number in column 13
                         ' are then marked so they are skipped.
-                        If Kvietimas.SubItems(14).Text.Length > 0 AndAlso Kvietimas.SubItems(14).Text.Substring(0, 2) = "2." Then
+                        If Kvietimas.SubItems(14).Text.Length > 0 AndAlso Kvietimas.SubItems(14).Text.StartsWith("2.", StringComparison.Ordinal) Then
                             Dim Dalyvis As New RA_dalyvis
                             Dalyvis.Savininkas = KviestinisAkte(Kvietimas.SubItems(1).Text)
                             Dalyvis.SklypoNumeris = ""
@@ -236,7 +236,7 @@ Partial Class SklypoDuomenys
 
                             For j As Integer = i + 1 To Me.KVDATA.Items.Count - 1
                                 Dim Kvietimas2 As ListViewItem = Me.KVDATA.Items(j)
-                                If Kvietimas.SubItems(13).Text = Kvietimas2.SubItems(13).Text Then nereikia(j) = True
+                                If Kvietimas.SubItems(13).Text = Kvietimas2.SubItems(13).Text AndAlso Kvietimas.SubItems(13).Text.Length > 0 Then nereikia(j) = True
                             Next
                         Else
                             Dim Dalyvis As New RA_dalyvis
@@ -379,7 +379,7 @@ Partial Class SklypoDuomenys
                     If savininkai(i, 3) <> "" Then
                         adr = adr + ", " + savininkai(i, 3)
                     End If
-                    K3.Items.Add(savininkai(i, 1))
+                    K3.Items.Add(adr)
                 End If
                 K1.Items.Add(savininkai(i, 2))
             Next
