@@ -90,7 +90,7 @@ Partial Public Class SklypoDuomenys
                                         ' column 1 equals the block's NR, e.g. a row "15-2"
                                         ' matches NR "15". The first matching row wins, and later
                                         ' rows with the same prefix are never used.
-                                        If Strings.Left(nr_line, pozicija - 1) = blk_KADNR Then
+                                        If pozicija > 0 AndAlso Strings.Left(nr_line, pozicija - 1) = blk_KADNR Then
                                             gautas = True
                                             ' kiek counts matched blocks, not rows. Two blocks
                                             ' with the same NR both count and both receive the
@@ -231,6 +231,7 @@ Partial Public Class SklypoDuomenys
                     End Using
                 End If
             Catch ex As Exception
+                kiek = 0
                 MsgBox("Klaida: " & ex.Message, vbOKOnly, "Klaida!")
                 Exit Sub
             Finally
@@ -272,10 +273,7 @@ Partial Public Class SklypoDuomenys
                         Dim acSSet As Bricscad.EditorInput.SelectionSet = acPSRBlk.Value
                         For Each acSSObj As Bricscad.EditorInput.SelectedObject In acSSet
                             If IsDBNull(acSSObj) = False Then
-                                ' Stored before the KODAS check, so the picked block is kept even
-                                ' when its code is not "R" and the fields stay disabled.
-                                GretRbzOID = acSSObj.ObjectId
-                                Dim acBlkRef1 As BlockReference = acTrans.GetObject(GretRbzOID, OpenMode.ForWrite)
+                                Dim acBlkRef1 As BlockReference = acTrans.GetObject(acSSObj.ObjectId, OpenMode.ForWrite)
                                 Dim acAtr As AttributeReference = acTrans.GetObject(blkrefattr(acBlkRef1.ObjectId, "KODAS"), OpenMode.ForRead)
                                 Dim kodas = acAtr.TextString
                                 If kodas = "R" Then
@@ -300,6 +298,11 @@ Partial Public Class SklypoDuomenys
                                     G0.Text = acAtr.TextString
                                     Dim AtrTxtStlTbl As TextStyleTable
                                     AtrTxtStlTbl = acTrans.GetObject(acCurDb.TextStyleTableId, OpenMode.ForRead)
+                                    G2.Text = ""
+                                    G3.Text = ""
+                                    G4.Text = ""
+                                    G5.Text = ""
+                                    G6.Text = ""
                                     Dim nrid As Teigha.DatabaseServices.ObjectId = blkrefattr(GretRbzOID, "KADASTRO_NR")
                                     If nrid.IsValid Then
                                         acAtr = acTrans.GetObject(nrid, OpenMode.ForRead)
