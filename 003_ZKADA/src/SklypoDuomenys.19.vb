@@ -194,7 +194,7 @@ Partial Public Class SklypoDuomenys
                     ' unsigned, so holes are subtracted explicitly.
                     While Not IsNothing(mazgas) 'buvo issuktas ciklas per visas iškarpas ir tuomet suskaičiuojamas likusio apribojimo plotas
                         Dim contour As List(Of IntPoint) = mazgas.Contour
-                        Dim pl2 As Polyline = New Polyline()
+                        Using pl2 As Polyline = New Polyline()
                         For j As Integer = 0 To contour.Count - 1
                             pl2.AddVertexAt(j, New Point2d(CDbl(contour(j).X) / 10000, CDbl(contour(j).Y) / 10000), 0, 0, 0)
                         Next
@@ -207,6 +207,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             IskarposPlotas += pl2.Area()
                         End If
+                        End Using
                         mazgas = mazgas.GetNext()
 
                     End While
@@ -243,6 +244,7 @@ Partial Public Class SklypoDuomenys
                 If apribojimo_plotas > sklypo_plotas Then
                     apribojimoplotas(i) = sklypo_plotas
                     MsgBox("Apribojimo, kurio kodas yra " & i.ToString & ", plotas yra didesnis už sklypo plotą " & (apribojimo_plotas - sklypo_plotas).ToString & " m²" & vbLf & "Jis bus prilygintas sklypo plotui", vbOKOnly, "Perspėjimas")
+                    apribojimo_plotas = sklypo_plotas
                 End If
                 ' Rows are numbered from 1 in code order, and only codes with a positive area get
                 ' a row.
@@ -400,6 +402,7 @@ Partial Public Class SklypoDuomenys
                         Dim pp As PromptPointOptions = New PromptPointOptions(vbLf & "Rodyk servituto identifikatoriaus vietą:")
                         pp.AllowNone = False
                         Dim ppr As PromptPointResult = ed.GetPoint(pp)
+                        If ppr.Status <> PromptStatus.OK Then Exit Sub
 
                         ' The label text is "S" followed by the row id, e.g. id 3 gives "S3". An
                         ' existing label with that text is moved rather than inserted again.
