@@ -254,7 +254,7 @@ Partial Public Class SklypoDuomenys
             dry = Zkada_dbDataSet.juridinis_dokumentas.FindByID(v)
             ' Cleared first so values from a previously selected document don't remain when the
             ' new row has nulls.
-            R36.Text = ""
+            R39.Text = ""
             R40.Text = ""
             R68.Text = ""
             If Not dry.IsDataNull Then
@@ -427,17 +427,17 @@ Partial Public Class SklypoDuomenys
         Dim ID As Integer = R63.SelectedValue
         If ID > 0 Then
 
-            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).JD_data) Then
+            If Not Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).IsJD_dataNull Then
                 R39.Text = Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).JD_data
             Else
                 R39.Text = ""
             End If
-            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).JD_tipas) Then
+            If Not Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).IsJD_tipasNull Then
                 R40.Text = Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).JD_tipas
             Else
                 R40.Text = ""
             End If
-            If Not IsDBNull(Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).JD_numeris) Then
+            If Not Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).IsJD_numerisNull Then
                 R41.Text = Zkada_dbDataSet.sodininku_bendrija.FindByID(ID).JD_numeris
             Else
                 R41.Text = ""
@@ -455,13 +455,14 @@ Partial Public Class SklypoDuomenys
         pasikeitesavivaldybe = False
         ' Formatted with one decimal and a leading zero. The NB_kaina row whose inclusive
         ' nuo_NB..iki_NB range contains this value supplies the price.
-        If NVZ6.Text <> R59.Text Then
+        If NVZ6.Text <> R59.Text AndAlso IsNumeric(R59.Text) Then
             NVZ6.Text = FormatNumber(R59.Text, 1, TriState.True, TriState.UseDefault, TriState.UseDefault)
 
 
             NVK10.Text = NVZ6.Text
             Dim expression As String
-            expression = "nuo_NB <= " & NVZ6.Text & " AND iki_NB >= " & NVZ6.Text
+            Dim nb As String = Math.Round(CDbl(R59.Text), 1, MidpointRounding.AwayFromZero).ToString(System.Globalization.CultureInfo.InvariantCulture)
+            expression = "nuo_NB <= " & nb & " AND iki_NB >= " & nb
             Dim drr() As DataRow
             drr = Zkada_dbDataSet.NB_kaina.Select(expression, Nothing, DataViewRowState.CurrentRows)
             If drr.Length > 0 Then
@@ -554,7 +555,7 @@ Partial Public Class SklypoDuomenys
             ' Example: SK1 = 25000 gives 2.5, and with a coefficient of 0.02 the tolerance is 0.02
             ' * 1.5811 * 10000 = 316.
             If kartografine_medziaga <> 9 Then
-                paklaida = Math.Round(koeficientas * Math.Sqrt(paklaidos_suma) * 10000, 0)
+                paklaida = Math.Round(koeficientas * Math.Sqrt(Math.Max(paklaidos_suma, 0.0F)) * 10000, 0)
             Else
                 paklaida = Math.Round(koeficientas * plotas_AC, 0)
             End If
