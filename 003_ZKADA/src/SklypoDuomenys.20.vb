@@ -129,6 +129,7 @@ Partial Public Class SklypoDuomenys
                         Else
                             count += resultPolyLine.Area
                         End If
+                        resultPolyLine.Dispose()
                         pln = pln.GetNext
                     Loop
                     ' The result is rounded to whole square drawing units. Overlaps under 0.5
