@@ -391,12 +391,12 @@ Partial Public Class SklypoDuomenys
                                                 If tbl.Rows.Count >= 34 Then
                                                     tbl.Cells(32, 0).TextString = t3
                                                     tbl.Cells(33, 0).TextString = GR1
-                                                    tbl.Cells(34, 0).TextString = savininco_atstovas
+                                                    If tbl.Rows.Count >= 35 Then tbl.Cells(34, 0).TextString = savininco_atstovas
                                                 End If
                                             ElseIf tbl.Rows.Count >= 31 Then
                                                 tbl.Cells(29, 0).TextString = t3
                                                 tbl.Cells(30, 0).TextString = GR1
-                                                tbl.Cells(31, 0).TextString = savininco_atstovas
+                                                If tbl.Rows.Count >= 32 Then tbl.Cells(31, 0).TextString = savininco_atstovas
                                             End If
                                         End If
                                     End If
