@@ -55,7 +55,9 @@ Partial Public Class SklypoDuomenys
                 Using usint As Bricscad.EditorInput.EditorUserInteraction = ed.StartUserInteraction(Me)
                     Dim pPtOpts2 As New PromptPointOptions("Rodyk duomenų 'GeoMatininkui' vietą:")
                     pPtOpts2.AllowNone = False
-                    ins_point = ed.GetPoint(pPtOpts2).Value
+                    Dim pPtRes2 As PromptPointResult = ed.GetPoint(pPtOpts2)
+                    If pPtRes2.Status <> PromptStatus.OK Then Exit Sub
+                    ins_point = pPtRes2.Value
                 End Using
             End If
 
@@ -127,9 +129,9 @@ Partial Public Class SklypoDuomenys
             Dim naud_nenaudojama As String = "-"
             Dim naud_nusausinta As String = "-"
             Dim sklypo_plotas As String = "-"
-            ' Val reads only the leading number, with '.' as separator. The total covers R42 to
+            ' Empty or non-numeric text reads as 0. The total covers R42 to
             ' R44 only, and "-" is kept when it is zero.
-            Dim suma As Single = Val(R42.Text) + Val(R43.Text) + Val(R44.Text)
+            Dim suma As Single = ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text)
             If suma > 0.0 Then
                 naud_bendras_plotas = Format(suma, "0.0000")
             End If
@@ -284,10 +286,10 @@ Partial Public Class SklypoDuomenys
                         Dim ribos_linija As Polyline = tr.GetObject(MyCommands.ribosID, OpenMode.ForRead)
                         Dim tikrinti As Boolean = True
                         ' Each vertex must equal, exactly, the row in the same position by number
-                        ' order, starting at vertex 0. Fewer rows than vertices throws.
+                        ' order, starting at vertex 0. Fewer rows than vertices fails the check.
                         For pr22 = 0 To ribos_linija.NumberOfVertices - 1
                             Dim p2d As Point2d = ribos_linija.GetPoint2dAt(pr22)
-                            If foundRowsNR(pr22)(3) <> p2d.Y Or foundRowsNR(pr22)(4) <> p2d.X Then
+                            If pr22 >= mxNR OrElse (foundRowsNR(pr22)(3) <> p2d.Y Or foundRowsNR(pr22)(4) <> p2d.X) Then
                                 tikrinti = False
                                 Exit For
                             End If
@@ -301,7 +303,7 @@ Partial Public Class SklypoDuomenys
                             Dim ribos_polinija As Polyline = tr.GetObject(rb, OpenMode.ForRead)
                             For pr22 = 0 To ribos_polinija.NumberOfVertices - 1
                                 Dim p2d As Point2d = ribos_polinija.GetPoint2dAt(pr22)
-                                Dim expr2 As String = "X = " + p2d.Y.ToString + " AND Y = " + p2d.X.ToString
+                                Dim expr2 As String = "X = " + p2d.Y.ToString("R", System.Globalization.CultureInfo.InvariantCulture) + " AND Y = " + p2d.X.ToString("R", System.Globalization.CultureInfo.InvariantCulture)
                                 Dim found As DataRow() = KZxyTable1.Select(expr2, Nothing, DataViewRowState.CurrentRows)
                                 If found.Length = 0 Then
                                     berods_tikrinti = False
