@@ -321,11 +321,10 @@ Partial Class SklypoDuomenys
                 Next
                 ' Shown through BricsCAD's ShowModalDialog so it stays modal to the CAD
                 ' application. Any result other than OK saves nothing.
-                If Bricscad.ApplicationServices.Application.ShowModalDialog(Nauj) = Windows.Forms.DialogResult.OK Then
+                If Bricscad.ApplicationServices.Application.ShowModalDialog(Nauj) = Windows.Forms.DialogResult.OK AndAlso Nauj.SBduom1.Text <> "" AndAlso R63.FindStringExact(Nauj.SBduom1.Text) = -1 Then
                     Dim ff As ZKada_DbDataSet.sodininku_bendrijaRow = Zkada_dbDataSet.sodininku_bendrija.Newsodininku_bendrijaRow
-                    ' The name is taken from the dialog, where it may have been edited, but the
-                    ' reselection below looks for s, the text typed in R63. If the two differ,
-                    ' FindStringExact gives -1 and nothing is selected.
+                    ' The name is taken from the dialog, where it may have been edited, and the
+                    ' reselection below looks for that same stored name.
                     ff.Sodininku_bendrija = Nauj.SBduom1.Text
                     ff.JD_data = Nauj.SBduom2.Text
                     ff.JD_tipas = Nauj.SBduom3.Text
@@ -336,9 +335,10 @@ Partial Class SklypoDuomenys
                     ' Reload after Update so the new row's stored key is what SelectedValue
                     ' returns.
                     Me.Sodininku_bendrijaTableAdapter.Fill(Zkada_dbDataSet.sodininku_bendrija)
-                    Dim q As Integer = R63.FindStringExact(s)
+                    Dim q As Integer = R63.FindStringExact(ff.Sodininku_bendrija)
                     R63.SelectedIndex = q
                 End If
+                Nauj.Dispose()
             End If
         End If
     End Sub
