@@ -296,10 +296,8 @@ Public Class ZPDRIS_duomenys
                                     Dim ResBufIter As IEnumerator = Xrec.Data.GetEnumerator
                                     ResBufIter.MoveNext()
                                     Dim ResBuf As TypedValue = ResBufIter.Current
-                                    ' Under VB comparison an empty string and a numeric zero also
-                                    ' equal Nothing, so such stored values are skipped and the
-                                    ' input stays blank.
-                                    If ResBuf.Value = Nothing Then Continue While
+                                    ' Missing or empty stored values are skipped.
+                                    If ResBuf.Value Is Nothing OrElse ResBuf.Value.ToString.Length = 0 Then Continue While
 
 
                                     Dim laukoReiksme As String = ResBuf.Value.ToString
