@@ -100,9 +100,9 @@ Partial Public Class SklypoDuomenys
                                 For c2 As Integer = 0 To 12
                                     ent.Cells(5, c2).TextString = "-"
                                 Next
-                                ' Val returns 0 for empty or non-numeric text, so a blank field
+                                ' Empty or non-numeric text reads as 0, so a blank field
                                 ' adds nothing to the sum. A total of 0 shows "-".
-                                Dim vv As Single = Val(R42.Text) + Val(R43.Text) + Val(R44.Text)
+                                Dim vv As Single = ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text)
                                 If vv > 0 Then
                                     ent.Cells(5, 0).TextString = Format(vv, "0.0000")
                                 Else
