@@ -134,9 +134,8 @@ Partial Public Class SklypoDuomenys
                                 For a = 0 To 12
                                     tbl.Cells(5, a).TextString = "-"
                                 Next
-                                ' Val reads leading digits and gives 0 for empty or non-numeric
-                                ' text. For example, 0.12, 0.3 and empty give 0.4200 in column 0.
-                                Dim s As Single = (Val(R42.Text) + Val(R43.Text) + Val(R44.Text))
+                                ' Empty or non-numeric text reads as 0. For example, 0.12, 0.3 and empty give 0.4200 in column 0.
+                                Dim s As Single = (ha_reiksme(R42.Text) + ha_reiksme(R43.Text) + ha_reiksme(R44.Text))
                                 If s > 0 Then tbl.Cells(5, 0).TextString = Format(s, "0.0000") Else tbl.Cells(5, 0).TextString = "-"
                                 If R42.Text.Length > 0 Then tbl.Cells(5, 1).TextString = R42.Text
                                 If R43.Text.Length > 0 Then tbl.Cells(5, 2).TextString = R43.Text
