@@ -149,9 +149,11 @@ Partial Public Class SklypoDuomenys
                                             ' Column 3 gets m² converted to hectares with four
                                             ' decimals, e.g. 2500 gives 0.2500. CInt rounds
                                             ' fractional input to whole m². Non-numeric input
-                                            ' leaves the cell as it was.
+                                            ' empties the cell.
                                             ploto_dalys = CInt(item.SubItems.Item(3).Text) / 10000
                                             AcTable.Cells(elcount, 3).TextString = Format(ploto_dalys, "0.0000")
+                                        Else
+                                            AcTable.Cells(elcount, 3).TextString = ""
                                         End If
                                     End If
                                 Next
