@@ -194,7 +194,7 @@ Partial Public Class SklypoDuomenys
             Dim nr As String = InputBox("Redaguok esamus duomenis:", "Duomenų redagavimas", Strings.Left(R8.Text, 4))
             ' The entry must be exactly four characters and numeric. CInt drops leading zeros, so
             ' "0123" is stored as 123 while R8 shows "0123".
-            If nr <> "" And Len(nr) = 4 And IsNumeric(nr) Then
+            If nr <> "" And Len(nr) = 4 And nr Like "####" Then
                 Dim ku As String = Strings.Right(R8.Text, Len(R8.Text) - 4)
 
                 Zkada_dbDataSet.kadastro_vietove.FindByID(R7.SelectedValue).Vietoves_Nr = CInt(nr)
