@@ -292,6 +292,7 @@ Module XrecordValdymas
                 ' Xrecord values come back as strings, and the first one is converted to Single on
                 ' return.
                 Dim vr() As String = ReadXrecordData(xr)
+                trx.Commit()
                 Return vr(0)
             Catch ex As Exception
                 Application.ShowAlertDialog("Klaida, nes " + ex.Message + "!")
@@ -363,6 +364,7 @@ Module XrecordValdymas
                     trx.AddNewlyCreatedDBObject(xr, True)
                 End Try
                 Dim vr() As String = ReadXrecordData(xr)
+                trx.Commit()
                 Return vr(0)
             Catch ex As Exception
                 Application.ShowAlertDialog("Klaida, nes " + ex.Message + "!")
