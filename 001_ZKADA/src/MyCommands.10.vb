@@ -61,15 +61,16 @@ Partial Public Class MyCommands
                         MsgBox("Zip archyve visos arba dalis rinkmenų neatitinka nustatytą ŽPDRIS projekto tipą.", vbCritical, "Klaida!")
                     End If
                     If blah = True Then
-                        ' Files are extracted next to the zip into a folder named after it. For
-                        ' example, C:\data\proj.zip extracts to C:\data\proj.
-                        Dim UnzipAsKML As String = System.IO.Path.GetDirectoryName(fileName) & "\" & System.IO.Path.GetFileNameWithoutExtension(fileName)
+                        ' Files are extracted into a new folder under the system's temporary
+                        ' folder, named after the zip.
+                        Dim UnzipAsKML As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetFileNameWithoutExtension(fileName) & "_" & Guid.NewGuid.ToString("N"))
                         ' ExtractToDirectory throws when a file it would write already exists, so
                         ' any older folder of that name is removed with its contents first.
                         If Directory.Exists(UnzipAsKML) = True Then
                             Directory.Delete(UnzipAsKML, True)
                         End If
                         Directory.CreateDirectory(UnzipAsKML)
+                        Try
                         ZipFile.ExtractToDirectory(fileName, UnzipAsKML)
 
                         ' All layers are drawn in one transaction. Leaving the Using block without
@@ -121,6 +122,8 @@ Partial Public Class MyCommands
                                         Dim nDecimals As Integer
 
                                         hDBF = SHPDLL.DBFOpen(dbfFile, "rb")
+                                        Dim ProgresBar1 As ProgressMeter = Nothing
+                                        Try
 
                                         ' nFieldCount holds the highest field index, not the
                                         ' count. A DBF with no fields gives -1, so the ReDim
@@ -154,7 +157,7 @@ Partial Public Class MyCommands
                                         ' With zero shapes, no progress meter is shown, but the
                                         ' layer above has still been made current.
                                         If nShapeCount > 0 Then
-                                            Dim ProgresBar1 As New ProgressMeter()
+                                            ProgresBar1 = New ProgressMeter()
                                             ProgresBar1.SetLimit(nShapeCount)
                                             ProgresBar1.Start("Importuojame erdvinius objektus iš " & SluoksniuPav & ".shp:")
                                             ' The index i is used for both the shape record and
@@ -199,6 +202,7 @@ Partial Public Class MyCommands
                                                 If nShapeType = SHPDLL.ShapeType.Polygon Then
                                                     Dim acHatch As New Hatch()
                                                     acHatch.SetDatabaseDefaults()
+                                                    acHatch.Layer = SluoksniuPav
                                                     acHatch.SetHatchPattern(HatchPatternType.PreDefined, "SOLID")
                                                     ' An alpha of 76 out of 255 is about 30% opacity. It
                                                     ' is replaced when a classifier property row
@@ -492,11 +496,11 @@ Partial Public Class MyCommands
                                                                     Dim salyga As String = sv.Salyga
                                                                     If salyga.Length > 0 Then
                                                                         Dim salygu As String() = salyga.Split(CChar("&"))
+                                                                        savybesS = True
                                                                         For Each sal As String In salygu
-                                                                            If NRstring.Contains(sal) = True Then
-                                                                                savybesS = True
-                                                                            Else
+                                                                            If NRstring.Split(CChar("&")).Contains(sal) = False Then
                                                                                 savybesS = False
+                                                                                Exit For
                                                                             End If
                                                                         Next
                                                                         If savybesS = True Then
@@ -582,11 +586,18 @@ Partial Public Class MyCommands
                                             Next
                                             ProgresBar1.Stop()
                                             ProgresBar1.Dispose()
+                                            ProgresBar1 = Nothing
+                                        End If
+                                        Finally
+                                        If ProgresBar1 IsNot Nothing Then
+                                            ProgresBar1.Stop()
+                                            ProgresBar1.Dispose()
                                         End If
                                         SHPDLL.SHPClose(hSHP)
                                         If dbfExists = True Then
                                             SHPDLL.DBFClose(hDBF)
                                         End If
+                                        End Try
                                     Else
                                         MsgBox("Nerastas " & SluoksniuPav & ".shx failas", vbOKOnly, "Klaida!")
                                     End If
@@ -596,11 +607,12 @@ Partial Public Class MyCommands
 
                             acTrans2.Commit()
                         End Using
-                        ' The folder is removed only after the commit. If the import fails, it
-                        ' stays and is cleared on the next run.
+                        Finally
+                        ' The folder is removed after the import, also when it fails.
                         If Directory.Exists(UnzipAsKML) = True Then
                             Directory.Delete(UnzipAsKML, True)
                         End If
+                        End Try
                     End If
                 End If
             Else
