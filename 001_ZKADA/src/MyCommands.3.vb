@@ -333,14 +333,16 @@ Partial Public Class MyCommands
                         ppoR2 = ed.GetPoint(ppoS2)
                         If ppoR2.Status = PromptStatus.OK Then
                             Dim nr As Integer = plLine.NumberOfVertices - 1
-                            ' The coordinates are copied first because SetPointAt below overwrites
-                            ' vertices in place.
+                            ' The coordinates and bulges are copied first because SetPointAt below
+                            ' overwrites vertices in place.
                             Dim TasksXY(nr, 1) As Double
+                            Dim TasksBulge(nr) As Double
                             Dim pr As Integer = -1
                             For I2 = 0 To nr
                                 Tasks = plLine.GetPoint2dAt(I2)
                                 TasksXY(I2, 0) = Tasks.X
                                 TasksXY(I2, 1) = Tasks.Y
+                                TasksBulge(I2) = plLine.GetBulgeAt(I2)
                                 ' The picked point must equal a rounded vertex exactly, for
                                 ' example when picked with an object snap. Otherwise pr stays -1
                                 ' and the order is kept.
@@ -353,11 +355,13 @@ Partial Public Class MyCommands
                                 For I3 = 0 To nr
                                     If pr + I3 <= nr Then
                                         plLine.SetPointAt(I3, New Point2d(TasksXY(pr + I3, 0), TasksXY(pr + I3, 1)))
+                                        plLine.SetBulgeAt(I3, TasksBulge(pr + I3))
                                     Else
                                         ' The new index I3 takes old index (pr + I3) mod (nr + 1).
                                         ' Example: 5 vertices and pr = 3 give the order 3, 4, 0,
                                         ' 1, 2.
                                         plLine.SetPointAt(I3, New Point2d(TasksXY(pr + I3 - nr - 1, 0), TasksXY(pr + I3 - nr - 1, 1)))
+                                        plLine.SetBulgeAt(I3, TasksBulge(pr + I3 - nr - 1))
                                     End If
                                 Next
                             End If

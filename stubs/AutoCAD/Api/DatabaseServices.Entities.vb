@@ -293,6 +293,14 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function GetPoint3dAt(index As Integer) As Point3d
             Return To3d(GetPoint2dAt(index), Elev)
         End Function
+        Public Function GetBulgeAt(index As Integer) As Double
+            Check(index)
+            Return Verts(index).Bulge
+        End Function
+        Public Sub SetBulgeAt(index As Integer, bulge As Double)
+            Check(index)
+            Dim v = Verts(index) : v.Bulge = bulge : Verts(index) = v
+        End Sub
         Public Overrides Property Closed As Boolean
             Get
                 Return IsClosed
