@@ -352,7 +352,7 @@ Partial Public Class MyCommands
             Try
                 ' Initialize runs outside any command, so the document must be locked before the
                 ' dimension styles can be written.
-                Dim ADcDocL As DocumentLock = acadApp.DocumentManager.MdiActiveDocument.LockDocument
+                Using ADcDocL As DocumentLock = acadApp.DocumentManager.MdiActiveDocument.LockDocument
                 Dim ADcDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
                 Dim ADcEd As Editor = ADcDoc.Editor
                 Dim ADcDb As Database = ADcDoc.Database
@@ -391,6 +391,7 @@ Partial Public Class MyCommands
                 ADcDocL.Dispose()
                 ' The scale is stored as a fraction. For example, mast = 0.5 is shown as M 1:500.
                 ADcEd.WriteMessage(vbLf & "(ZKada) Brėžinio mastelis M 1:" & mast * 1000 & vbLf)
+                End Using
             Catch
 
             End Try
@@ -422,12 +423,13 @@ pab:
     ''' are not rescaled here.
     ''' </summary>
     Public Sub docact(sender As Object, e As DocumentCollectionEventArgs)
-        Dim ADcDocL As DocumentLock = acadApp.DocumentManager.MdiActiveDocument.LockDocument
+        Using ADcDocL As DocumentLock = acadApp.DocumentManager.MdiActiveDocument.LockDocument
         mast = XrecordValdymas.ReadMastelis()
         ZPDRISprojID = XrecordValdymas.ReadZPDRIS_projektotipas()
         Dim ADcEd As Editor = acadApp.DocumentManager.MdiActiveDocument.Editor
         ADcDocL.Dispose()
         ADcEd.WriteMessage(vbLf & "(ZKada) Brėžinio mastelis M 1:" & mast * 1000 & vbLf)
+        End Using
     End Sub
 
 
