@@ -236,17 +236,19 @@ Public Class DataCommandsTests
         End Using
     End Sub
 
-    ' The error for a 1:500 map is 0.001 × √ha × 10000 m²; the relative error (item 9) is 0.01 of the area.
+    ' The error for a 1:500 map is 0.001 × √ha × 10000 m² (none for a negative area); the relative error
+    ' (item 9) is 0.01 of the area.
     <Fact>
     Public Sub PlotoPaklaida_FromATypedAreaAndFromAPolyline()
         Dim output = Host.Run(Lines({"PLINE", "0,0", "100,0", "100,50", "0,50", "c", "zkada_ploto_paklaida", "!select KartografineMedziagaComboBox 1",
-                                     "!set PlotasBox 12345", "!dump", "!click IšPOLYLINEToolStripMenuItem", "last", "!dump",
+                                     "!set PlotasBox -5", "!set PlotasBox 12345", "!dump", "!click IšPOLYLINEToolStripMenuItem", "last", "!dump",
                                      "!select KartografineMedziagaComboBox 9", "!dump", "!click OK_Button"}))
         Assert.Contains("PaklaidaBox (TextBox) ""11""", output)
         Assert.Contains("MinPlotasBox (TextBox) ""12334""", output)
         Assert.Contains("PlotasBox (TextBox) ""5000""", output)
         Assert.Contains("MaxPlotasBox (TextBox) ""5007""", output)
         Assert.Contains("PaklaidaBox (TextBox) ""50""", output)
+        Assert.DoesNotContain("[exception]", output)
     End Sub
 
     <Fact>
@@ -271,10 +273,14 @@ Public Class DataCommandsTests
         Return zip
     End Function
 
-    ' A ZIP whose foreign keliai comes before a project layer is refused whole; the project's ZIP is imported.
+    ' A ZIP whose foreign keliai comes before a project layer is refused whole; the project's ZIP is
+    ' imported, and the user's folder of the ZIP's name beside it stays.
     <Fact>
     Public Sub ZpdrisShpImportas_RefusesForeignLayersAndImportsTheProjectsLayers()
         Dim other = Host.TempFile("kitas.zip"), folder = Host.TempFile("kitas_src")
+        Dim notes = Path.Combine(Host.TempFile("projektas"), "pastabos.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(notes))
+        File.WriteAllText(notes, "")
         Dim triangle = New GeometryFactory().CreatePolygon({New Coordinate(0, 0), New Coordinate(0, 10), New Coordinate(10, 10), New Coordinate(0, 0)})
         Inputs.Shapefile(folder, "keliai", EsriShapeType.Polygon, {"PAV"}, {triangle}, {New Object() {"Kelias"}})
         Inputs.Shapefile(folder, "zsf_sklyp", EsriShapeType.Polygon, {"SKL", "NFORMA"}, {triangle}, {New Object() {"9", "P"}})
@@ -291,7 +297,8 @@ Public Class DataCommandsTests
         Assert.Contains("NFORMA: xrecord (1 ""P"")", output)
         Assert.Contains("layer=zsf_sklyp_BR colour=1", output)
         Assert.Contains("""2"" at (500030,6000030) height=2 style=ZPDRIS_NR", output)
-        Assert.False(Directory.Exists(Host.TempFile("projektas")))
+        Assert.True(File.Exists(notes))
+
     End Sub
 
     <Fact>

@@ -67,16 +67,21 @@ Public Class DocumentTests
         Assert.Matches("\[3,0\] ""3""\s+\[3,1\] ""R""\s+\[3,2\] ""50.00""\s+\[3,3\] ""100.00""", kz)
     End Sub
 
-    ' Markers numbered against the boundary's vertex order: the list is left empty, with a message.
+    ' Markers numbered against the boundary's vertex order, or fewer markers than vertices: the list is
+    ' left empty, with a message.
     <Fact>
     Public Sub F3_LeavesTheCoordinateListEmptyWhenMarkersDoNotFollowTheBoundary()
         Dim output = Run({"zkada_ribozenkliai", "1", "0,0", "0,50", "100,50", "100,0", "",
                           "zkada_zemes_sklypo_ribos_lauzte", "0,0", "100,0", "100,50", "0,50", "c"}, Open, {"!click F3", "!click OK", "!close", "LIST"})
         Assert.Contains("Koordinačių žiniaraštis neužpildytas", output)
         Assert.DoesNotContain("[1,0] ""1""", Sheet(output, "07_KZ"))
+        Dim fewer = Run({"zkada_ribozenkliai", "1", "0,0", "100,0", "100,50", "",
+                         "zkada_zemes_sklypo_ribos_lauzte", "0,0", "100,0", "100,50", "0,50", "c"}, Open, {"!click F3", "!click OK", "!close"})
+        Assert.Contains("Koordinačių žiniaraštis neužpildytas", fewer)
     End Sub
 
-    ' More points than the list's 20 rows: a further group of four columns takes points 21 and on.
+    ' More points than the list's 20 rows: a further group of four columns, headed like the first,
+    ' takes points 21 and on.
     <Fact>
     Public Sub F3_PutsPointsPastTheListsRowsIntoAFurtherColumnGroup()
         Dim corners = Enumerable.Range(0, 22).Select(Function(i) If(i < 11, i * 10 & ",0", (21 - i) * 10 & ",50")).ToArray()
@@ -86,6 +91,8 @@ Public Class DocumentTests
         Assert.Contains("rows=22 columns=8 style=Lkoordinates", kz)
         Assert.Contains("[20,0] ""20""", kz)
         Assert.Matches("\[1,4\] ""21""\s+\[1,5\] ""R""\s+\[1,6\] ""50.00""\s+\[1,7\] ""10.00""", kz)
+        Assert.Matches("\[0,4\] ""Taško Nr.""\s+\[0,5\] ""Kodas""", kz)
+
     End Sub
 
     <Fact>

@@ -81,11 +81,14 @@ Public Class DrawingCommandsTests
         Assert.Matches("at \(20,10\) .*\n.*NR=""8"".*\n.*\n.*GRET_PABAIGA=""1""", output)
     End Sub
 
-    ' A boundary whose vertices are not rounded gets no markers.
+    ' A boundary whose vertices are not rounded gets no markers, nor does one whose marker choice is
+    ' cancelled.
     <Fact>
     Public Sub RibozenkliaiPosukiaiLauzteje_RefusesAnUnroundedBoundary()
         Dim output = Host.Run("zkada_zemes_sklypo_ribos_lauzte", "0,0", "0,50", "100.004,50", "100,0", "c",
-                              "zkada_ribozenkliai_posukiai_zemes_sklypo_ribos_lauzteje", "last", "LIST")
+                              "zkada_ribozenkliai_posukiai_zemes_sklypo_ribos_lauzteje", "last",
+                              "zkada_zemes_sklypo_ribos_lauzte", "0,0", "0,50", "100,50", "100,0", "c",
+                              "zkada_ribozenkliai_posukiai_zemes_sklypo_ribos_lauzteje", "last", "cancel", "LIST")
         Assert.Contains("[alert] Žemės sklypo ribos laužtės viršūnių koordinatės nesuapvalintos!", output)
         Assert.DoesNotContain("INSERT", output)
     End Sub
@@ -196,8 +199,8 @@ Public Class DrawingCommandsTests
         Assert.Matches("block=ZK_RIBOZENKLIS at \(10,10\) scale=2 .*\n.*NR=""1"" at \(10,10\) height=5", output)
     End Sub
 
-    ' Only 500, 1000, 2000 and 5000 are scales: another answer keeps the drawing's scale; a new one
-    ' goes to the scale record, LTSCALE and the marker blocks.
+    ' Only 500, 1000, 2000 and 5000 are scales: another answer keeps the drawing's scale, also after the
+    ' line type ratio changed LTSCALE; a new one goes to the scale record, LTSCALE and the marker blocks.
     <Fact>
     Public Sub Mastelis_TakesOnlyTheListedScales()
         Dim output = Host.Run("zkada_ribozenkliai", "1", "10,10", "", "zkada_mastelis", "750", "zkada_mastelis", "5000", "LIST")
@@ -206,5 +209,7 @@ Public Class DrawingCommandsTests
         Assert.Contains("mast: xrecord (40 5)", output)
         Assert.Contains("ltscale 5,", output)
         Assert.Contains("block=ZK_RIBOZENKLIS at (10,10) scale=5 ", output)
+        Assert.Contains("(Zkada) Brėžinio mastelis M 1:1000", Host.Run("zkada_nustatymai", "!set ComboBox1 1.5", "!close", "zkada_mastelis", "750"))
     End Sub
+
 End Class

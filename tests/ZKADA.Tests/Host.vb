@@ -40,9 +40,11 @@ Public Module Host
         Start("App.exe", "", "")
     End Sub
 
-    ''' <summary>A file in the test's own temporary folder.</summary>
+    ''' <summary>A file in the test's own temporary folder (made after the install, which empties it).</summary>
     Public Function TempFile(name As String) As String
+        Dim unused = started.Value
         Directory.CreateDirectory(Home)
+
         Return Path.Combine(Home, name)
     End Function
 
