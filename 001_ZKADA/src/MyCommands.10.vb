@@ -33,7 +33,7 @@ Partial Public Class MyCommands
                 ofd.Title = "Nurodyk ŽPDIRS projekto SHP formato rinkmenų Zip archyvą (importas gali užtrukti keletą minučių)"
                 ofd.Multiselect = False
                 If ofd.ShowDialog = DialogResult.OK Then
-                    Dim blah As Boolean = False
+                    Dim yraProjSluoksniai As Boolean = False
                     Dim fileName As String
                     fileName = ofd.FileName
                     Dim irasas As ZKada_DbDataSet.ZPDRIS_sluoksniaiRow()
@@ -47,31 +47,31 @@ Partial Public Class MyCommands
                                     ' Layer names are compared with exact, case-sensitive string
                                     ' equality against the .shp base name.
                                     If rw.Pavadinimas = Path.GetFileNameWithoutExtension(entry.Name) Then
-                                        blah = True
+                                        yraProjSluoksniai = True
                                         Exit For
                                     Else
-                                        blah = False
+                                        yraProjSluoksniai = False
                                     End If
                                 Next
-                                If Not blah Then Exit For
+                                If Not yraProjSluoksniai Then Exit For
                             End If
                         Next
                     End Using
-                    If blah = False Then
+                    If yraProjSluoksniai = False Then
                         MsgBox("Zip archyve visos arba dalis rinkmenų neatitinka nustatytą ŽPDRIS projekto tipą.", vbCritical, "Klaida!")
                     End If
-                    If blah = True Then
+                    If yraProjSluoksniai = True Then
                         ' Files are extracted into a new folder under the system's temporary
                         ' folder, named after the zip.
-                        Dim UnzipAsKML As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetFileNameWithoutExtension(fileName) & "_" & Guid.NewGuid.ToString("N"))
+                        Dim tempShp As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetFileNameWithoutExtension(fileName) & "_" & Guid.NewGuid.ToString("N"))
                         ' ExtractToDirectory throws when a file it would write already exists, so
                         ' any older folder of that name is removed with its contents first.
-                        If Directory.Exists(UnzipAsKML) = True Then
-                            Directory.Delete(UnzipAsKML, True)
+                        If Directory.Exists(tempShp) = True Then
+                            Directory.Delete(tempShp, True)
                         End If
-                        Directory.CreateDirectory(UnzipAsKML)
+                        Directory.CreateDirectory(tempShp)
                         Try
-                        ZipFile.ExtractToDirectory(fileName, UnzipAsKML)
+                        ZipFile.ExtractToDirectory(fileName, tempShp)
 
                         ' All layers are drawn in one transaction. Leaving the Using block without
                         ' Commit rolls back every imported entity.
@@ -86,12 +86,12 @@ Partial Public Class MyCommands
 
                             ' Only the top level of the extraction folder is searched. Shapefiles
                             ' inside subfolders of the zip are not imported here.
-                            For Each fileName In Directory.GetFiles(UnzipAsKML)
+                            For Each fileName In Directory.GetFiles(tempShp)
                                 If fileName.EndsWith(".shp", StringComparison.OrdinalIgnoreCase) Then
                                     Dim SluoksniuPav As String = Path.GetFileNameWithoutExtension(fileName)
 
-                                    Dim dbfFile As String = UnzipAsKML & "\" & SluoksniuPav & ".dbf"
-                                    Dim shxFile As String = UnzipAsKML & "\" & SluoksniuPav & ".shx"
+                                    Dim dbfFile As String = tempShp & "\" & SluoksniuPav & ".dbf"
+                                    Dim shxFile As String = tempShp & "\" & SluoksniuPav & ".shx"
                                     Dim shxExists As Boolean = File.Exists(shxFile)
                                     Dim dbfExists As Boolean = File.Exists(dbfFile)
                                     ' Both the .shx and the .dbf must be present for a layer to be
@@ -609,8 +609,8 @@ Partial Public Class MyCommands
                         End Using
                         Finally
                         ' The folder is removed after the import, also when it fails.
-                        If Directory.Exists(UnzipAsKML) = True Then
-                            Directory.Delete(UnzipAsKML, True)
+                        If Directory.Exists(tempShp) = True Then
+                            Directory.Delete(tempShp, True)
                         End If
                         End Try
                     End If
