@@ -41,10 +41,10 @@ Partial Module PDF_valdymas
     ''' entry are left out.
     ''' </summary>
     Private Function GetPDFPageFontsToUnicodeCMap(ByVal page As PdfPage) As Dictionary(Of String, CMapToUnicode)
-        Dim temp1 As New Dictionary(Of String, CMapToUnicode)
+        Dim cmaps As New Dictionary(Of String, CMapToUnicode)
 
         Dim pageFonts As PdfDictionary = page.Resources.Elements.GetDictionary("/Font")
-        If IsNothing(pageFonts) Then Return temp1
+        If IsNothing(pageFonts) Then Return cmaps
 
         For i = 0 To pageFonts.Elements.Count - 1
             Dim FontDict As PdfDictionary = pageFonts.Elements.GetDictionary(pageFonts.Elements.Keys(i))
@@ -53,18 +53,18 @@ Partial Module PDF_valdymas
 
                 Dim CMapToUnicode As CMapToUnicode = GetCMap(ToUnicodeStream)
 
-                temp1.Add(pageFonts.Elements.Keys(i), CMapToUnicode)
+                cmaps.Add(pageFonts.Elements.Keys(i), CMapToUnicode)
             End If
         Next
 
-        Return temp1
+        Return cmaps
     End Function
 
     Private Function GetPDFPageFontsDifferenceCMap(ByVal page As PdfPage) As Dictionary(Of String, CMapDifferences)
-        Dim temp1 As New Dictionary(Of String, CMapDifferences)
+        Dim cmaps As New Dictionary(Of String, CMapDifferences)
 
         Dim pageFonts As PdfDictionary = page.Resources.Elements.GetDictionary("/Font")
-        If IsNothing(pageFonts) Then Return temp1
+        If IsNothing(pageFonts) Then Return cmaps
 
         For i = 0 To pageFonts.Elements.Count - 1
             Dim FontDict As PdfDictionary = pageFonts.Elements.GetDictionary(pageFonts.Elements.Keys(i))
@@ -82,14 +82,14 @@ Partial Module PDF_valdymas
                         If EncodingDict.Elements.ContainsKey("/Differences") Then
                             Dim DifferencesCMap As CMapDifferences = GetDifferencesCMap(EncodingDict.Elements.GetArray("/Differences"))
 
-                            temp1.Add(pageFonts.Elements.Keys(i), DifferencesCMap)
+                            cmaps.Add(pageFonts.Elements.Keys(i), DifferencesCMap)
                         End If
                     End If
                 End If
             End If
         Next
 
-        Return temp1
+        Return cmaps
     End Function
 
     Private Function GetDifferencesCMap(ByVal DifferencesArray As PdfArray) As CMapDifferences
