@@ -201,21 +201,21 @@ Partial Public Class SklypoDuomenys
         NVM_perskaiciuok()
 
         'tikrinkime plotus
-        Dim EksplMiskoP As Double
         Dim MskTakP As Double
+        Dim EksplMiskoP As Double
         Dim TakPlot As Double
 
-        If NVM163.Text.Length > 0 Then EksplMiskoP = CDbl(NVM163.Text)
-        If R45.Text.Length > 0 Then MskTakP = CDbl(R45.Text)
+        If NVM163.Text.Length > 0 Then MskTakP = CDbl(NVM163.Text)
+        If R45.Text.Length > 0 Then EksplMiskoP = CDbl(R45.Text)
         If R49.Text.Length > 0 Then TakPlot = CDbl(R49.Text)
 
         ' The doubles are compared exactly, so any nonzero difference at all triggers the prompt.
-        If EksplMiskoP > 0 And MskTakP <> EksplMiskoP Then
-            Dim Skirt As Double = MskTakP - EksplMiskoP
+        If MskTakP > 0 And EksplMiskoP <> MskTakP Then
+            Dim Skirt As Double = EksplMiskoP - MskTakP
             If MsgBox("Eksplikacijos ir šio priedo plotų skirtumas miškui - " & FormatNumber(Skirt, 4, True, False, False) & " ha" & vbLf & "Ar pakeisti miško plotą eksplikacjoje ir kompensuoti plotų nesutapimą želdinių ploto sąskaita?", 4, "Užklausa") = MsgBoxResult.Yes Then
                 ' Multiplying by 10000 gives whole square metres. CInt rounds halves to even.
-                miskas.Text = CInt(EksplMiskoP * 10000)
-                ' The difference goes to plantings. For example, MskTakP 2.5000, EksplMiskoP
+                miskas.Text = CInt(MskTakP * 10000)
+                ' The difference goes to plantings. For example, EksplMiskoP 2.5000, MskTakP
                 ' 2.4800 and TakPlot 0.3000 give 3200.
                 zeldiniai.Text = CInt((TakPlot + Skirt) * 10000)
             End If
