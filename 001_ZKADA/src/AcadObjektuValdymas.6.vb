@@ -23,11 +23,11 @@ Partial Module AcadObjektuValdymas
                 ' The filter has Sk + 3 slots: the Or opener, one name per block, then the
                 ' closer. Two names give Sk = 1 and slots 0 to 3.
                 Dim Sk As Integer = UBound(blknm) : ReDim elm_Filtras(Sk + 2)
-                elm_Filtras.SetValue(New TypedValue(-4, " <Or "), 0)
+                elm_Filtras.SetValue(New TypedValue(DxfCode.Operator, " <Or "), 0)
                 For i = 0 To Sk
                     elm_Filtras.SetValue(New TypedValue(DxfCode.BlockName, blknm(i)), i + 1)
                 Next
-                elm_Filtras.SetValue(New TypedValue(-4, " Or> "), Sk + 2)
+                elm_Filtras.SetValue(New TypedValue(DxfCode.Operator, " Or> "), Sk + 2)
                 Dim oPSF As New SelectionFilter(elm_Filtras)
                 Dim oPSO As New PromptSelectionOptions
                 oPSO.MessageForAdding = promt

@@ -257,8 +257,8 @@ Partial Module AcadObjektuValdymas
             ' on Length.
             If IsNothing(reiksme) Then reiksme = ""
             If reiksme.Length > 0 Then
-                rb.Add(New TypedValue(1001, laukas))
-                rb.Add(New TypedValue(1000, reiksme))
+                rb.Add(New TypedValue(DxfCode.ExtendedDataRegAppName, laukas))
+                rb.Add(New TypedValue(DxfCode.ExtendedDataAsciiString, reiksme))
                 ent.XData = rb
             End If
 

@@ -22,16 +22,16 @@ Partial Public Class MyCommands
         Dim ed = doc.Editor
         Dim bltbl As BlockTable, res As PromptSelectionResult
 
-        Dim ats0 = New TypedValue(-4, "<AND")
-        Dim ats1 = New TypedValue(8, rib_loguztes_sluoksnis)
-        Dim ats2 = New TypedValue(0, "LWpolyline")
-        Dim ats3 = New TypedValue(-4, "<OR")
+        Dim ats0 = New TypedValue(DxfCode.Operator, "<AND")
+        Dim ats1 = New TypedValue(DxfCode.LayerName, rib_loguztes_sluoksnis)
+        Dim ats2 = New TypedValue(DxfCode.Start, "LWpolyline")
+        Dim ats3 = New TypedValue(DxfCode.Operator, "<OR")
         ' In group code 70, 1 means closed and 129 means closed with linetype generation. Open
         ' polylines cannot be picked.
-        Dim ats4 = New TypedValue(70, 1)
-        Dim ats5 = New TypedValue(70, 129)
-        Dim ats6 = New TypedValue(-4, "OR>")
-        Dim ats7 = New TypedValue(-4, "AND>")
+        Dim ats4 = New TypedValue(DxfCode.Int16, 1)
+        Dim ats5 = New TypedValue(DxfCode.Int16, 129)
+        Dim ats6 = New TypedValue(DxfCode.Operator, "OR>")
+        Dim ats7 = New TypedValue(DxfCode.Operator, "AND>")
         Dim filtras = New SelectionFilter(New TypedValue() {ats0, ats1, ats2, ats3, ats4, ats5, ats6, ats7})
         Dim selopts As PromptSelectionOptions = New PromptSelectionOptions()
         ' With SingleOnly, the loop below sees one polyline.
@@ -101,10 +101,10 @@ Partial Public Class MyCommands
             Dim RIBtable As New ZKada_DbDataSet.RibDataTable
 
             Dim visi_riboz_ID_array() As ObjectId = {}
-            Dim ats0_b = New TypedValue(-4, "<OR")
-            Dim ats1_b = New TypedValue(2, rib_zenklo_bl)
-            Dim ats2_b = New TypedValue(2, posukio_taskas_bl)
-            Dim ats3_b = New TypedValue(-4, "OR>")
+            Dim ats0_b = New TypedValue(DxfCode.Operator, "<OR")
+            Dim ats1_b = New TypedValue(DxfCode.BlockName, rib_zenklo_bl)
+            Dim ats2_b = New TypedValue(DxfCode.BlockName, posukio_taskas_bl)
+            Dim ats3_b = New TypedValue(DxfCode.Operator, "OR>")
             Dim filtras_b = New SelectionFilter(New TypedValue() {ats0_b, ats1_b, ats2_b, ats3_b})
             'randami visi jau įterpti riboženkliai ir posūkio taškai
             Dim pasirink As SelectionSet

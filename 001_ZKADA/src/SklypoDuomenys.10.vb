@@ -180,10 +180,10 @@ Partial Public Class SklypoDuomenys
                 ' DXF group -4 brackets an OR, and group 2 matches either block name from settings
                 ' rows 8 and 9.
                 Dim filterList(3) As TypedValue
-                filterList.SetValue(New TypedValue(-4, "<Or"), 0)
-                filterList.SetValue(New TypedValue(2, ssn1), 1)
-                filterList.SetValue(New TypedValue(2, ssn2), 2)
-                filterList.SetValue(New TypedValue(-4, "Or>"), 3)
+                filterList.SetValue(New TypedValue(DxfCode.Operator, "<Or"), 0)
+                filterList.SetValue(New TypedValue(DxfCode.BlockName, ssn1), 1)
+                filterList.SetValue(New TypedValue(DxfCode.BlockName, ssn2), 2)
+                filterList.SetValue(New TypedValue(DxfCode.Operator, "Or>"), 3)
                 Dim filter As New SelectionFilter(filterList)
                 Dim obj As PromptSelectionResult = doc.Editor.SelectAll(filter)
                 If obj.Status = PromptStatus.OK Then

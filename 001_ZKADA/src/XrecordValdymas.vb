@@ -882,13 +882,13 @@ Module XrecordValdymas
             ent.UpgradeOpen()
             ' Assigning only the application name clears this application's xdata, so an empty
             ' value removes the field. Xdata of other applications stays on the entity.
-            ent.XData = New ResultBuffer(New TypedValue(1001, laukas))
+            ent.XData = New ResultBuffer(New TypedValue(DxfCode.ExtendedDataRegAppName, laukas))
             Dim rb As ResultBuffer = New ResultBuffer()
             ' A non-empty value replaces the cleared data with the name and one 1000 string, the
             ' code that ReadEntityXData looks for. reiksme must not be Nothing.
             If reiksme.Length > 0 Then
-                rb.Add(New TypedValue(1001, laukas))
-                rb.Add(New TypedValue(1000, reiksme))
+                rb.Add(New TypedValue(DxfCode.ExtendedDataRegAppName, laukas))
+                rb.Add(New TypedValue(DxfCode.ExtendedDataAsciiString, reiksme))
                 ent.XData = rb
             End If
             t.Commit()
@@ -915,11 +915,11 @@ Module XrecordValdymas
                 ent.UpgradeOpen()
                 ' This is the same clear-then-write as the single-field overload, done once per
                 ' key, and each key gets its own application name.
-                ent.XData = New ResultBuffer(New TypedValue(1001, kv))
+                ent.XData = New ResultBuffer(New TypedValue(DxfCode.ExtendedDataRegAppName, kv))
                 Dim rb As ResultBuffer = New ResultBuffer()
                 If value.Length > 0 Then
-                    rb.Add(New TypedValue(1001, kv))
-                    rb.Add(New TypedValue(1000, value))
+                    rb.Add(New TypedValue(DxfCode.ExtendedDataRegAppName, kv))
+                    rb.Add(New TypedValue(DxfCode.ExtendedDataAsciiString, value))
                     ent.XData = rb
                 End If
             Next
