@@ -68,13 +68,8 @@ Partial Public Class MyCommands
         '--------------------------------------------------
         Dim tempShp As String = Path.Combine(Path.GetTempPath(), Path.GetFileNameWithoutExtension(shpZipArchyvas) & "_" & Guid.NewGuid.ToString("N"))
         '--------------------------------------------------
-        'jei senų failų aplankalas yra, jį ištrinam
-        If Directory.Exists(tempShp) Then
-            ' Any older folder of the same name is removed first, because extraction throws if a
-            ' target file already exists.
-            Directory.Delete(tempShp, True)
-        End If
         'sukuriam
+
         Directory.CreateDirectory(tempShp)
         'Archyvuojame (sukuriam laikiną direktoriją ir į ją išarchyvuojam
         Try

@@ -64,12 +64,8 @@ Partial Public Class MyCommands
                         ' Files are extracted into a new folder under the system's temporary
                         ' folder, named after the zip.
                         Dim tempShp As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), System.IO.Path.GetFileNameWithoutExtension(fileName) & "_" & Guid.NewGuid.ToString("N"))
-                        ' ExtractToDirectory throws when a file it would write already exists, so
-                        ' any older folder of that name is removed with its contents first.
-                        If Directory.Exists(tempShp) = True Then
-                            Directory.Delete(tempShp, True)
-                        End If
                         Directory.CreateDirectory(tempShp)
+
                         Try
                         ZipFile.ExtractToDirectory(fileName, tempShp)
 
