@@ -136,7 +136,9 @@ Partial Public Class SklypoDuomenys
                     NVZ6.Text = R59.Text
                     ' Both bounds are inclusive. A score equal to one range's iki_NB and the next
                     ' range's nuo_NB matches both rows, and the first row returned is used.
-                    Dim paieika As String = "nuo_NB <= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND iki_NB >= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    Dim nb As String = CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    Dim paieika As String = "nuo_NB <= " & nb & " AND iki_NB >= " & nb
+
                     'Perkeliame duomenis iš Nb_kaina lenteles:
                     Dim MyRows() As DataRow = Zkada_dbDataSet.NB_kaina.Select(paieika, Nothing, DataViewRowState.CurrentRows)
                     ' With no matching row, NVZ7 keeps whatever it held before, and NVK11 copies

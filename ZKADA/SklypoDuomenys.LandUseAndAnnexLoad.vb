@@ -155,7 +155,9 @@ Partial Public Class SklypoDuomenys
                     NVZ6.Text = R59.Text
                     ' This matches price rows whose range includes the score at both ends. The
                     ' score goes into the filter in invariant form, and it passed IsNumeric above.
-                    filtras = "nuo_NB <= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND iki_NB >= " & CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    Dim nb As String = CDbl(NVZ6.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+                    filtras = "nuo_NB <= " & nb & " AND iki_NB >= " & nb
+
                     BesaikisFiltras = Zkada_dbDataSet.NB_kaina.Select(filtras, Nothing, DataViewRowState.CurrentRows)
                     ' Only the first matching row is used. When no row matches, NVZ7 keeps its
                     ' earlier value, and NVK11 copies that value further down. Two decimals are
