@@ -35,6 +35,7 @@ Module Program
     Private eof As Boolean
     Private waiting As Boolean
     Private posted As Boolean
+    Private held As String
     Private echo As Boolean
     Private ReadOnly commands As New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly lisp As New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
@@ -145,8 +146,9 @@ Module Program
         waiting = True
         Try
             Do
-                Dim l As String = Nothing
-                If typed.TryDequeue(l) Then
+                Dim l As String = held
+                held = Nothing
+                If l IsNot Nothing OrElse typed.TryDequeue(l) Then
                     If l.StartsWith("!") Then
                         waiting = False
                         Drive(l)
@@ -171,19 +173,25 @@ Module Program
     Private Sub Tick(sender As Object, e As EventArgs)
         NoteForms()
         If waiting OrElse posted Then Return
-        Dim l As String = Nothing
+        Dim l As String = held
         ' The line runs from the form's message queue, not inside this Tick: a message box or form
         ' that it opens gets ticks of its own (a timer does not fire again inside its own Tick).
         ' It waits for a modal form: a modeless notice still up (the start notice) does not take it.
-        If typed.TryPeek(l) AndAlso l.StartsWith("!") AndAlso If(TopForm()?.Modal, False) AndAlso typed.TryDequeue(l) Then
+        If (l IsNot Nothing OrElse typed.TryPeek(l) AndAlso l.StartsWith("!")) AndAlso If(TopForm()?.Modal, False) AndAlso (held IsNot Nothing OrElse typed.TryDequeue(l)) Then
+            held = Nothing
             posted = True
             TopForm().BeginInvoke(New Action(Sub()
                                                  posted = False
+                                                 ' A closed dialog's loop still takes messages before its ShowDialog
+                                                 ' returns: a line run there would come before the code after the
+                                                 ' dialog (an InputBox's answer), so it is held for the loop below.
+                                                 If New StackTrace().GetFrames().Count(Function(s) s.GetMethod()?.Name = "RunLoop") >
+                                                    Application.OpenForms.Cast(Of Form)().Count(Function(f) f.Modal) Then held = l : Return
                                                  Drive(l)
                                              End Sub))
             Return
         End If
-        If eof AndAlso typed.IsEmpty AndAlso TopForm() IsNot Nothing Then
+        If eof AndAlso typed.IsEmpty AndAlso held Is Nothing AndAlso TopForm() IsNot Nothing Then
             Console.WriteLine(Environment.NewLine & "[input ended: closing form " & TopForm().Name & "]")
             TopForm().Close()
         End If
