@@ -223,7 +223,7 @@ Partial Public Class SklypoDuomenys
     End Sub
 
     Private Sub MMDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
-        If MMDATA.Items.Count > 0 Then
+        If MMDATA.Items.Count > 0 And MMDATA.SelectedItems.Count > 0 Then
             Dim raktas As Integer = MMDATA.SelectedItems.Item(0).Text
             Dim irasas As Array = ReadDataRow(MyCommands.ribosID, "taksacija", raktas)
             Dim MandagioTaksacija As New MTsklypas

@@ -413,7 +413,7 @@ Partial Public Class SklypoDuomenys
     ''' the row number, which marks edit mode.
     ''' </summary>
     Private Sub STDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
-        If STDATA.Items.Count > 0 Then
+        If STDATA.Items.Count > 0 And STDATA.SelectedItems.Count > 0 Then
             Dim nr As Integer = STDATA.SelectedItems(0).Text
             Dim fields As Array = XrecordValdymas.ReadDataRow(ribosID, "statinys", nr)
             With GroupBox22.Controls
@@ -473,7 +473,7 @@ Partial Public Class SklypoDuomenys
     ''' the binding source. It is resumed in ACB3_Click after saving.
     ''' </summary>
     Private Sub ADATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
-        If ADATA.Items.Count > 0 Then
+        If ADATA.Items.Count > 0 And ADATA.SelectedItems.Count > 0 Then
             Dim nr As Integer = ADATA.SelectedItems(0).Text
             Dim fields As Array = XrecordValdymas.ReadDataRow(ribosID, "apribojimas", nr)
             With GroupBox31.Controls

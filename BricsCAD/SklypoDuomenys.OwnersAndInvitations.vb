@@ -2,7 +2,7 @@ Partial Class SklypoDuomenys
     Inherits System.Windows.Forms.Form
 
     Private Sub SDATA_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
-        If SDATA.Items.Count > 0 Then
+        If SDATA.Items.Count > 0 And SDATA.SelectedItems.Count > 0 Then
             ' The first column holds the stored row index, converted to Integer here.
             Dim itemindex As Integer = SDATA.SelectedItems(0).Text
             Dim data As Array = XrecordValdymas.ReadDataRow(MyCommands.ribosID, "savininkas", itemindex)
@@ -269,7 +269,7 @@ Partial Class SklypoDuomenys
     End Function
 
     Private Sub KVDATA_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
-        If KVDATA.Items.Count > 0 Then
+        If KVDATA.Items.Count > 0 And KVDATA.SelectedItems.Count > 0 Then
             Dim itemindex As Integer = KVDATA.SelectedItems(0).Text
             Dim data As Array = XrecordValdymas.ReadDataRow(MyCommands.ribosID, "kvietimas", itemindex)
             Dim controls = GroupBox33.Controls

@@ -338,7 +338,7 @@ Partial Public Class SklypoDuomenys
     ''' control are skipped. T0 receives the row id.
     ''' </summary>
     Private Sub SRDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs)
-        If SRDATA.Items.Count > 0 Then
+        If SRDATA.Items.Count > 0 And SRDATA.SelectedItems.Count > 0 Then
             Dim item As Integer = CInt(SRDATA.SelectedItems(0).Text)
 
             Dim value As Array = XrecordValdymas.ReadDataRow(MyCommands.ribosID, "servitutas", item)
@@ -452,7 +452,7 @@ Partial Public Class SklypoDuomenys
     End Sub
 
     Private Sub NBdata_MouseDoubleClick(sender As Object, e As MouseEventArgs)
-        If NBdata.Items.Count > 0 Then
+        If NBdata.Items.Count > 0 And NBdata.SelectedItems.Count > 0 Then
             Dim item As Integer = CInt(NBdata.SelectedItems(0).Text)
             Dim value As Array = XrecordValdymas.ReadDataRow(MyCommands.ribosID, "balas", item)
             Dim ctrls As Control.ControlCollection

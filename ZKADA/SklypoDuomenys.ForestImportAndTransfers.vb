@@ -223,7 +223,7 @@ Partial Public Class SklypoDuomenys
     End Sub
 
     Private Sub MMDATA_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles MMDATA.MouseDoubleClick
-        If MMDATA.Items.Count > 0 Then
+        If MMDATA.Items.Count > 0 And MMDATA.SelectedItems.Count > 0 Then
             ' The first selected item's text is the row index used to read the stored row.
             Dim rodyklė As Integer = MMDATA.SelectedItems(0).Text
             Dim duomenysA As Array = ReadDataRow(ribosID, "taksacija", rodyklė)

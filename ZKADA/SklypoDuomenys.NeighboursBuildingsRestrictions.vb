@@ -205,7 +205,7 @@ Partial Public Class SklypoDuomenys
     ''' matching control are skipped. A filled ST0 marks the row as being edited.
     ''' </summary>
     Private Sub STDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles STDATA.MouseDoubleClick
-        If STDATA.Items.Count > 0 Then
+        If STDATA.Items.Count > 0 And STDATA.SelectedItems.Count > 0 Then
             Dim nr As Integer
             nr = STDATA.SelectedItems(0).Text
             Dim Arr As Array = ReadDataRow(MyCommands.ribosID, "statinys", nr)
@@ -263,7 +263,7 @@ Partial Public Class SklypoDuomenys
     End Sub
 
     Private Sub ADATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ADATA.MouseDoubleClick
-        If ADATA.Items.Count > 0 Then
+        If ADATA.Items.Count > 0 And ADATA.SelectedItems.Count > 0 Then
             Dim nr As Integer
             nr = ADATA.SelectedItems(0).Text
             Dim Arr As Array = ReadDataRow(MyCommands.ribosID, "apribojimas", nr)

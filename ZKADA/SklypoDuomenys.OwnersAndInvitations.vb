@@ -36,7 +36,7 @@ Partial Public Class SklypoDuomenys
         End If
     End Sub
     Private Sub SDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles SDATA.MouseDoubleClick
-        If SDATA.Items.Count > 0 Then
+        If SDATA.Items.Count > 0 And SDATA.SelectedItems.Count > 0 Then
             Dim id As Integer = CInt(SDATA.SelectedItems.Item(0).Text)
             Dim tempArr As Array = XrecordValdymas.ReadDataRow(MyCommands.ribosID, "savininkas", id)
 
@@ -345,7 +345,7 @@ Partial Public Class SklypoDuomenys
     End Function
 
     Private Sub KVDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles KVDATA.MouseDoubleClick
-        If KVDATA.Items.Count > 0 Then
+        If KVDATA.Items.Count > 0 And KVDATA.SelectedItems.Count > 0 Then
             Dim kv_id As Integer = CInt(KVDATA.SelectedItems.Item(0).Text)
 
             Dim tempArr As Array = XrecordValdymas.ReadDataRow(MyCommands.ribosID, "kvietimas", kv_id)

@@ -255,7 +255,7 @@ Partial Public Class SklypoDuomenys
     ''' filled T0 marks the form as editing that row.
     ''' </summary>
     Private Sub SRDATA_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles SRDATA.MouseDoubleClick
-        If SRDATA.Items.Count > 0 Then
+        If SRDATA.Items.Count > 0 And SRDATA.SelectedItems.Count > 0 Then
             Dim rowID As Integer = SRDATA.SelectedItems(0).Text
             Dim arr As Array = ReadDataRow(MyCommands.ribosID, "servitutas", rowID)
             Dim ctrls As Control.ControlCollection = GroupBox35.Controls
@@ -353,7 +353,7 @@ Partial Public Class SklypoDuomenys
 
     Private Sub NBdata_MouseDoubleClick(sender As Object, e As MouseEventArgs) _
         Handles NBdata.MouseDoubleClick
-        If NBdata.Items.Count > 0 Then
+        If NBdata.Items.Count > 0 And NBdata.SelectedItems.Count > 0 Then
             Dim rowID As Integer = NBdata.SelectedItems(0).Text
             Dim arr As Array = ReadDataRow(MyCommands.ribosID, "balas", rowID)
             Dim ctrls As Control.ControlCollection = GroupBox40.Controls

@@ -31,30 +31,32 @@ Public Class ParcelFormTests
         Assert.Equal(2, Regex.Matches(output, "RichTextBox1 \(RichTextBox\) ""Paskambinti savininkui").Count)
     End Sub
 
-    ' Owners: rows added, one changed, the first deleted; the rest are renumbered from 1 with their
-    ' number in the row, and the next opening lists them.
+    ' Owners: rows added (a double-click before a row is chosen opens nothing), one changed, the first
+    ' deleted; the rest are renumbered from 1 with their number in the row, and the next opening lists them.
     <Fact>
     Public Sub Owners_AreWrittenToTheBoundaryAndRenumberedOnDelete()
         Dim dwg = Host.TempFile("owners.dwg")
-        Run(Parcel, Open, {"!select TabControl1 1", "!click PridėtiToolStripMenuItem1", "!click PridėtiToolStripMenuItem1",
-            "!select SDATA 1", "!dblclick SDATA", "!set S1 UAB Testas", "!set S2 Jonas Jonaitis", "!click SCB1",
-            "!select SDATA 0", "!click IštrintiToolStripMenuItem", "!close", "SAVE " & dwg})
+        Assert.DoesNotContain("[exception]", Run(Parcel, Open, {"!select TabControl1 1", "!click PridėtiToolStripMenuItem1", "!click PridėtiToolStripMenuItem1",
+            "!dblclick SDATA", "!select SDATA 1", "!dblclick SDATA", "!set S1 UAB Testas", "!set S2 Jonas Jonaitis", "!click SCB1",
+            "!select SDATA 0", "!click IštrintiToolStripMenuItem", "!close", "SAVE " & dwg}))
         Dim output = RunOn(dwg, {"LIST"}, Open, {"!select TabControl1 1", "!dump", "!close"})
         Assert.Contains("savininkas1: xrecord (1 ""1"") (1 ""UAB Testas"") (1 ""Jonas Jonaitis"") (1 """")", output)
         Assert.DoesNotContain("savininkas2:", output)
         Assert.Contains("[0] 1 | UAB Testas | Jonas Jonaitis |", output)
     End Sub
 
-    ' Buildings, invitations, restrictions, easements and soil scores: a row added, filled and saved.
+    ' Buildings, invitations, restrictions, easements and soil scores: a row added, filled and saved; a
+    ' double-click before a row is chosen opens nothing.
     <Fact>
     Public Sub ListEditors_WriteTheirRowsToTheBoundary()
         Dim output = Run(Parcel, Open, {
-            "!select TabControl1 4", "!click PridėtiToolStripMenuItem3", "!select STDATA 0", "!dblclick STDATA", "!set ST1 Garažas", "!click STCB3",
-            "!select TabControl1 6", "!click PridėtiToolStripMenuItem2", "!select KVDATA 0", "!dblclick KVDATA", "!set K1 Jonas", "!click KCB1",
-            "!select TabControl1 7", "!click PridetiToolStripMenuItem1", "!select ADATA 0", "!dblclick ADATA", "!set A1 126", "!key A1 Enter", "!set A3 1500", "!click ACB3",
-            "!select TabControl1 8", "!click PridėtiToolStripMenuItem4", "!select SRDATA 0", "!dblclick SRDATA", "!set T2 Kelio servitutas", "!click SRCB3",
-            "!select TabControl1 10", "!select TabControl2 3", "!click PridėtiToolStripMenuItem5", "!select NBdata 0", "!dblclick NBdata",
+            "!select TabControl1 4", "!click PridėtiToolStripMenuItem3", "!dblclick STDATA", "!select STDATA 0", "!dblclick STDATA", "!set ST1 Garažas", "!click STCB3",
+            "!select TabControl1 6", "!click PridėtiToolStripMenuItem2", "!dblclick KVDATA", "!select KVDATA 0", "!dblclick KVDATA", "!set K1 Jonas", "!click KCB1",
+            "!select TabControl1 7", "!click PridetiToolStripMenuItem1", "!dblclick ADATA", "!select ADATA 0", "!dblclick ADATA", "!set A1 126", "!key A1 Enter", "!set A3 1500", "!click ACB3",
+            "!select TabControl1 8", "!click PridėtiToolStripMenuItem4", "!dblclick SRDATA", "!select SRDATA 0", "!dblclick SRDATA", "!set T2 Kelio servitutas", "!click SRCB3",
+            "!select TabControl1 10", "!select TabControl2 3", "!click PridėtiToolStripMenuItem5", "!dblclick NBdata", "!select NBdata 0", "!dblclick NBdata",
             "!set D2 40", "!set D3 5000", "!click NBCB3", "!dump", "!close", "LIST"})
+        Assert.DoesNotContain("[exception]", output)
         Assert.Contains("statinys1: xrecord (1 ""1"") (1 ""Garažas"")", output)
         Assert.Contains("kvietimas1: xrecord (1 ""1"") (1 ""Jonas"")", output)
         Assert.Contains("apribojimas1: xrecord (1 ""1"") (1 ""126"") (1 ""Miško žemė (VI skyrius, trečiasis skirsnis)"") (1 ""1500"")", output)
@@ -141,7 +143,7 @@ Public Class ParcelFormTests
     End Sub
 
     ' Įkelti (soil scores, forest): score hatches clipped to the parcel's farmland, forest hatches to
-    ' its forest valuation; MTsklypas then prices a forest row.
+    ' its forest valuation; MTsklypas then prices a chosen forest row.
     <Fact>
     Public Sub ScoreAndForestLoads_ClipHatchesAndMTsklypasPricesARow()
         Dim output = Run({"(ZKLF_TERPE_NAUDM_HATCH ""ariama"")", "PLINE", "0,0", "60,0", "60,50", "0,50", "c", "HATCH", "last",
@@ -149,8 +151,9 @@ Public Class ParcelFormTests
                           "-LAYER Make ZK_NASUMO_BALAI", "PLINE", "20,10", "90,10", "90,40", "20,40", "c", "HATCH", "last",
                           "-LAYER Make ZK_MISKO_PLOTAI", "PLINE", "70,10", "110,10", "110,30", "70,30", "c", "HATCH", "last"},
                          Parcel, Open, {"!select TabControl1 10", "!select TabControl2 3", "!click ĮkeltiToolStripMenuItem1",
-                          "!select TabControl2 1", "!click ĮkeltiToolStripMenuItem", "!click No", "!select MMDATA 0", "!dblclick MMDATA",
+                          "!select TabControl2 1", "!click ĮkeltiToolStripMenuItem", "!click No", "!dblclick MMDATA", "!select MMDATA 0", "!dblclick MMDATA",
                           "!set MST3 1000", "!set MST4 500", "!click OK_Button", "!close", "LIST"})
+        Assert.DoesNotContain("[exception]", output)
         Assert.Contains("balas1: xrecord (1 ""1"") (1 """") (1 """") (1 ""1200"")", output)
         Assert.Contains("taksacija1: xrecord (1 ""1"") (1 "" kv.  skl."") (1 ""0.0600"") (1 ""1000"") (1 ""60.00"") (1 ""500"") (1 ""30.00"") (1 ""90.00"")", output)
     End Sub
