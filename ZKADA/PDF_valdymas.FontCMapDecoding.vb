@@ -14,6 +14,8 @@ Partial Module PDF_valdymas
     Public Structure CMapToUnicode
         Dim CMapRanges As List(Of CMapRange)
         Dim CMapChars As List(Of CMapChar)
+        ' Hex digits of one character code: 4 in a Type0 font, 2 in a simple single-byte font.
+        Dim HexDigits As Integer
     End Structure
 
     Public Structure CMapRange
@@ -52,6 +54,7 @@ Partial Module PDF_valdymas
                 Dim ToUnicodeStream As PdfDictionary.PdfStream = FontDict.Elements.GetDictionary("/ToUnicode").Stream
 
                 Dim CMapToUnicode As CMapToUnicode = GetCMap(ToUnicodeStream)
+                CMapToUnicode.HexDigits = If(FontDict.Elements.GetName("/Subtype") = "/Type0", 4, 2)
 
                 cmaps.Add(pageFonts.Elements.Keys(i), CMapToUnicode)
             End If
@@ -234,7 +237,7 @@ Partial Module PDF_valdymas
             Dim chars() As Char
 
             If TextType = "hex" Then
-                chars = HexEncodedStringToCharArray(PDFText)
+                chars = HexEncodedStringToCharArray(PDFText, TextFontCMapToUnicode.HexDigits)
             ElseIf TextType = "txt" Then
                 chars = PDFText.ToCharArray
             End If
@@ -311,7 +314,7 @@ Partial Module PDF_valdymas
         Return result
     End Function
 
-    Private Function HexEncodedStringToCharArray(ByVal s As String) As Char()
+    Private Function HexEncodedStringToCharArray(ByVal s As String, ByVal digits As Integer) As Char()
         ' Validate arguement
         Dim length As Integer
 
@@ -321,15 +324,15 @@ Partial Module PDF_valdymas
         If (s.Length And 1) = 1 Then
             Throw New FormatException("Odd string length when even string length is required.")
         Else
-            ' Each character takes four hex digits, so "0041 0042" gives "AB"; two trailing digits
-            ' left over are ignored.
-            length = s.Length \ 4
+            ' Each character takes the font's digits: with four, "0041 0042" gives "AB" and two
+            ' trailing digits left over are ignored; with two, "4142" gives "AB".
+            length = s.Length \ digits
 
             Dim chars(length - 1) As Char
 
             For i = 0 To length - 1
 
-                chars(i) = ChrW("&H" & s.Substring(i * 4, 4))
+                chars(i) = ChrW("&H" & s.Substring(i * digits, digits))
             Next
 
             Return chars

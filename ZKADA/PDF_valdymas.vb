@@ -76,10 +76,12 @@ Partial Module PDF_valdymas
                 FontTextObject = FontTextObject.Substring(ApostropeStartIndex + Apostrophe.Length - 1, FontTextObject.Length - ApostropeStartIndex - Apostrophe.Length + 1)
             End If
             If TextString.Length > 0 Then
-                Dim TmpStr As String = GetUnicodeString(TextString, FontCMapToUnicode, FontCMapDifferences, lubTextType)
+                ' Hex array segments are decoded one by one, so the "|" between them stays.
+                Dim TmpStr As String = If(lubTextType = "hex", String.Join("|", TextString.Split("|"c).Select(Function(h) GetUnicodeString(h, FontCMapToUnicode, FontCMapDifferences, lubTextType))), GetUnicodeString(TextString, FontCMapToUnicode, FontCMapDifferences, lubTextType))
                 RetVal.Add(TmpStr)
             End If
-        Loop While FontTextObject.Length > 0 And TextString.Length > 0
+            ' An operator with an empty operand adds nothing, and the operators after it are still read.
+        Loop While FontTextObject.Length > 0 And (TJStartIndex >= 0 Or HTJStartIndex >= 0 Or ApostropeStartIndex >= 0)
         Return RetVal
     End Function
 
@@ -154,7 +156,16 @@ Partial Module PDF_valdymas
                         Dim vien_teksto As String = ""
                         While True
                             Dim TextStartIndex456 As Integer = TextStrForRemove.IndexOf("(")
-                            If TextStartIndex456 >= 0 Then
+                            ' A hex segment before any literal one, as in the example above, is
+                            ' taken whole up to its ">", and the array is then decoded as hex.
+                            Dim HexStartIndex As Integer = TextStrForRemove.IndexOf("<")
+                            If HexStartIndex >= 0 And (HexStartIndex < TextStartIndex456 Or TextStartIndex456 < 0) Then
+                                Dim HexEndIndex As Integer = TextStrForRemove.IndexOf(">", HexStartIndex)
+                                If HexEndIndex < 0 Then Exit While
+                                TextType = "hex"
+                                RetVal &= "|" & TextStrForRemove.Substring(HexStartIndex + 1, HexEndIndex - HexStartIndex - 1)
+                                TextStrForRemove = TextStrForRemove.Substring(HexEndIndex + 1)
+                            ElseIf TextStartIndex456 >= 0 Then
                                 Dim TextEndIndex As Integer
                                 ' When the character before a ")" is "\", that backslash is
                                 ' removed and the search goes on past this ")".

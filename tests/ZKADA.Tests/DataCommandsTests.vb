@@ -143,6 +143,7 @@ Public Class DataCommandsTests
     End Sub
 
     ' A price table PDF gives two parcels per row; a parcel it does not list keeps its values, and the totals row is no parcel.
+    ' A row may start with an empty string, and a quarter may be written in hex strings.
     <Fact>
     Public Sub MiskoSklypuVertesPdf_UpdatesTheParcelsListedInThePdf()
         Dim pdf = Host.TempFile("miskas.pdf")
@@ -150,10 +151,14 @@ Public Class DataCommandsTests
                    "Kvartalas=12|5|1,20|II|1234,50|567,8|x|y|z|6|0,80|III|2000,00|300,0",
                    "|7|0,50|I|100,00|50,0",
                    "|||||9999,99|999,9",
-                   "Iš viso kvartale 12")
+                   "Iš viso kvartale 12",
+                   "<Kvartalas=14|3|0,40|I|10,00|5,0",
+                   "<|||||10,00|5,0",
+                   "<Iš viso kvartale 14")
         Dim output = Host.Run(Lines(Forest(0, "12", "5", "1", "1"), Forest(50, "12", "7", "1", "1"), Forest(100, "13", "5", "1", "1"),
-                                    {"zkada_misko_sklypu_vertes_pdf"}, Choose(pdf), {"LIST"}))
-        Assert.Contains("Naujomis vertėmis atnaujintų miško sklypų kiekis: 2 vnt.", output)
+                                    Forest(150, "14", "3", "1", "1"), {"zkada_misko_sklypu_vertes_pdf"}, Choose(pdf), {"LIST"}))
+        Assert.Contains("Naujomis vertėmis atnaujintų miško sklypų kiekis: 3 vnt.", output)
+        Assert.Contains("(1000 ""14"") (1001 ""SKL_NR"") (1000 ""3"") (1001 ""MZ_VERT"") (1000 ""10.00"") (1001 ""TUR_VERT"") (1000 ""5.0"")", output)
         Assert.Contains("(1000 ""12"") (1001 ""SKL_NR"") (1000 ""5"") (1001 ""MZ_VERT"") (1000 ""1234.50"") (1001 ""TUR_VERT"") (1000 ""567.8"")", output)
         Assert.Contains("(1000 ""12"") (1001 ""SKL_NR"") (1000 ""7"") (1001 ""MZ_VERT"") (1000 ""100.00"") (1001 ""TUR_VERT"") (1000 ""50.0"")", output)
         Assert.Contains("(1000 ""13"") (1001 ""SKL_NR"") (1000 ""5"") (1001 ""MZ_VERT"") (1000 ""1"") (1001 ""TUR_VERT"") (1000 ""1"")", output)
@@ -324,7 +329,8 @@ Friend Module Inputs
     ''' A one-page PDF, each line a text object of its own in Helvetica, written in Windows-1257 codes.
     ''' The font names the Lithuanian letters by glyph names in a /Differences table or, with toUnicode,
     ''' maps its codes by a ToUnicode CMap. In a line, "|" starts a TJ array of the parts after it:
-    ''' "Kvartalas=1|5|a" is (Kvartalas=1)Tj [(5)-20(a)]TJ.
+    ''' "Kvartalas=1|5|a" is (Kvartalas=1)Tj [(5)-20(a)]TJ, and "|5|a" is ()Tj [(5)-20(a)]TJ. A line
+    ''' that starts with "<" is written in hex strings, two digits a code: "<A|5" is <41>Tj [<35>]TJ.
     ''' </summary>
     Public Sub Pdf(path As String, toUnicode As Boolean, ParamArray lines As String())
         Dim doc As New PdfDocument()
@@ -368,10 +374,12 @@ Friend Module Inputs
         Dim text As New StringBuilder()
         Dim y = 800
         For Each line In lines
-            Dim parts = line.Split("|"c)
+            Dim hex = line.StartsWith("<")
+            Dim parts = line.Substring(If(hex, 1, 0)).Split("|"c)
+            Dim operand = Function(p As String) If(hex, "<" & BitConverter.ToString(Baltic.GetBytes(p)).Replace("-", "") & ">", "(" & Escape(p) & ")")
             text.Append("BT" & vbLf & "/F1 10 Tf" & vbLf & "40 " & y & " Td" & vbLf)
-            If parts(0) <> "" Then text.Append("(" & Escape(parts(0)) & ")Tj" & vbLf)
-            If parts.Length > 1 Then text.Append("[" & String.Join("-20", parts.Skip(1).Select(Function(p) "(" & Escape(p) & ")")) & "]TJ" & vbLf)
+            text.Append(operand(parts(0)) & "Tj" & vbLf)
+            If parts.Length > 1 Then text.Append("[" & String.Join("-20", parts.Skip(1).Select(operand)) & "]TJ" & vbLf)
             text.Append("ET" & vbLf)
             y -= 14
         Next
